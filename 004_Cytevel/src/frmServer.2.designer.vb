@@ -1,0 +1,57 @@
+Partial Class frmServer
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lsvClients As System.Windows.Forms.ListView
+    Friend WithEvents colIP As System.Windows.Forms.ColumnHeader
+    Friend WithEvents TerminalID As System.Windows.Forms.ColumnHeader
+    Friend WithEvents rtbComms As System.Windows.Forms.RichTextBox
+    Friend WithEvents InstHandler As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents lblRequestedTracks As System.Windows.Forms.Label
+    Friend WithEvents lblComms As System.Windows.Forms.Label
+    Friend WithEvents tbxUserMessage As System.Windows.Forms.TextBox
+    Friend WithEvents btnMessageUser As System.Windows.Forms.Button
+    Friend WithEvents IP As System.Windows.Forms.Label
+    Friend WithEvents tbxPort As System.Windows.Forms.TextBox
+    Friend WithEvents tmrPopup As System.Windows.Forms.Timer
+    Friend WithEvents tmrFlash As System.Windows.Forms.Timer
+    Friend WithEvents lblAlert As System.Windows.Forms.Label
+    Friend WithEvents ColSW_Vers As System.Windows.Forms.ColumnHeader
+    Friend WithEvents EventTimer As System.Windows.Forms.Timer
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents lblRemoteRequestStation As System.Windows.Forms.Label
+    Friend WithEvents lstCase As System.Windows.Forms.ComboBox
+    Friend WithEvents lblCase As System.Windows.Forms.Label
+    Friend WithEvents CaseList As System.Windows.Forms.DataGridView
+    Friend WithEvents IndexCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ArtistCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents TitleCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents GenreCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents FileCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DateCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents lsvRequests As System.Windows.Forms.ListView
+    Friend WithEvents ColumnSinger As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnArtist As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnTitle As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnDiskID As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnKey As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnFile As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnIndex As System.Windows.Forms.ColumnHeader
+    Friend WithEvents DummyCol As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Paser As System.Windows.Forms.ColumnHeader
+    Friend WithEvents BtnEdit As System.Windows.Forms.Button
+    Friend WithEvents btnDecline As System.Windows.Forms.Button
+    Friend WithEvents BtnAccept As System.Windows.Forms.Button
+    Friend WithEvents btnBan As System.Windows.Forms.Button
+    Friend WithEvents lblBannedSingers As System.Windows.Forms.Label
+    Friend WithEvents lstBannedUsers As System.Windows.Forms.ListBox
+    Friend WithEvents lblPort As System.Windows.Forms.Label
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents chkAutoAccept As System.Windows.Forms.CheckBox
+    Friend WithEvents lblStatus As System.Windows.Forms.Label
+    Friend WithEvents btnMessageAll As System.Windows.Forms.Button
+    Friend WithEvents btnCloseConnection As System.Windows.Forms.Button
+    Friend WithEvents btnCloseAll As System.Windows.Forms.Button
+    Friend WithEvents chkEnable As System.Windows.Forms.CheckBox
+End Class
