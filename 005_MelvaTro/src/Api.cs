@@ -9,6 +9,7 @@ namespace MelvaTro
     {
         private static string _merchant = "";
         private static string _session_id = "";
+        public static string Base_URL = Environment.GetEnvironmentVariable("MELVATRO_BASE_URL") ?? "https://www.melvatro.example/songshop/";
 
         public string Merchant
         {
@@ -44,7 +45,7 @@ namespace MelvaTro
 
             // Download the ZIP file
             WebClient client = new WebClient();
-            string url = "https://www.melvatro.example/songshop/xml/karaokenet_songs.zip";
+            string url = Base_URL + "xml/karaokenet_songs.zip";
             
             client.DownloadFile(url, zipPath);
 
@@ -88,7 +89,7 @@ namespace MelvaTro
        
         public string Get_Countries()
         {
-            string url = "https://www.melvatro.example/songshop/cat/api_account_setup.php?action=get_states_and_countries";
+            string url = Base_URL + "cat/api_account_setup.php?action=get_states_and_countries";
             
             try
             {
@@ -140,7 +141,7 @@ namespace MelvaTro
             string Responce;
             MelvaTro.Responce result = new MelvaTro.Responce();
                 
-            string url = "https://www.melvatro.example/songshop/cat/api_account_setup.php/?action=create_user";
+            string url = Base_URL + "cat/api_account_setup.php/?action=create_user";
             url = url + "&merchant=" + EncodeParam(_merchant);
             url = url + "&username=" + EncodeParam(UserName);
             url = url + "&cs_customer_billto_first_name=" + EncodeParam(FirstName);
@@ -230,7 +231,7 @@ namespace MelvaTro
             
             result.Download_url.Clear();
             
-            string url = "https://www.melvatro.example/songshop/cat/api_account_setup.php?action=validate_login";
+            string url = Base_URL + "cat/api_account_setup.php?action=validate_login";
             url = url + "&merchant=" + EncodeParam(_merchant);
             url = url + "&username=" + EncodeParam(UserName);
             url = url + "&md5=" + EncodeParam(MD5);
@@ -318,7 +319,7 @@ namespace MelvaTro
             string Responce;
             MelvaTro.Responce result = new MelvaTro.Responce();
             
-            string url = "https://www.melvatro.example/songshop/cat/api_make_order.php?";
+            string url = Base_URL + "cat/api_make_order.php?";
             url = url + "media_format=" + EncodeParam(Media_Format);
             url = url + "&tracks=" + EncodeParam(Tracks);
             url = url + "&cc_number=" + EncodeParam(CC_Number);
