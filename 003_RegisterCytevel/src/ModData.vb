@@ -138,6 +138,11 @@ Module ModData
         Dim Top As Integer
         Dim Width As Integer
         Dim Height As Integer
+        ' Singer database window (FrmUserDB)
+        Dim SD_Left As Integer
+        Dim SD_Top As Integer
+        Dim SD_Width As Integer
+        Dim SD_Height As Integer
     End Structure
 
     Public Structure Record1
@@ -174,6 +179,20 @@ Module ModData
     Public KjEnvironment As Environment1
 
     Public UK As Boolean
+    Public My_Location As String = GetMyLocation() '<--- "UK", "US_CA", "AU_NZ" or "" picks the shop and the address layout
+
+    Private Function GetMyLocation() As String
+        Select Case Globalization.RegionInfo.CurrentRegion.TwoLetterISORegionName
+            Case "GB"
+                Return "UK"
+            Case "US", "CA"
+                Return "US_CA"
+            Case "AU", "NZ"
+                Return "AU_NZ"
+            Case Else
+                Return ""
+        End Select
+    End Function
 
 #Region "DJ App Key"
     'Keys for LicenceData() array
@@ -292,6 +311,35 @@ Module ModData
         Dim RotationShowQueuedOnly As Boolean
         ' 3.4.3 version additions
         Dim KaraokeVolume As Integer
+        ' Later version additions
+        Dim DefaultSizeLock As Boolean
+        Dim DoubleBuffering As Boolean
+        Dim MasterTSVIncAllCloud As Boolean
+        Dim RemotesAutoAccept As Boolean
+        Dim RemotesAutoSetSingerInRotation As Boolean
+        Dim RemotesAutoStartSongbookDB As Boolean
+        Dim RemotesDisableRequestAlerts As Boolean
+        Dim RemotesDisplayIncommingComms As Boolean
+        Dim RemotesEnable_DisplayIncommingComms_Option As Boolean
+        Dim RemotesShutdownClientOnExit As Boolean
+        Dim Rotation_AlwaysPutSingersInRotationAtEnd As Boolean
+        Dim Rotation_ShowQueuedOnly As Boolean
+        Dim SingerListEnabled As Boolean
+        Dim TickerOverVideo As Boolean
+        Dim UseLegacySearch As Boolean
+        Dim Video_KeepAspect As Boolean
+        Dim Screen2BackgroundImage As String
+        Dim Screen2TickerRibbonColor As String
+        Dim Screen2TickerTxtColor As String
+        Dim AddSingerOptions As Integer '<--- SingerDefOptions value, what happens to an imported singer's songs
+        Dim Video_Sync As Integer
+        Dim StartupShowOption As Integer '<--- at start-up the last show (Rotation.rdb) is 0 asked for, 1 always loaded, 2 never loaded (a new show)
+        Enum SingerDefOptions
+            AskPerSinger = 0
+            SetAllInNoChange = 1        '<--- songs stay as saved
+            SetAllInNotInRotation = 2
+            SetAllInRotation = 3
+        End Enum
     End Structure
 
     Public KJ_Player As KaraokePlayer
@@ -351,6 +399,9 @@ Module ModData
     Public Const HISTORY_FILE_VERSION As Integer = 2
 
     Public Skin As Integer = 1
+    Public Enum ActiveSkin
+        Crystal = 2 '<--- the skin the Grafix\Aria files draw
+    End Enum
 
     Public UI_Messages As Messages
     Public Structure Messages
@@ -365,6 +416,9 @@ Module ModData
         Dim AutoKaraokeSecondsMessage As String
         Dim LoadNextSinger As String
         Dim Screen2 As String
+        Dim LoadNextSingerButtonText As String
+        Dim Screen2ButtonText As String
+        Dim Max As String
     End Structure
 
     Public Sub Init_UI_Message()
@@ -379,6 +433,9 @@ Module ModData
         UI_Messages.AutoKaraokeSecondsMessage = " Seconds."
         UI_Messages.LoadNextSinger = "Load Next Singer"
         UI_Messages.Screen2 = "Screen 2"
+        UI_Messages.LoadNextSingerButtonText = "Load Next Singer"
+        UI_Messages.Screen2ButtonText = "Screen 2"
+        UI_Messages.Max = "Maximize"
     End Sub
 
     Public Options As STR_Options
@@ -394,6 +451,8 @@ Module ModData
 
     Public Cords As F_Cords
     Public ApplicationName As String = My.Application.Info.Title
+    Public strMyDocuments As String = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
+    Public MyDocumentsAppFolder As String = strMyDocuments & "\" & My.Application.Info.Title
     Public Const ServerName As Byte = 1
     Public Const UpLoad As Byte = 2
     Public Const NumberOfRecords As Byte = 3
@@ -406,6 +465,9 @@ Module ModData
 
     Public VerboseLog As Boolean
     Public GetPriceOnce As Boolean
+    Public GetSubscriptionPriceOnce As Boolean '<--- as GetPriceOnce, for the subscription price file
+    Public DoExit As Boolean '<--- True when the program is closing, so the splash screen is not shown again
+    Public LastTickerMessage As String
     Public CaseLoading As Boolean
     Public ScanFilesInProgress As Boolean
     Public KaraokeDx_Found As Boolean = False

@@ -282,6 +282,66 @@ Module XMLConfig
 		xx.Append(vbTab)
 		xx.Append("<KaraokeVolume>" & XML_Format(Config.KaraokeVolume.ToString) & "</KaraokeVolume>")
 		xx.Append(vbCrLf)
+		xx.Append(vbTab)
+		xx.Append("<DefaultSizeLock>" & XML_Format(Config.DefaultSizeLock.ToString) & "</DefaultSizeLock>")
+		xx.Append(vbCrLf)
+		xx.Append(vbTab)
+		xx.Append("<DoubleBuffering>" & XML_Format(Config.DoubleBuffering.ToString) & "</DoubleBuffering>")
+		xx.Append(vbCrLf)
+		xx.Append(vbTab)
+		xx.Append("<MasterTSVIncAllCloud>" & XML_Format(Config.MasterTSVIncAllCloud.ToString) & "</MasterTSVIncAllCloud>")
+		xx.Append(vbCrLf)
+		xx.Append(vbTab)
+		xx.Append("<RemotesAutoAccept>" & XML_Format(Config.RemotesAutoAccept.ToString) & "</RemotesAutoAccept>")
+		xx.Append(vbCrLf)
+		xx.Append(vbTab)
+		xx.Append("<RemotesAutoSetSingerInRotation>" & XML_Format(Config.RemotesAutoSetSingerInRotation.ToString) & "</RemotesAutoSetSingerInRotation>")
+		xx.Append(vbCrLf)
+		xx.Append(vbTab)
+		xx.Append("<RemotesAutoStartSongbookDB>" & XML_Format(Config.RemotesAutoStartSongbookDB.ToString) & "</RemotesAutoStartSongbookDB>")
+		xx.Append(vbCrLf)
+		xx.Append(vbTab)
+		xx.Append("<RemotesDisableRequestAlerts>" & XML_Format(Config.RemotesDisableRequestAlerts.ToString) & "</RemotesDisableRequestAlerts>")
+		xx.Append(vbCrLf)
+		xx.Append(vbTab)
+		xx.Append("<RemotesDisplayIncommingComms>" & XML_Format(Config.RemotesDisplayIncommingComms.ToString) & "</RemotesDisplayIncommingComms>")
+		xx.Append(vbCrLf)
+		xx.Append(vbTab)
+		xx.Append("<RemotesEnable_DisplayIncommingComms_Option>" & XML_Format(Config.RemotesEnable_DisplayIncommingComms_Option.ToString) & "</RemotesEnable_DisplayIncommingComms_Option>")
+		xx.Append(vbCrLf)
+		xx.Append(vbTab)
+		xx.Append("<RemotesShutdownClientOnExit>" & XML_Format(Config.RemotesShutdownClientOnExit.ToString) & "</RemotesShutdownClientOnExit>")
+		xx.Append(vbCrLf)
+		xx.Append(vbTab)
+		xx.Append("<Rotation_AlwaysPutSingersInRotationAtEnd>" & XML_Format(Config.Rotation_AlwaysPutSingersInRotationAtEnd.ToString) & "</Rotation_AlwaysPutSingersInRotationAtEnd>")
+		xx.Append(vbCrLf)
+		xx.Append(vbTab)
+		xx.Append("<SingerListEnabled>" & XML_Format(Config.SingerListEnabled.ToString) & "</SingerListEnabled>")
+		xx.Append(vbCrLf)
+		xx.Append(vbTab)
+		xx.Append("<TickerOverVideo>" & XML_Format(Config.TickerOverVideo.ToString) & "</TickerOverVideo>")
+		xx.Append(vbCrLf)
+		xx.Append(vbTab)
+		xx.Append("<UseLegacySearch>" & XML_Format(Config.UseLegacySearch.ToString) & "</UseLegacySearch>")
+		xx.Append(vbCrLf)
+		xx.Append(vbTab)
+		xx.Append("<Video_KeepAspect>" & XML_Format(Config.Video_KeepAspect.ToString) & "</Video_KeepAspect>")
+		xx.Append(vbCrLf)
+		xx.Append(vbTab)
+		xx.Append("<Screen2BackgroundImage>" & XML_Format(Config.Screen2BackgroundImage.ToString) & "</Screen2BackgroundImage>")
+		xx.Append(vbCrLf)
+		xx.Append(vbTab)
+		xx.Append("<Screen2TickerRibbonColor>" & XML_Format(Config.Screen2TickerRibbonColor.ToString) & "</Screen2TickerRibbonColor>")
+		xx.Append(vbCrLf)
+		xx.Append(vbTab)
+		xx.Append("<Screen2TickerTxtColor>" & XML_Format(Config.Screen2TickerTxtColor.ToString) & "</Screen2TickerTxtColor>")
+		xx.Append(vbCrLf)
+		xx.Append(vbTab)
+		xx.Append("<AddSingerOptions>" & XML_Format(Config.AddSingerOptions.ToString) & "</AddSingerOptions>")
+		xx.Append(vbCrLf)
+		xx.Append(vbTab)
+		xx.Append("<Video_Sync>" & XML_Format(Config.Video_Sync.ToString) & "</Video_Sync>")
+		xx.Append(vbCrLf)
 		xx.Append("</ConfigData>")
 
 
@@ -834,6 +894,134 @@ Module XMLConfig
 							Config.KaraokeVolume = 100
 						End If
 
+
+					Case "DefaultSizeLock"
+						If NodeValue = "True" Or NodeValue = "False" Then
+							Config.DefaultSizeLock = NodeValue
+						Else
+							Config.DefaultSizeLock = False
+						End If
+
+					Case "DoubleBuffering"
+						If NodeValue = "True" Or NodeValue = "False" Then
+							Config.DoubleBuffering = NodeValue
+						Else
+							Config.DoubleBuffering = False
+						End If
+
+					Case "MasterTSVIncAllCloud"
+						If NodeValue = "True" Or NodeValue = "False" Then
+							Config.MasterTSVIncAllCloud = NodeValue
+						Else
+							Config.MasterTSVIncAllCloud = False
+						End If
+
+					Case "RemotesAutoAccept"
+						If NodeValue = "True" Or NodeValue = "False" Then
+							Config.RemotesAutoAccept = NodeValue
+						Else
+							Config.RemotesAutoAccept = False
+						End If
+
+					Case "RemotesAutoSetSingerInRotation"
+						If NodeValue = "True" Or NodeValue = "False" Then
+							Config.RemotesAutoSetSingerInRotation = NodeValue
+						Else
+							Config.RemotesAutoSetSingerInRotation = False
+						End If
+
+					Case "RemotesAutoStartSongbookDB"
+						If NodeValue = "True" Or NodeValue = "False" Then
+							Config.RemotesAutoStartSongbookDB = NodeValue
+						Else
+							Config.RemotesAutoStartSongbookDB = False
+						End If
+
+					Case "RemotesDisableRequestAlerts"
+						If NodeValue = "True" Or NodeValue = "False" Then
+							Config.RemotesDisableRequestAlerts = NodeValue
+						Else
+							Config.RemotesDisableRequestAlerts = False
+						End If
+
+					Case "RemotesDisplayIncommingComms"
+						If NodeValue = "True" Or NodeValue = "False" Then
+							Config.RemotesDisplayIncommingComms = NodeValue
+						Else
+							Config.RemotesDisplayIncommingComms = False
+						End If
+
+					Case "RemotesEnable_DisplayIncommingComms_Option"
+						If NodeValue = "True" Or NodeValue = "False" Then
+							Config.RemotesEnable_DisplayIncommingComms_Option = NodeValue
+						Else
+							Config.RemotesEnable_DisplayIncommingComms_Option = False
+						End If
+
+					Case "RemotesShutdownClientOnExit"
+						If NodeValue = "True" Or NodeValue = "False" Then
+							Config.RemotesShutdownClientOnExit = NodeValue
+						Else
+							Config.RemotesShutdownClientOnExit = False
+						End If
+
+					Case "Rotation_AlwaysPutSingersInRotationAtEnd"
+						If NodeValue = "True" Or NodeValue = "False" Then
+							Config.Rotation_AlwaysPutSingersInRotationAtEnd = NodeValue
+						Else
+							Config.Rotation_AlwaysPutSingersInRotationAtEnd = False
+						End If
+
+					Case "SingerListEnabled"
+						If NodeValue = "True" Or NodeValue = "False" Then
+							Config.SingerListEnabled = NodeValue
+						Else
+							Config.SingerListEnabled = False
+						End If
+
+					Case "TickerOverVideo"
+						If NodeValue = "True" Or NodeValue = "False" Then
+							Config.TickerOverVideo = NodeValue
+						Else
+							Config.TickerOverVideo = False
+						End If
+
+					Case "UseLegacySearch"
+						If NodeValue = "True" Or NodeValue = "False" Then
+							Config.UseLegacySearch = NodeValue
+						Else
+							Config.UseLegacySearch = False
+						End If
+
+					Case "Video_KeepAspect"
+						If NodeValue = "True" Or NodeValue = "False" Then
+							Config.Video_KeepAspect = NodeValue
+						Else
+							Config.Video_KeepAspect = False
+						End If
+
+					Case "Screen2BackgroundImage"
+						Config.Screen2BackgroundImage = NodeValue
+
+					Case "Screen2TickerRibbonColor"
+						Config.Screen2TickerRibbonColor = NodeValue
+
+					Case "Screen2TickerTxtColor"
+						Config.Screen2TickerTxtColor = NodeValue
+
+					Case "AddSingerOptions"
+						If IsNumeric(NodeValue) Then
+							Config.AddSingerOptions = NodeValue
+						Else
+							Config.AddSingerOptions = 0
+						End If
+
+					Case "Video_Sync"
+						If IsNumeric(NodeValue) Then
+							Config.Video_Sync = NodeValue
+						Else
+							Config.Video_Sync = 0
+						End If
 
 					' The name "xml" is matched so the declaration node, if the reader reports
 					' one, falls into an empty case.

@@ -96,6 +96,11 @@ Module Basicfunctions
 
     End Function
 
+    Public Sub vbMakeFolder(ByVal FolderPath As String)
+        ' Missing parent folders are made too; a folder that already exists is left as it is.
+        IO.Directory.CreateDirectory(FolderPath)
+    End Sub
+
     Public Function GetFileName(ByVal FileName As String) As String
         Try
             If FileName <> "" Then

@@ -57,7 +57,7 @@ Module Encription
 
         bytearray = encoder.GetBytes(number)                'Now we have the array
 
-        Dim md5obj As New Security.Cryptography.MD5CryptoServiceProvider
+        Dim md5obj As New System.Security.Cryptography.MD5CryptoServiceProvider
         passbytes = md5obj.ComputeHash(bytearray)
 
         For Each b As Byte In passbytes

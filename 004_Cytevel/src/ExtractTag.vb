@@ -53,21 +53,19 @@ Module ExtractTag
             Catch
             End Try
             If ID3Tag.Artist = "" And ID3Tag.Track = "" Then
-                Dim Tag As ID3V1Tag
-                Try
-                    Tag = New ID3V1Tag(strFilename)
-                Catch ex As Exception
+                Dim Tag As New id3v1
+                If Not (Tag.blnRead(strFilename) And Tag.blnTag1Present) Then
                     'Error Tag missing or invalid
                     TagV2(strFilename, ShowErrors)
                     Exit Sub
-                End Try
-                ID3Tag.Title = Strip(Tag.title.ToString())
-                ID3Tag.Artist = Strip(Tag.artist.ToString())
-                ID3Tag.Album = Strip(Tag.album.ToString())
-                ID3Tag.Genre = Strip(Tag.genre.ToString())
-                ID3Tag.Year = Strip(Tag.year.ToString())
-                ID3Tag.Track = Strip(Tag.track.ToString())
-                ID3Tag.Description = Strip(Tag.comment.ToString())
+                End If
+                ID3Tag.Title = Strip(Tag.strTag1Title.ToString())
+                ID3Tag.Artist = Strip(Tag.strTag1Artist.ToString())
+                ID3Tag.Album = Strip(Tag.strTag1Album.ToString())
+                ID3Tag.Genre = Strip(Tag.strTag1Genre.ToString())
+                ID3Tag.Year = Strip(Tag.intTag1Year.ToString())
+                ID3Tag.Track = Strip(Tag.intTag1Track.ToString())
+                ID3Tag.Description = Strip(Tag.strTag1Comment.ToString())
             End If
         Else
             If ShowErrors = True Then

@@ -402,7 +402,7 @@ Partial Public Class FrmMain
                     ' "B" give "A - B". Column 1 is the text that UpdateSingers shows or compares
                     ' against the skip and on-break messages. "0.00" and an empty string fill
                     ' columns 3 and 6, and the ID from the line above goes last.
-                    SingerList.Rows.Add(Trim(frmAddSinger.Result), SearchList(0, SearchList.CurrentRow.Index).Value.ToString & " - " & SearchList(1, SearchList.CurrentRow.Index).Value.ToString, SearchList(3, SearchList.CurrentRow.Index).Value.ToString, "0.00", SearchList(4, SearchList.CurrentRow.Index).Value.ToString, SearchList(6, SearchList.CurrentRow.Index).Value.ToString, "", ID)
+                    SingerList.Rows.Add(Strings.Trim(frmAddSinger.Result), SearchList(0, SearchList.CurrentRow.Index).Value.ToString & " - " & SearchList(1, SearchList.CurrentRow.Index).Value.ToString, SearchList(3, SearchList.CurrentRow.Index).Value.ToString, "0.00", SearchList(4, SearchList.CurrentRow.Index).Value.ToString, SearchList(6, SearchList.CurrentRow.Index).Value.ToString, "", ID)
                     Application.DoEvents()
                     ' This is set only after the row is in SingerList, so anything reading the
                     ' flag afterwards sees the new row.

@@ -91,7 +91,7 @@ Partial Public Class FrmMain
     Private Declare Sub CDGPlayerMaxForcedUpdatesPerSecSet Lib "KCdgPlayer.dll" (ByVal DllHandle As Integer, ByVal UpdatesPerSec As Integer)
     Private Declare Sub CDGPlayerScrollFixedUpdatesPerSecSet Lib "KCdgPlayer.dll" (ByVal DllHandle As Integer, ByVal UpdatesPerSec As Integer)
 
-    Public CDG_Settings As _CDG_Settings
+    Public CDG_Settings As New _CDG_Settings
 
     ''' <summary>
     ''' Methods with Handles _wsks are attached to whatever instance is assigned here and detached
@@ -738,8 +738,8 @@ Partial Public Class FrmMain
     ''' </summary>
     Dim Cases_List As System.Collections.ArrayList
 
-    Public SingerHistoryData As SH1
-    Public NewSingerHistoryData As SH2
+    Public SingerHistoryData As FrmHistoryDB.SH1
+    Public NewSingerHistoryData As FrmHistoryDB.SH2
 
     Dim tagFont As Font
     Dim StartFaderMove As Integer

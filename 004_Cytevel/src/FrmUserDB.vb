@@ -57,7 +57,7 @@ Partial Public Class FrmUserDB
     ''' <summary>
     ''' This stays Nothing until song data is assigned, so readers must test it before use.
     ''' </summary>
-    Dim Song_Data As SongData = Nothing
+    Dim Song_Data As Global.Cytevel.SongData = Nothing
 
     ''' <summary>
     ''' Every WithEvents control below stays Nothing until InitializeComponent runs, so any code

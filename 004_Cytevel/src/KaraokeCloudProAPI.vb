@@ -13,6 +13,8 @@ Module KaraokeCloudProAPI
     Private ApplicationId As Integer = 8
     Public SongID As Integer
     Public PcCodeList As String = ""
+    Public CloudProLogin As Boolean            '<--- the user chose the Karaoke Cloud Pro sign-in at start-up
+    Public CytevelSubscriptionMode As Boolean  '<--- the user chose the Cytevel-only subscription at start-up
 
     Public Structure SubscriptionData
 

@@ -401,6 +401,37 @@ Module Rotation
 
         '--------------------------------------------------------------------
         '
+        '   Opens a database saved by SaveDb
+        '
+        '--------------------------------------------------------------------
+        Public Function OpenDb(ByVal RotationName As String, Optional ByVal FilePath As String = "") As Boolean
+            If FilePath = "" Then
+                FilePath = GetUserPath.UserPath & "\" & ApplicationName & "\"
+            End If
+            Dim Fields() As String
+            If Not File_Exists(FilePath & RotationName & ".rdb", False) Then Return False
+            Try
+                Using Reader As New System.IO.StreamReader(FilePath & RotationName & ".rdb")
+                    Do While Reader.Peek <> -1
+                        ' Each line holds the twelve fields SaveDb writes, in column order. AddRecord
+                        ' sorts header rows and tracks apart by the "Singer Name Tag" in Song.
+                        Fields = Reader.ReadLine.Split(ControlChars.Tab)
+                        If Fields.Length = 12 Then
+                            AddRecord(Fields(0), Fields(1), Fields(2), Fields(3), Fields(4), Fields(5), _
+                                      Fields(6), Fields(7), Fields(8), Fields(9), Fields(10), Fields(11))
+                        End If
+                    Loop
+                End Using
+            Catch ex As Exception
+                FrmMain.LogFile(ex.ToString)
+                FrmMain.LogConsole(ex.ToString)
+                Return False
+            End Try
+            Return True
+        End Function
+
+        '--------------------------------------------------------------------
+        '
         '   Removes all data from the database
         '
         '--------------------------------------------------------------------

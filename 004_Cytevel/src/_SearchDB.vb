@@ -12,6 +12,32 @@ Module _SearchDB
     ''' </summary>
     Public SearchTable As New DataTable
 
+    ''' <summary>
+    ''' One track of SearchTable as Get_TrackDataFromID returns it. InCase is the Case column, the
+    ''' songbook the track is listed in.
+    ''' </summary>
+    Public Structure SearchRecord
+        Dim Artist As String
+        Dim Track As String
+        Dim Genre As String
+        Dim FilePath As String
+        Dim InCase As String
+        Dim FileName As String
+        Dim MediaType As String
+        Dim DiscID As String
+        Dim Track_ID As String
+    End Structure
+
+    ''' <summary>
+    ''' Looks Track_ID up in SearchTable. An unknown ID gives a record with every field blank.
+    ''' </summary>
+    Public Function Get_TrackData_From_Track_ID(ByVal Track_ID As String) As SearchRecord
+        Dim TrackSearch As New SearchDB
+        TrackSearch.Track_ID = Track_ID
+        TrackSearch.Get_TrackDataFromID()
+        Return TrackSearch.Track_ID_Search_Result
+    End Function
+
     Public Class SearchDB
 
         ''' <summary>

@@ -525,19 +525,19 @@ Public Class frmConfig
     End Sub
 
     Private Sub TempoKeySel_1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TempoKeySel_1.CheckedChanged
-        ModData.Config.Key_Mode() = "0" : frmMain.lblKey.Visible = False : frmMain.LblPitch1.Text = "1.00"
+        ModData.Config.Key_Mode = "0" : frmMain.lblKey.Visible = False : frmMain.LblPitch1.Text = "1.00"
     End Sub
 
     Private Sub TempoKeySel_2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TempoKeySel_2.CheckedChanged
-        ModData.Config.Key_Mode() = "1" : frmMain.lblKey.Visible = True : frmMain.LblPitch1.Text = "0.00"
+        ModData.Config.Key_Mode = "1" : frmMain.lblKey.Visible = True : frmMain.LblPitch1.Text = "0.00"
     End Sub
 
     Private Sub TempoKeySel_3_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TempoKeySel_3.CheckedChanged
-        ModData.Config.Key_Mode() = "2" : frmMain.lblKey.Visible = True : frmMain.LblPitch1.Text = "0.00"
+        ModData.Config.Key_Mode = "2" : frmMain.lblKey.Visible = True : frmMain.LblPitch1.Text = "0.00"
     End Sub
 
     Private Sub TempoKeySel_4_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TempoKeySel_4.CheckedChanged
-        ModData.Config.Key_Mode() = "3" : frmMain.lblKey.Visible = True : frmMain.LblPitch1.Text = "0.00"
+        ModData.Config.Key_Mode = "3" : frmMain.lblKey.Visible = True : frmMain.LblPitch1.Text = "0.00"
     End Sub
 
     Private Sub Colour3_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Colour3.CheckedChanged

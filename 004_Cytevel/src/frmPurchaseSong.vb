@@ -40,8 +40,8 @@ Public Class frmPurchaseSong
         cbxCountry.Items.Clear()
 
         'Open country data table
-        dt = BuildDataTable(My.Application.Info.DirectoryPath & "\Country.txt", Chr(59))
-        Stat_DT = BuildDataTable(My.Application.Info.DirectoryPath & "\US States.txt", Chr(59))
+        dt = frmUserDetails.BuildDataTable(My.Application.Info.DirectoryPath & "\Country.txt", Chr(59))
+        Stat_DT = frmUserDetails.BuildDataTable(My.Application.Info.DirectoryPath & "\US States.txt", Chr(59))
         For i = 0 To dt.Rows.Count - 1
             cbxCountry.Items.Add(dt.Rows(i).Item(0).ToString)
         Next

@@ -43,6 +43,10 @@ Partial Public Class frmServer
                 End If
                 'Start Receive Again
                 socket.BeginReceive(byteData, 0, byteData.Length, SocketFlags.None, AddressOf OnRecieve, socket)
+            Else
+                'Client Has Disconnected (a read of 0 bytes)
+                RemoveItems(sHandle)
+                socket.Close()
             End If
         Catch ex As Exception
         End Try

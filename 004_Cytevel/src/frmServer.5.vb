@@ -470,7 +470,7 @@ Partial Public Class frmServer
     End Function
 
     'Habilita o deshabilita los botones de edicion de requests
-    Private Sub UpdateEditButtons()
+    Private Sub UpdateEditButtons() Handles lsvRequests.SelectedIndexChanged
         Dim intI As Integer
 
         If lsvRequests.SelectedItems.Count > 0 Then

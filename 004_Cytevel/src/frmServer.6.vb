@@ -150,7 +150,7 @@ Partial Public Class frmServer
     ''' <summary>
     ''' Same handling as lblAlert_Click, but FrmMain is not sent to the back.
     ''' </summary>
-    Private Sub Panel2_Click(sender As System.Object, e As System.EventArgs) Handles Panel2.Click
+    Private Sub Panel2_Click(sender As System.Object, e As System.EventArgs) Handles Panel2.Click, lsvRequests.Click
         CancelAlert()
         If Alert = "Songbook" Then
             Try

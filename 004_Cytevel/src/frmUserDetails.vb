@@ -54,7 +54,7 @@ Public Class frmUserDetails
         cbxHide.FlatAppearance.CheckedBackColor = FrmMain.ChkBackgroundMusic.FlatAppearance.CheckedBackColor
     End Sub
 
-    Private Function BuildDataTable(ByVal fileFullPath As String, ByVal separator As Char) As DataTable
+    Public Shared Function BuildDataTable(ByVal fileFullPath As String, ByVal separator As Char) As DataTable
         Dim dt As New DataTable("MyTable")
         Dim Row As DataRow
         Dim c As Integer

@@ -55,6 +55,24 @@ Namespace My
                 Me("Index") = value
             End Set
         End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://127.0.0.1:47292/")>  _
+        Public ReadOnly Property CloudProServerURL() As String
+            Get
+                Return CType(Me("CloudProServerURL"),String)
+            End Get
+        End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://127.0.0.1:47293/swf/")>  _
+        Public ReadOnly Property PreviewURL() As String
+            Get
+                Return CType(Me("PreviewURL"),String)
+            End Get
+        End Property
     End Class
 End Namespace
 
