@@ -71,7 +71,7 @@ Partial Public Class FrmMain
     ''' Order matters: the search worker and network clients are told to stop first, then there is a
     ''' one-second pause, and only then are the timer and player torn down.
     ''' </summary>
-    Private Sub FrmMain_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub FrmMain_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         oSearchDB.ShutDown = True
         frmServer.ShutdownClients()
         Dim x = 1.0!
@@ -86,6 +86,7 @@ Partial Public Class FrmMain
         End Try
 
         FrmLargeSearch.SaveSearchHistory()
+        SaveConfigXMLData()
     End Sub
 
 #End Region
@@ -100,12 +101,12 @@ Partial Public Class FrmMain
 
         ' Only Skin = 1 picks the alternate folder. Any other value uses the default graphic.
         If ModData.Skin = 1 Then
-            vcstring = "\Grafix\skin 2\M_plx_VC.png"
+            vcstring = "/Grafix/skin 2/M_plx_VC.png"
         Else
-            vcstring = "\grafix\M_plx_VC.png"
+            vcstring = "/grafix/M_plx_VC.png"
         End If
         strApplicationPath = System.Windows.Forms.Application.StartupPath.ToString()
-        ' vcstring starts with a backslash, so plain concatenation forms the path. A missing file
+        ' vcstring starts with a slash, so plain concatenation forms the path. A missing file
         ' throws here.
         image = New System.Drawing.Bitmap(System.Drawing.Image.FromFile(strApplicationPath + vcstring))
         Me.iltKnob.Images.Clear()

@@ -63,9 +63,9 @@ Partial Public Class FrmMain
                     Me.BackColor = Color.FromArgb(30, 30, 30)
                     ' Image.FromFile keeps the file open until the image is disposed. Skin files
                     ' in use cannot be replaced or deleted while the window holds them.
-                    pnl_K_Controls.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Aria\main.png")
-                    pnlBackgroungPlayer.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Aria\BGM_Player.png")
-                    pnlBGMInfo.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Aria\BGM_Player Btm.png")
+                    pnl_K_Controls.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Aria/main.png")
+                    pnlBackgroungPlayer.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Aria/BGM_Player.png")
+                    pnlBGMInfo.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Aria/BGM_Player Btm.png")
 
                     lblKey.Visible = False
                     LabelDurationEff1.Left = 10
@@ -144,95 +144,95 @@ Partial Public Class FrmMain
                     ' size is stretched to fit. 29x29 is the same size given to the small top-row
                     ' buttons in this skin.
                     ButtonImageList.ImageSize = New System.Drawing.Size(29, 29)
-                    ButtonImageList.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Aria\Small Blank.png"))
-                    ButtonImageList.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Aria\Small Round Active.png"))
-                    ButtonImageList.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Aria\Small Round MouseOver.png"))
-                    ButtonImageList.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Aria\Small Rectangle Active.png"))
-                    ButtonImageList.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Aria\Small Rectangle MouseOver.png"))
+                    ButtonImageList.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Aria/Small Blank.png"))
+                    ButtonImageList.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Aria/Small Round Active.png"))
+                    ButtonImageList.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Aria/Small Round MouseOver.png"))
+                    ButtonImageList.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Aria/Small Rectangle Active.png"))
+                    ButtonImageList.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Aria/Small Rectangle MouseOver.png"))
 
                     img_Kdeck_Transport.Images.Clear()
                     ' 54x53 is exactly the size given to LoadSound1, btnFadeAndStop, Stop1, Play1
                     ' and Cue1 below, so these transport images need no stretching.
                     img_Kdeck_Transport.ImageSize = New System.Drawing.Size(54, 53)
-                    img_Kdeck_Transport.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Aria\54x53 Blank.png"))
-                    img_Kdeck_Transport.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Aria\Large Round Active.png"))
-                    img_Kdeck_Transport.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Aria\Large Round MouseOver.png"))
+                    img_Kdeck_Transport.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Aria/54x53 Blank.png"))
+                    img_Kdeck_Transport.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Aria/Large Round Active.png"))
+                    img_Kdeck_Transport.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Aria/Large Round MouseOver.png"))
 
                     ButtonImageListWide.Images.Clear()
                     ButtonImageListWide.ImageSize = New System.Drawing.Size(155, 29)
-                    ButtonImageListWide.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Aria\blankLarge.png"))
-                    ButtonImageListWide.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Aria\Large Rectangle MouseOver.png"))
-                    ButtonImageListWide.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Aria\Large Rectangle Active.png"))
-                    ButtonImageListWide.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Aria\blankLarge.png"))
+                    ButtonImageListWide.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Aria/blankLarge.png"))
+                    ButtonImageListWide.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Aria/Large Rectangle MouseOver.png"))
+                    ButtonImageListWide.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Aria/Large Rectangle Active.png"))
+                    ButtonImageListWide.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Aria/blankLarge.png"))
 
 
                     ButtonImageListLarge.Images.Clear()
                     ' 105x73 is the same size CmdLoadNextSinger gets in this skin.
                     ButtonImageListLarge.ImageSize = New System.Drawing.Size(105, 73)
-                    ButtonImageListLarge.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Aria\head-mic Inactive.png"))
-                    ButtonImageListLarge.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Aria\head-mic M-Over.png"))
-                    ButtonImageListLarge.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Aria\head-mic Active.png"))
-                    ButtonImageListLarge.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Aria\head-mic Inactive.png"))
+                    ButtonImageListLarge.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Aria/head-mic Inactive.png"))
+                    ButtonImageListLarge.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Aria/head-mic M-Over.png"))
+                    ButtonImageListLarge.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Aria/head-mic Active.png"))
+                    ButtonImageListLarge.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Aria/head-mic Inactive.png"))
 
                     ' Assigning through the Images indexer replaces an existing slot and throws if
                     ' that slot does not exist. imgStart must therefore already hold at least 10
                     ' images, because nothing here adds to it. The same holds for imgCutEnd (2),
                     ' ImageList1 (6), PlusMinusList (6), imgAudioTrack (4) and
                     ' imgMin_Max_Exit_Menu (9, since slots 7 and 8 are assigned).
-                    imgStart.Images(0) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Aria\PlayPause1Trans.png")
-                    imgStart.Images(1) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Aria\PlayPause2Trans.png")
-                    imgStart.Images(2) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Aria\PlayPause3Trans.png")
-                    imgStart.Images(3) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Aria\PlayPause1Trans.png")
-                    imgStart.Images(4) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Aria\Stop1Trans.png")
-                    imgStart.Images(5) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Aria\Stop2Trans.png")
-                    imgStart.Images(6) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Aria\Stop3Trans.png")
-                    imgStart.Images(7) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Aria\Next1Trans.png")
-                    imgStart.Images(8) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Aria\Next2Trans.png")
-                    imgStart.Images(9) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Aria\Next3Trans.png")
-                    imgCutEnd.Images(0) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Aria\EndCut.png")
-                    imgCutEnd.Images(1) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Aria\EndNoCut.png")
+                    imgStart.Images(0) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Aria/PlayPause1Trans.png")
+                    imgStart.Images(1) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Aria/PlayPause2Trans.png")
+                    imgStart.Images(2) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Aria/PlayPause3Trans.png")
+                    imgStart.Images(3) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Aria/PlayPause1Trans.png")
+                    imgStart.Images(4) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Aria/Stop1Trans.png")
+                    imgStart.Images(5) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Aria/Stop2Trans.png")
+                    imgStart.Images(6) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Aria/Stop3Trans.png")
+                    imgStart.Images(7) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Aria/Next1Trans.png")
+                    imgStart.Images(8) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Aria/Next2Trans.png")
+                    imgStart.Images(9) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Aria/Next3Trans.png")
+                    imgCutEnd.Images(0) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Aria/EndCut.png")
+                    imgCutEnd.Images(1) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Aria/EndNoCut.png")
 
-                    btnShuffle.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Aria\Small Blank.png")
-                    btnShuffle.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Aria\Shuffle.png")
+                    btnShuffle.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Aria/Small Blank.png")
+                    btnShuffle.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Aria/Shuffle.png")
 
-                    ImageList1.Images(0) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Aria\Small Blank.png") 'LOcked
+                    ImageList1.Images(0) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Aria/Small Blank.png") 'LOcked
                     ' Aria still reads its lock and load-track images from the "skin 2" folder, so
                     ' that folder must be present for Aria to load. As in the other skins, slots 0
                     ' to 2 hold lock states and slots 3 to 5 hold load-track images.
-                    ImageList1.Images(1) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\skin 2\Lock Black.png") 'UnLocked
-                    ImageList1.Images(2) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\skin 2\Lock Off.png") 'LOck OVer
-                    ImageList1.Images(3) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\skin 2\Loadtrack_Grey.png") 'LOad Grey
-                    ImageList1.Images(4) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\skin 2\Loadtrack_Grey.png") 'LOad Grey
-                    ImageList1.Images(5) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\skin 2\Loadtrack_Grey.png") 'LOad Grey
+                    ImageList1.Images(1) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/skin 2/Lock Black.png") 'UnLocked
+                    ImageList1.Images(2) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/skin 2/Lock Off.png") 'LOck OVer
+                    ImageList1.Images(3) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/skin 2/Loadtrack_Grey.png") 'LOad Grey
+                    ImageList1.Images(4) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/skin 2/Loadtrack_Grey.png") 'LOad Grey
+                    ImageList1.Images(5) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/skin 2/Loadtrack_Grey.png") 'LOad Grey
 
-                    PlusMinusList.Images(0) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Aria\Minus.png")
-                    PlusMinusList.Images(1) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Aria\Plus.png")
-                    PlusMinusList.Images(2) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Aria\Minus.png")
-                    PlusMinusList.Images(3) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Aria\Plus.png")
-                    PlusMinusList.Images(4) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Aria\Minus.png")
-                    PlusMinusList.Images(5) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Aria\Plus.png")
+                    PlusMinusList.Images(0) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Aria/Minus.png")
+                    PlusMinusList.Images(1) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Aria/Plus.png")
+                    PlusMinusList.Images(2) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Aria/Minus.png")
+                    PlusMinusList.Images(3) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Aria/Plus.png")
+                    PlusMinusList.Images(4) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Aria/Minus.png")
+                    PlusMinusList.Images(5) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Aria/Plus.png")
 
-                    imgAudioTrack.Images(0) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Aria\1 Blue.png")
-                    imgAudioTrack.Images(1) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Aria\2 Blue.png")
-                    imgAudioTrack.Images(2) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Aria\1 Gray.png")
-                    imgAudioTrack.Images(3) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Aria\2 Gray.png")
+                    imgAudioTrack.Images(0) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Aria/1 Blue.png")
+                    imgAudioTrack.Images(1) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Aria/2 Blue.png")
+                    imgAudioTrack.Images(2) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Aria/1 Gray.png")
+                    imgAudioTrack.Images(3) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Aria/2 Gray.png")
 
-                    imgMin_Max_Exit_Menu.Images(0) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Aria\Small Blank.png")
-                    imgMin_Max_Exit_Menu.Images(1) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Aria\Minimize.png")
-                    imgMin_Max_Exit_Menu.Images(2) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Aria\Maximize.png")
-                    imgMin_Max_Exit_Menu.Images(3) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Aria\Exit.png")
-                    imgMin_Max_Exit_Menu.Images(4) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Aria\Restore.png")
-                    imgMin_Max_Exit_Menu.Images(5) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Aria\BGM.png")
-                    imgMin_Max_Exit_Menu.Images(6) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Aria\BGM.png")
-                    imgMin_Max_Exit_Menu.Images(7) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Aria\Small Blank.png")
-                    imgMin_Max_Exit_Menu.Images(8) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Aria\Small Rectangle Active.png")
+                    imgMin_Max_Exit_Menu.Images(0) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Aria/Small Blank.png")
+                    imgMin_Max_Exit_Menu.Images(1) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Aria/Minimize.png")
+                    imgMin_Max_Exit_Menu.Images(2) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Aria/Maximize.png")
+                    imgMin_Max_Exit_Menu.Images(3) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Aria/Exit.png")
+                    imgMin_Max_Exit_Menu.Images(4) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Aria/Restore.png")
+                    imgMin_Max_Exit_Menu.Images(5) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Aria/BGM.png")
+                    imgMin_Max_Exit_Menu.Images(6) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Aria/BGM.png")
+                    imgMin_Max_Exit_Menu.Images(7) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Aria/Small Blank.png")
+                    imgMin_Max_Exit_Menu.Images(8) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Aria/Small Rectangle Active.png")
 
                     ' Only Aria fills imgMinMaxExitBorders; the other skins leave it as it is.
                     imgMinMaxExitBorders.Images.Clear()
                     imgMinMaxExitBorders.ImageSize = New System.Drawing.Size(44, 29)
-                    imgMinMaxExitBorders.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Aria\Small Blank.png"))
-                    imgMinMaxExitBorders.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Aria\Medium Active.png"))
-                    imgMinMaxExitBorders.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Aria\Medium MouseOver.png"))
+                    imgMinMaxExitBorders.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Aria/Small Blank.png"))
+                    imgMinMaxExitBorders.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Aria/Medium Active.png"))
+                    imgMinMaxExitBorders.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Aria/Medium MouseOver.png"))
 
 
                     Close1.FlatAppearance.BorderSize = 0
@@ -382,22 +382,22 @@ Partial Public Class FrmMain
                     ChkScreen2.Text = ""
 
 
-                    cmdUserDB.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Aria\SingerDatabase.png")
-                    cmdHistory.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Aria\History 16.png")
+                    cmdUserDB.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Aria/SingerDatabase.png")
+                    cmdHistory.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Aria/History 16.png")
 
-                    Meter_VU.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Aria\VU_Back.png")
-                    Meter_VU.BarStyleTexture = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Aria\VU_Front.png")
-                    Background_VU.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Aria\VU_Back_Long.png")
-                    Background_VU.BarStyleTexture = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Aria\VU_Front_Long.png")
+                    Meter_VU.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Aria/VU_Back.png")
+                    Meter_VU.BarStyleTexture = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Aria/VU_Front.png")
+                    Background_VU.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Aria/VU_Back_Long.png")
+                    Background_VU.BarStyleTexture = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Aria/VU_Front_Long.png")
 
                     ChkBackgroundMusic.FlatAppearance.MouseDownBackColor = Color.FromArgb(64, 64, 64)
 
-                    pbxGrip.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Aria\Grip.png")
+                    pbxGrip.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Aria/Grip.png")
 
                     ' The bullseye is optional. When the file is missing, no exception is raised
                     ' and the picture box keeps whatever background image it already had.
-                    If File_Exists(My.Application.Info.DirectoryPath & "\Grafix\Aria\BULLSEYE.png", False) = True Then
-                        pbxAutoKaraokeRunning.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Aria\BULLSEYE.png")
+                    If File_Exists(My.Application.Info.DirectoryPath & "/Grafix/Aria/BULLSEYE.png", False) = True Then
+                        pbxAutoKaraokeRunning.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Aria/BULLSEYE.png")
                     End If
 
                     ' From here on, Left and Top count from pnl_K_Controls, not from the form, and
@@ -411,13 +411,13 @@ Partial Public Class FrmMain
                     ChkScreen2.FlatAppearance.MouseDownBackColor = Color.Transparent
 
                     ' All three faders use the same knob file, but each loads its own copy.
-                    picTrackVolume1.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Aria\FaderKnob.png")
+                    picTrackVolume1.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Aria/FaderKnob.png")
                     picTrackVolume1.Left = 536
                     picTrackVolume1.Top = 204
-                    picTempoSlider.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Aria\FaderKnob.png")
+                    picTempoSlider.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Aria/FaderKnob.png")
                     picTempoSlider.Left = 441
                     picTempoSlider.Top = 148
-                    PicBackgroundVolume.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Aria\FaderKnob.png")
+                    PicBackgroundVolume.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Aria/FaderKnob.png")
                     PicBackgroundVolume.Left = 21
                     PicBackgroundVolume.Top = 59
 
@@ -556,7 +556,7 @@ Partial Public Class FrmMain
                     btnFadeAndStop.BackgroundImageLayout = ImageLayout.Zoom
                     ' Zoom scales the blank image to fit the 54x53 button while keeping its aspect
                     ' ratio.
-                    btnFadeAndStop.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Aria\Small Blank.png")
+                    btnFadeAndStop.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Aria/Small Blank.png")
                     btnFadeAndStop.Visible = True
                     btnFadeAndStop.Left = 61
                     btnFadeAndStop.Top = 172
@@ -731,7 +731,7 @@ Partial Public Class FrmMain
                     End With
 
                     ' changing the positions of the fader tracks
-                    PicBackgroundVolume.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Skin 2\faderchan.png")
+                    PicBackgroundVolume.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Skin 2/faderchan.png")
                     PicBackgroundVolume.Left = 9
                     PicBackgroundVolume.Top = 42
                     Cue1.Text = "Cue"
@@ -788,16 +788,16 @@ Partial Public Class FrmMain
                     picTrackVolume1.Top = 37
                     picTempoSlider.Left = 172
                     picTempoSlider.Top = 110
-                    picTrackVolume1.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\skin 2\faderchan.png")
-                    picTempoSlider.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\skin 2\faderchan.png")
+                    picTrackVolume1.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/skin 2/faderchan.png")
+                    picTempoSlider.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/skin 2/faderchan.png")
 
                     Me.BackColor = Color.FromArgb(60, 60, 60)
-                    pnl_K_Controls.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\skin 2\main.png")
-                    pnlBackgroungPlayer.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\skin 2\BGM_Player.png")
-                    pnlBGMInfo.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\skin 2\BGM_Player Btm.png")
+                    pnl_K_Controls.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/skin 2/main.png")
+                    pnlBackgroungPlayer.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/skin 2/BGM_Player.png")
+                    pnlBGMInfo.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/skin 2/BGM_Player Btm.png")
 
                     ' Case 1 and Case 0 show lblKey again after Aria hid it.
-                    lblKey.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\skin 2\key2.png")
+                    lblKey.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/skin 2/key2.png")
                     lblKey.Visible = True
 
                     chk_M_Plex.Text = "M"
@@ -827,84 +827,84 @@ Partial Public Class FrmMain
                     ' blank face.
                     ButtonImageList.Images.Clear()
                     ButtonImageList.ImageSize = New System.Drawing.Size(58, 39)
-                    ButtonImageList.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\skin 2\blank.png"))
-                    ButtonImageList.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\skin 2\blank.png"))
-                    ButtonImageList.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\skin 2\blank.png"))
-                    ButtonImageList.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\skin 2\blank.png"))
+                    ButtonImageList.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/skin 2/blank.png"))
+                    ButtonImageList.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/skin 2/blank.png"))
+                    ButtonImageList.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/skin 2/blank.png"))
+                    ButtonImageList.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/skin 2/blank.png"))
 
                     ButtonImageListWide.Images.Clear()
                     ButtonImageListWide.ImageSize = New System.Drawing.Size(103, 29)
-                    ButtonImageListWide.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\skin 2\blankLarge.png"))
-                    ButtonImageListWide.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\skin 2\blankLarge.png"))
-                    ButtonImageListWide.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\skin 2\blankLarge.png"))
-                    ButtonImageListWide.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\skin 2\blankLarge.png"))
+                    ButtonImageListWide.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/skin 2/blankLarge.png"))
+                    ButtonImageListWide.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/skin 2/blankLarge.png"))
+                    ButtonImageListWide.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/skin 2/blankLarge.png"))
+                    ButtonImageListWide.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/skin 2/blankLarge.png"))
 
                     ButtonImageListLarge.Images.Clear()
                     ButtonImageListLarge.ImageSize = New System.Drawing.Size(103, 60)
-                    ButtonImageListLarge.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\skin 2\blankLarge.png"))
-                    ButtonImageListLarge.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\skin 2\blankLarge.png"))
-                    ButtonImageListLarge.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\skin 2\blankLarge.png"))
-                    ButtonImageListLarge.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\skin 2\blankLarge.png"))
+                    ButtonImageListLarge.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/skin 2/blankLarge.png"))
+                    ButtonImageListLarge.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/skin 2/blankLarge.png"))
+                    ButtonImageListLarge.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/skin 2/blankLarge.png"))
+                    ButtonImageListLarge.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/skin 2/blankLarge.png"))
 
                     ' Case 1 reuses the shared images from the Grafix root for imgStart, imgCutEnd
                     ' and PlusMinusList, the same files Case 0 loads. imgStart holds play/pause at
                     ' 0 to 3, stop at 4 to 6 and next at 7 to 9.
-                    imgStart.Images(0) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\PlayPauseBlueTrans.png")
-                    imgStart.Images(1) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\PlayPauseGrayTrans.png")
-                    imgStart.Images(2) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\PlayPauseRedTrans.png")
-                    imgStart.Images(3) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\PlayPauseGreenTrans.png")
-                    imgStart.Images(4) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\StopBlueTrans.png")
-                    imgStart.Images(5) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\StopGrayTrans.png")
-                    imgStart.Images(6) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\StopRedTrans.png")
-                    imgStart.Images(7) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\NextBlueTrans.png")
-                    imgStart.Images(8) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\NextGrayTrans.png")
-                    imgStart.Images(9) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\NextRedTrans.png")
-                    imgCutEnd.Images(0) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\EndCut.png")
-                    imgCutEnd.Images(1) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\EndNoCut.png")
+                    imgStart.Images(0) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/PlayPauseBlueTrans.png")
+                    imgStart.Images(1) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/PlayPauseGrayTrans.png")
+                    imgStart.Images(2) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/PlayPauseRedTrans.png")
+                    imgStart.Images(3) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/PlayPauseGreenTrans.png")
+                    imgStart.Images(4) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/StopBlueTrans.png")
+                    imgStart.Images(5) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/StopGrayTrans.png")
+                    imgStart.Images(6) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/StopRedTrans.png")
+                    imgStart.Images(7) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/NextBlueTrans.png")
+                    imgStart.Images(8) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/NextGrayTrans.png")
+                    imgStart.Images(9) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/NextRedTrans.png")
+                    imgCutEnd.Images(0) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/EndCut.png")
+                    imgCutEnd.Images(1) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/EndNoCut.png")
 
                     ' Unlike Case 0, slots 3 to 5 all hold the grey load-track image here.
-                    ImageList1.Images(0) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\skin 2\Lock Off.png")      'Locked
-                    ImageList1.Images(1) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\skin 2\Lock Black.png")     'UnLocked
-                    ImageList1.Images(2) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\skin 2\Lock Off.png")      'LOck OVer
-                    ImageList1.Images(3) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\skin 2\Loadtrack_Grey.png") 'LOad Grey
-                    ImageList1.Images(4) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\skin 2\Loadtrack_Grey.png") 'LOad Grey
-                    ImageList1.Images(5) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\skin 2\Loadtrack_Grey.png") 'LOad Grey
+                    ImageList1.Images(0) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/skin 2/Lock Off.png")      'Locked
+                    ImageList1.Images(1) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/skin 2/Lock Black.png")     'UnLocked
+                    ImageList1.Images(2) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/skin 2/Lock Off.png")      'LOck OVer
+                    ImageList1.Images(3) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/skin 2/Loadtrack_Grey.png") 'LOad Grey
+                    ImageList1.Images(4) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/skin 2/Loadtrack_Grey.png") 'LOad Grey
+                    ImageList1.Images(5) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/skin 2/Loadtrack_Grey.png") 'LOad Grey
 
                     ' PlusMinusList keeps minus at even indices and plus at odd ones (pairs 0/1,
                     ' 2/3, 4/5). Decrement buttons use 0 and increment buttons use 1, so keep that
                     ' pattern when editing.
-                    PlusMinusList.Images(0) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Gray-.png")
-                    PlusMinusList.Images(1) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Gray+.png")
-                    PlusMinusList.Images(2) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Gray-.png")
-                    PlusMinusList.Images(3) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Gray+.png")
-                    PlusMinusList.Images(4) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Gray-.png")
-                    PlusMinusList.Images(5) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Gray+.png")
+                    PlusMinusList.Images(0) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Gray-.png")
+                    PlusMinusList.Images(1) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Gray+.png")
+                    PlusMinusList.Images(2) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Gray-.png")
+                    PlusMinusList.Images(3) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Gray+.png")
+                    PlusMinusList.Images(4) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Gray-.png")
+                    PlusMinusList.Images(5) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Gray+.png")
 
                     ' imgAudioTrack holds the coloured "1" and "2" at 0 and 1, and the gray
                     ' versions at 2 and 3.
-                    imgAudioTrack.Images(0) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\skin 2\1 Dark Orange.png")
-                    imgAudioTrack.Images(1) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\skin 2\2 Dark Orange.png")
-                    imgAudioTrack.Images(2) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\skin 2\1 Gray.png")
-                    imgAudioTrack.Images(3) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\skin 2\2 Gray.png")
+                    imgAudioTrack.Images(0) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/skin 2/1 Dark Orange.png")
+                    imgAudioTrack.Images(1) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/skin 2/2 Dark Orange.png")
+                    imgAudioTrack.Images(2) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/skin 2/1 Gray.png")
+                    imgAudioTrack.Images(3) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/skin 2/2 Gray.png")
 
                     ' imgMin_Max_Exit_Menu slots: 0 menu, 1 minimise, 2 maximise, 3 exit, 4
                     ' restore, 5 and 6 background music off/active, 7 and 8 second screen
                     ' off/active.
-                    imgMin_Max_Exit_Menu.Images(0) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\skin 2\Menu.png")
-                    imgMin_Max_Exit_Menu.Images(1) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\skin 2\Minimize.png")
-                    imgMin_Max_Exit_Menu.Images(2) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\skin 2\Maximize.png")
+                    imgMin_Max_Exit_Menu.Images(0) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/skin 2/Menu.png")
+                    imgMin_Max_Exit_Menu.Images(1) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/skin 2/Minimize.png")
+                    imgMin_Max_Exit_Menu.Images(2) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/skin 2/Maximize.png")
 
-                    imgMin_Max_Exit_Menu.Images(3) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\skin 2\Exit.png")
-                    imgMin_Max_Exit_Menu.Images(4) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\skin 2\Restore.png")
-                    imgMin_Max_Exit_Menu.Images(5) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\skin 2\BGM.png")
-                    imgMin_Max_Exit_Menu.Images(6) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\skin 2\BGM Active.png")
-                    imgMin_Max_Exit_Menu.Images(7) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\skin 2\Screen2.png")
-                    imgMin_Max_Exit_Menu.Images(8) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\skin 2\Screen2Active.png")
+                    imgMin_Max_Exit_Menu.Images(3) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/skin 2/Exit.png")
+                    imgMin_Max_Exit_Menu.Images(4) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/skin 2/Restore.png")
+                    imgMin_Max_Exit_Menu.Images(5) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/skin 2/BGM.png")
+                    imgMin_Max_Exit_Menu.Images(6) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/skin 2/BGM Active.png")
+                    imgMin_Max_Exit_Menu.Images(7) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/skin 2/Screen2.png")
+                    imgMin_Max_Exit_Menu.Images(8) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/skin 2/Screen2Active.png")
 
 
                     ' Only Aria uses a background image on btnShuffle; here it is cleared so only
                     ' the icon shows.
-                    btnShuffle.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\skin 2\Shuffle.png")
+                    btnShuffle.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/skin 2/Shuffle.png")
                     btnShuffle.BackgroundImage = Nothing
 
                     ' Only Case 1 gives the top-row buttons a 1-pixel border. The other skins set
@@ -1048,21 +1048,21 @@ Partial Public Class FrmMain
                     End If
                     ChkScreen2.Text = ""
 
-                    cmdUserDB.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\skin 2\Database2.png")
-                    cmdHistory.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\skin 2\History 16-2.png")
-                    Rewind1.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\skin 2\RwdGrayTrans.png")
-                    Forward1.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\skin 2\FwdGrayTrans.png")
+                    cmdUserDB.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/skin 2/Database2.png")
+                    cmdHistory.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/skin 2/History 16-2.png")
+                    Rewind1.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/skin 2/RwdGrayTrans.png")
+                    Forward1.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/skin 2/FwdGrayTrans.png")
 
                     ' vu meters
-                    Meter_VU.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\skin 2\VU_Back.png")
-                    Meter_VU.BarStyleTexture = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\skin 2\VU_Front.png")
-                    Background_VU.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\skin 2\VU_Back.png")
-                    Background_VU.BarStyleTexture = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\skin 2\VU_Front.png")
+                    Meter_VU.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/skin 2/VU_Back.png")
+                    Meter_VU.BarStyleTexture = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/skin 2/VU_Front.png")
+                    Background_VU.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/skin 2/VU_Back.png")
+                    Background_VU.BarStyleTexture = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/skin 2/VU_Front.png")
                     ChkBackgroundMusic.FlatAppearance.MouseDownBackColor = Color.FromArgb(64, 64, 64)
-                    pbxGrip.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\skin 2\Orange Grip.png")
+                    pbxGrip.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/skin 2/Orange Grip.png")
 
-                    If File_Exists(My.Application.Info.DirectoryPath & "\Grafix\skin 2\BULLSEYEOrange2.png", False) = True Then
-                        pbxAutoKaraokeRunning.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\skin 2\BULLSEYEOrange2.png")
+                    If File_Exists(My.Application.Info.DirectoryPath & "/Grafix/skin 2/BULLSEYEOrange2.png", False) = True Then
+                        pbxAutoKaraokeRunning.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/skin 2/BULLSEYEOrange2.png")
                     End If
 
                     ' ChkScreen2 is placed from cmdConfig's Left and Top below, and those values
@@ -1206,7 +1206,7 @@ Partial Public Class FrmMain
 
                     ' The fade-and-stop icon is zoomed into a 24x38 button at (403, 122).
                     btnFadeAndStop.BackgroundImageLayout = ImageLayout.Zoom
-                    btnFadeAndStop.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\skin 2\FadeStopGray.png")
+                    btnFadeAndStop.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/skin 2/FadeStopGray.png")
                     btnFadeAndStop.Visible = True
                     btnFadeAndStop.Left = 403
                     btnFadeAndStop.Top = 122
@@ -1332,7 +1332,7 @@ Partial Public Class FrmMain
                     End With
 
                     ' changing the positions of the fader tracks
-                    PicBackgroundVolume.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\faderchan.png")
+                    PicBackgroundVolume.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/faderchan.png")
                     PicBackgroundVolume.Left = 9
                     PicBackgroundVolume.Top = 42
                     Cue1.Text = "Cue"
@@ -1431,96 +1431,96 @@ Partial Public Class FrmMain
 
                     ' Case 0 loads its panel backgrounds from the Grafix root rather than a skin
                     ' subfolder.
-                    pnl_K_Controls.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\main.png")
-                    pnlBackgroungPlayer.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\BGM_Player.png")
-                    pnlBGMInfo.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\BGM_Player Btm.png")
+                    pnl_K_Controls.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/main.png")
+                    pnlBackgroungPlayer.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/BGM_Player.png")
+                    pnlBGMInfo.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/BGM_Player Btm.png")
                     ButtonImageList.Images.Clear()
                     ButtonImageList.ImageSize = New System.Drawing.Size(58, 39)
                     ' Case 0 button states at indices 0 to 3 are grey, blue, red and white tops.
-                    ButtonImageList.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\buttGreytop.png"))
-                    ButtonImageList.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\buttBluetop.png"))
-                    ButtonImageList.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\buttRedtop.png"))
-                    ButtonImageList.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\buttWhite.png"))
+                    ButtonImageList.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/buttGreytop.png"))
+                    ButtonImageList.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/buttBluetop.png"))
+                    ButtonImageList.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/buttRedtop.png"))
+                    ButtonImageList.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/buttWhite.png"))
 
                     ButtonImageListWide.Images.Clear()
                     ButtonImageListWide.ImageSize = New System.Drawing.Size(103, 29)
-                    ButtonImageListWide.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\buttGreytopwide.png"))
-                    ButtonImageListWide.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\buttBluetopwide.png"))
-                    ButtonImageListWide.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\buttRedtopwide.png"))
-                    ButtonImageListWide.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\buttWhitewide.png"))
+                    ButtonImageListWide.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/buttGreytopwide.png"))
+                    ButtonImageListWide.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/buttBluetopwide.png"))
+                    ButtonImageListWide.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/buttRedtopwide.png"))
+                    ButtonImageListWide.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/buttWhitewide.png"))
 
                     ButtonImageListLarge.Images.Clear()
                     ButtonImageListLarge.ImageSize = New System.Drawing.Size(103, 60)
-                    ButtonImageListLarge.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\buttGreytopLarge.png"))
-                    ButtonImageListLarge.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\buttBluetopLarge.png"))
-                    ButtonImageListLarge.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\buttRedtopLarge.png"))
-                    ButtonImageListLarge.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\buttWhiteLarge.png"))
+                    ButtonImageListLarge.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/buttGreytopLarge.png"))
+                    ButtonImageListLarge.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/buttBluetopLarge.png"))
+                    ButtonImageListLarge.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/buttRedtopLarge.png"))
+                    ButtonImageListLarge.Images.Add(Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/buttWhiteLarge.png"))
 
                     ' In Case 0 and Case 1, each imgStart group runs blue, gray, red, with green
                     ' only at play/pause index 3.
-                    imgStart.Images(0) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\PlayPauseBlueTrans.png")
-                    imgStart.Images(1) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\PlayPauseGrayTrans.png")
-                    imgStart.Images(2) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\PlayPauseRedTrans.png")
-                    imgStart.Images(3) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\PlayPauseGreenTrans.png")
-                    imgStart.Images(4) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\StopBlueTrans.png")
-                    imgStart.Images(5) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\StopGrayTrans.png")
-                    imgStart.Images(6) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\StopRedTrans.png")
-                    imgStart.Images(7) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\NextBlueTrans.png")
-                    imgStart.Images(8) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\NextGrayTrans.png")
-                    imgStart.Images(9) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\NextRedTrans.png")
-                    imgCutEnd.Images(0) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\EndCut.png")
-                    imgCutEnd.Images(1) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\EndNoCut.png")
+                    imgStart.Images(0) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/PlayPauseBlueTrans.png")
+                    imgStart.Images(1) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/PlayPauseGrayTrans.png")
+                    imgStart.Images(2) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/PlayPauseRedTrans.png")
+                    imgStart.Images(3) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/PlayPauseGreenTrans.png")
+                    imgStart.Images(4) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/StopBlueTrans.png")
+                    imgStart.Images(5) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/StopGrayTrans.png")
+                    imgStart.Images(6) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/StopRedTrans.png")
+                    imgStart.Images(7) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/NextBlueTrans.png")
+                    imgStart.Images(8) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/NextGrayTrans.png")
+                    imgStart.Images(9) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/NextRedTrans.png")
+                    imgCutEnd.Images(0) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/EndCut.png")
+                    imgCutEnd.Images(1) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/EndNoCut.png")
 
                     ' ImageList1 slots follow their comments: 0 to 2 are lock states, and 3 to 5
                     ' are the grey, blue and red load-track images. LoadSound1 starts on 3.
-                    ImageList1.Images(0) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Lock Off.png") 'Locked
-                    ImageList1.Images(1) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Lock mOverRed.png") 'UnLocked
-                    ImageList1.Images(2) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Lock On.png") 'LOck OVer
-                    ImageList1.Images(3) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Loadtrack_Grey.png") 'LOad Grey
-                    ImageList1.Images(4) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Loadtrack_Blue.png") 'LOad Blue
-                    ImageList1.Images(5) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Loadtrack_Red.png") 'LOad Red
-                    PlusMinusList.Images(0) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Gray-.png")
-                    PlusMinusList.Images(1) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Gray+.png")
-                    PlusMinusList.Images(2) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Blue-.png")
-                    PlusMinusList.Images(3) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Blue+.png")
-                    PlusMinusList.Images(4) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Red-.png")
-                    PlusMinusList.Images(5) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Red+.png")
+                    ImageList1.Images(0) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Lock Off.png") 'Locked
+                    ImageList1.Images(1) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Lock mOverRed.png") 'UnLocked
+                    ImageList1.Images(2) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Lock On.png") 'LOck OVer
+                    ImageList1.Images(3) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Loadtrack_Grey.png") 'LOad Grey
+                    ImageList1.Images(4) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Loadtrack_Blue.png") 'LOad Blue
+                    ImageList1.Images(5) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Loadtrack_Red.png") 'LOad Red
+                    PlusMinusList.Images(0) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Gray-.png")
+                    PlusMinusList.Images(1) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Gray+.png")
+                    PlusMinusList.Images(2) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Blue-.png")
+                    PlusMinusList.Images(3) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Blue+.png")
+                    PlusMinusList.Images(4) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Red-.png")
+                    PlusMinusList.Images(5) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Red+.png")
 
-                    cmdUserDB.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Database.png")
-                    cmdHistory.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\History 16.png")
+                    cmdUserDB.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Database.png")
+                    cmdHistory.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/History 16.png")
 
-                    pnlBGMInfo.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\BGM_Player Btm.png")
+                    pnlBGMInfo.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/BGM_Player Btm.png")
                     chkAutoBGM_RemoveSilence.Image = imgCutEnd.Images(0)
-                    btnShuffle.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Shuffle.png")
-                    picTrackVolume1.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\faderchan.png")
-                    picTempoSlider.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\faderchan.png")
+                    btnShuffle.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Shuffle.png")
+                    picTrackVolume1.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/faderchan.png")
+                    picTempoSlider.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/faderchan.png")
 
-                    btnAddCase.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\buttGreytopwide.png")
-                    btnAddMusic.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\buttGreytopwide.png")
+                    btnAddCase.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/buttGreytopwide.png")
+                    btnAddMusic.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/buttGreytopwide.png")
 
                     ' vu meters
-                    Meter_VU.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\VU2_Back.png")
-                    Meter_VU.BarStyleTexture = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\VU2_Full_Small_Blue.png")
-                    Background_VU.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\VU2_Back.png")
-                    Background_VU.BarStyleTexture = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\VU2_Full_Small_Blue.png")
+                    Meter_VU.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/VU2_Back.png")
+                    Meter_VU.BarStyleTexture = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/VU2_Full_Small_Blue.png")
+                    Background_VU.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/VU2_Back.png")
+                    Background_VU.BarStyleTexture = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/VU2_Full_Small_Blue.png")
 
-                    pbxGrip.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Grey Grip.png")
+                    pbxGrip.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Grey Grip.png")
 
-                    If File_Exists(My.Application.Info.DirectoryPath & "\Grafix\BULLSEYEBlue2.png", False) = True Then
-                        pbxAutoKaraokeRunning.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\BULLSEYEBlue2.png")
+                    If File_Exists(My.Application.Info.DirectoryPath & "/Grafix/BULLSEYEBlue2.png", False) = True Then
+                        pbxAutoKaraokeRunning.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/BULLSEYEBlue2.png")
                     End If
 
-                    imgAudioTrack.Images(0) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\1 Blue.png")
-                    imgAudioTrack.Images(1) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\2 Blue.png")
-                    imgAudioTrack.Images(2) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\1 Gray.png")
-                    imgAudioTrack.Images(3) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\2 Gray.png")
-                    imgMin_Max_Exit_Menu.Images(0) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Menu.png")
-                    imgMin_Max_Exit_Menu.Images(1) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Minimize.png")
-                    imgMin_Max_Exit_Menu.Images(2) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Maximize.png")
-                    imgMin_Max_Exit_Menu.Images(3) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Exit.png")
-                    imgMin_Max_Exit_Menu.Images(4) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\Restore.png")
-                    imgMin_Max_Exit_Menu.Images(5) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\BGM.png")
-                    imgMin_Max_Exit_Menu.Images(6) = Image.FromFile(My.Application.Info.DirectoryPath & "\Grafix\BGM Active.png")
+                    imgAudioTrack.Images(0) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/1 Blue.png")
+                    imgAudioTrack.Images(1) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/2 Blue.png")
+                    imgAudioTrack.Images(2) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/1 Gray.png")
+                    imgAudioTrack.Images(3) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/2 Gray.png")
+                    imgMin_Max_Exit_Menu.Images(0) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Menu.png")
+                    imgMin_Max_Exit_Menu.Images(1) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Minimize.png")
+                    imgMin_Max_Exit_Menu.Images(2) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Maximize.png")
+                    imgMin_Max_Exit_Menu.Images(3) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Exit.png")
+                    imgMin_Max_Exit_Menu.Images(4) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Restore.png")
+                    imgMin_Max_Exit_Menu.Images(5) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/BGM.png")
+                    imgMin_Max_Exit_Menu.Images(6) = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/BGM Active.png")
                     ' In Case 0, Rewind1 and Forward1 show the minus (0) and plus (1) images.
                     Rewind1.ImageList = PlusMinusList
                     Forward1.ImageList = PlusMinusList

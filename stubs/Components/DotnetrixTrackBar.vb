@@ -6,6 +6,11 @@ Namespace Dotnetrix.Controls
 
     Public Class TrackBar
         Inherits System.Windows.Forms.TrackBar
+
+        ' The forms give it a transparent BackColor, which the served TrackBar refuses by default.
+        Public Sub New()
+            SetStyle(ControlStyles.SupportsTransparentBackColor, True)
+        End Sub
     End Class
 
 End Namespace

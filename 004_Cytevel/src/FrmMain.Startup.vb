@@ -1,0 +1,101 @@
+Partial Public Class FrmMain
+    Inherits System.Windows.Forms.Form
+
+#Region "Start Up"
+
+    ''' <summary>
+    ''' The start-up, in this order: the user's folder and KJ.xml first (everything else reads
+    ''' them), the settings files and the search table, then the trial gate, then the rotation,
+    ''' the cloud log and the window itself. The splash shows while it runs.
+    ''' </summary>
+    Private Sub FrmMain_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        SystemStart = True
+        StartUpTime = Now.ToString
+        SplashScreen1.Show()
+        SplashIsVisiable = True
+        Application.DoEvents()
+
+        UserPath = GetUserDataPath()
+        System.IO.Directory.CreateDirectory(UserPath & "\" & My.Application.Info.Title)
+        ' A first start takes its settings from the defaults shipped beside the program.
+        If Not File_Exists(UserPath & "\KJ.xml", False) Then System.IO.File.Copy(My.Application.Info.DirectoryPath & "\KJ.xml", UserPath & "\KJ.xml")
+        GetConfigXMLData()
+        Init_UI_Message()
+        GetLinksXMLData()
+        GetColumnData()
+        GetSearchOptions()
+        FrmLargeSearch.LoadSearchHistory()
+        SearchDatabase()
+
+        If Not TrialGate() Then
+            DoExit = True
+            SplashScreen1.Close()
+            Close()
+            Exit Sub
+        End If
+
+        Select Case Config.StartupShowOption
+            Case 1
+                LoadLastShow = True
+            Case 2
+                LoadLastShow = False
+            Case Else
+                ' There is nothing to ask about until a show has been saved (Close_me saves it).
+                If File_Exists(UserPath & "\" & ApplicationName & "\Rotation.rdb", False) Then
+                    SplashScreen1.Hide()
+                    LoadLastShow = (MsgBox("Load the last show?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, My.Application.Info.Title) = MsgBoxResult.Yes)
+                    SplashScreen1.Show()
+                End If
+        End Select
+        OpenRotation()
+        LoadSingersIntoRotation()
+
+        oCloud_Log = New Cloud_Log
+        oCloud_Log.InitCloudLog()
+        oCloud_Log.GetCloudLogDb()
+
+        ' UpdateTextSize also sets the font correction that LoadGraphics scales its fonts by.
+        UpdateTextSize()
+        LoadGraphics()
+        setListDrawDoubleBuffering(Config.DoubleBuffering)
+        SetMenuColour()
+        LoadAudioDevices()
+
+        SplashScreen1.Close()
+        SplashIsVisiable = False
+        SystemStart = False
+    End Sub
+
+    ''' <summary>
+    ''' The trial: Config.Counter counts the days used and Config.AntiRollback the last day seen
+    ''' (GetDays), both kept in the rollback file, so a clock set back counts no days. Without a
+    ''' licence the licence server confirms, Demo_Select shows the days left; False when none are
+    ''' left, and the program ends.
+    ''' </summary>
+    Public Function TrialGate() As Boolean
+        LoadRollbackPath()
+        System.IO.Directory.CreateDirectory(UserPath & RollbackPath)
+        GetFromSecurity()
+        Dim Today As Long = GetDays()
+        If Config.AntiRollback = 0 Then
+            Config.Installed = Now
+            Config.AntiRollback = Today
+        ElseIf Today > Config.AntiRollback Then
+            Config.Counter += CShort(Today - Config.AntiRollback)
+            Config.AntiRollback = Today
+        End If
+        WriteToSecurity()
+
+        Try
+            If Config.Code <> "" And Config.Code <> "0" AndAlso GetLicenceFromFtp(Config.Code) Then Return True
+        Catch ex As Exception
+            LogFile(">Licence check failed, " & ex.Message)
+        End Try
+        Demo_Select.ShowDialog()
+        ' A licence entered from the dialog (RegisterCytevel) counts only once the server confirmed it.
+        Return (14 - Config.Counter) > 0 Or security.LicenceData(security.Licence_Code) <> ""
+    End Function
+
+#End Region
+
+End Class
