@@ -127,7 +127,7 @@ Module Basicfunctions
             Dim ReceiveStream As System.IO.Stream
             Dim Reader As System.IO.StreamReader
             Dim html As String = ""
-            WebRequest = System.Net.WebRequest.Create("http://www.vendor.example/PCDJ/Ping.php")
+            WebRequest = System.Net.WebRequest.Create(My.Settings.PingURL)
             WebRequest.Credentials = System.Net.CredentialCache.DefaultCredentials
             ' A server slower than 500 ms is treated as unreachable.
             WebRequest.Timeout = 500
@@ -161,7 +161,7 @@ Module Basicfunctions
     Public Function IsConnectionAvailableV2() As Boolean
         Dim Result As Boolean = False
         Try
-            Dim Request As System.Net.HttpWebRequest = System.Net.WebRequest.Create("http://www.google.com")
+            Dim Request As System.Net.HttpWebRequest = System.Net.WebRequest.Create(My.Settings.PingFallbackURL)
             Request.Timeout = 500
             Request.ReadWriteTimeout = 500
             Dim Response As System.Net.HttpWebResponse = Request.GetResponse

@@ -46,7 +46,7 @@ Public Class Demo_Select
             ' is missing or no local copy exists, so a later load can retry.
             If GetSubscriptionPriceOnce = False Then
                 GetSubscriptionPriceOnce = True
-                If FrmMain.WebPathExists("http://www.vendor.example/downloads/cytevel/Subscription_Pricing.txt") Then
+                If FrmMain.WebPathExists(My.Settings.SubscriptionPricingCheckURL) Then
 
                     ' DownloadFile without an overwrite flag throws if the target exists, so the
                     ' old copy is deleted first.
@@ -59,7 +59,7 @@ Public Class Demo_Select
                         FrmMain.LogFile(">> Getting Subscription Price from server, Download Start " & TimeOfDay)
                     End If
 
-                    My.Computer.Network.DownloadFile("https://www.vendor.example/downloads/cytevel/Subscription_Pricing.txt", strPricingFile)
+                    My.Computer.Network.DownloadFile(My.Settings.SubscriptionPricingURL, strPricingFile)
 
                     If VerboseLog Then
                         FrmMain.LogConsole(">> Getting Subscription Price from server, Download End " & TimeOfDay)

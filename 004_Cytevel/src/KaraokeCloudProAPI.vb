@@ -569,7 +569,7 @@ Module KaraokeCloudProAPI
             ServicePointManager.SecurityProtocol = CType(securityProtocol, SecurityProtocolType) Or System.Net.SecurityProtocolType.SystemDefault
 
 
-            Dim request As WebRequest = WebRequest.Create("https://www.tracksubscriptions.example/api/check_password.php?username=" & QueryValue(UserName) & "&password=" & QueryValue(UserPassword))
+            Dim request As WebRequest = WebRequest.Create(My.Settings.UserAPIURL & "check_password.php?username=" & QueryValue(UserName) & "&password=" & QueryValue(UserPassword))
             request.Credentials = CredentialCache.DefaultCredentials
             Dim response As HttpWebResponse = CType(request.GetResponse(), HttpWebResponse)
 
@@ -600,7 +600,7 @@ Module KaraokeCloudProAPI
 
             Try
 
-                Dim request As WebRequest = WebRequest.Create("https://www.tracksubscriptions.example/api/howmany_machines.php?username=" & QueryValue(UserName))
+                Dim request As WebRequest = WebRequest.Create(My.Settings.UserAPIURL & "howmany_machines.php?username=" & QueryValue(UserName))
                 request.Credentials = CredentialCache.DefaultCredentials
                 Dim response As HttpWebResponse = CType(request.GetResponse(), HttpWebResponse)
 
@@ -632,7 +632,7 @@ Module KaraokeCloudProAPI
 
             Try
 
-                Dim request As WebRequest = WebRequest.Create("https://www.tracksubscriptions.example/api/fetch_machines.php?username=" & QueryValue(UserName))
+                Dim request As WebRequest = WebRequest.Create(My.Settings.UserAPIURL & "fetch_machines.php?username=" & QueryValue(UserName))
                 request.Credentials = CredentialCache.DefaultCredentials
                 Dim response As HttpWebResponse = CType(request.GetResponse(), HttpWebResponse)
 
@@ -664,7 +664,7 @@ Module KaraokeCloudProAPI
 
             Try
 
-                Dim request As WebRequest = WebRequest.Create("https://www.tracksubscriptions.example/api/sub_ends.php?username=" & QueryValue(UserName))
+                Dim request As WebRequest = WebRequest.Create(My.Settings.UserAPIURL & "sub_ends.php?username=" & QueryValue(UserName))
                 request.Credentials = CredentialCache.DefaultCredentials
                 Dim response As HttpWebResponse = CType(request.GetResponse(), HttpWebResponse)
 
@@ -696,7 +696,7 @@ Module KaraokeCloudProAPI
 
             Try
 
-                Dim request As WebRequest = WebRequest.Create("https://www.tracksubscriptions.example/api/fetch_type.php?username=" & QueryValue(UserName))
+                Dim request As WebRequest = WebRequest.Create(My.Settings.UserAPIURL & "fetch_type.php?username=" & QueryValue(UserName))
                 request.Credentials = CredentialCache.DefaultCredentials
                 Dim response As HttpWebResponse = CType(request.GetResponse(), HttpWebResponse)
 
@@ -728,7 +728,7 @@ Module KaraokeCloudProAPI
 
             Try
 
-                Dim request As WebRequest = WebRequest.Create("https://www.tracksubscriptions.example/api/fetch_email.php?username=" & QueryValue(UserName))
+                Dim request As WebRequest = WebRequest.Create(My.Settings.UserAPIURL & "fetch_email.php?username=" & QueryValue(UserName))
                 request.Credentials = CredentialCache.DefaultCredentials
                 Dim response As HttpWebResponse = CType(request.GetResponse(), HttpWebResponse)
 
@@ -760,7 +760,7 @@ Module KaraokeCloudProAPI
 
             Try
 
-                Dim request As WebRequest = WebRequest.Create("https://www.tracksubscriptions.example/api/days_since.php?username=" & QueryValue(UserName))
+                Dim request As WebRequest = WebRequest.Create(My.Settings.UserAPIURL & "days_since.php?username=" & QueryValue(UserName))
                 request.Credentials = CredentialCache.DefaultCredentials
                 Dim response As HttpWebResponse = CType(request.GetResponse(), HttpWebResponse)
 
@@ -792,7 +792,7 @@ Module KaraokeCloudProAPI
 
             Try
 
-                Dim request As WebRequest = WebRequest.Create("https://www.tracksubscriptions.example/api/fetch_subs.php?username=" & QueryValue(UserName))
+                Dim request As WebRequest = WebRequest.Create(My.Settings.UserAPIURL & "fetch_subs.php?username=" & QueryValue(UserName))
                 request.Credentials = CredentialCache.DefaultCredentials
                 Dim response As HttpWebResponse = CType(request.GetResponse(), HttpWebResponse)
 
@@ -824,7 +824,7 @@ Module KaraokeCloudProAPI
 
             Try
 
-                Dim request As WebRequest = WebRequest.Create("https://www.tracksubscriptions.example/api/insert_code.php?username=" & QueryValue(UserName) & "&code=" & QueryValue(PcCode.Trim) & "&name=" & QueryValue(FriendlyName.Trim))
+                Dim request As WebRequest = WebRequest.Create(My.Settings.UserAPIURL & "insert_code.php?username=" & QueryValue(UserName) & "&code=" & QueryValue(PcCode.Trim) & "&name=" & QueryValue(FriendlyName.Trim))
                 request.Credentials = CredentialCache.DefaultCredentials
                 Dim response As HttpWebResponse = CType(request.GetResponse(), HttpWebResponse)
 
@@ -855,7 +855,7 @@ Module KaraokeCloudProAPI
 
             Try
 
-                Dim request As WebRequest = WebRequest.Create("https://www.tracksubscriptions.example/api/remove_code.php?username=" & QueryValue(UserName) & "&code=" & QueryValue(MachineCode))
+                Dim request As WebRequest = WebRequest.Create(My.Settings.UserAPIURL & "remove_code.php?username=" & QueryValue(UserName) & "&code=" & QueryValue(MachineCode))
                 request.Credentials = CredentialCache.DefaultCredentials
                 Dim response As HttpWebResponse = CType(request.GetResponse(), HttpWebResponse)
 
@@ -886,7 +886,7 @@ Module KaraokeCloudProAPI
 
             Try
 
-                Dim request As WebRequest = WebRequest.Create("http://www.showpings.example/api/ping.php?username=" & QueryValue(UserName) & "&code=" & QueryValue(MachineCode))
+                Dim request As WebRequest = WebRequest.Create(My.Settings.PingAPIURL & "ping.php?username=" & QueryValue(UserName) & "&code=" & QueryValue(MachineCode))
                 request.Credentials = CredentialCache.DefaultCredentials
                 Dim response As HttpWebResponse = CType(request.GetResponse(), HttpWebResponse)
 
@@ -919,7 +919,7 @@ Module KaraokeCloudProAPI
 
             Try
 
-                Dim request As WebRequest = WebRequest.Create("http://www.showpings.example/api/set_ping.php?username=" & QueryValue(UserName) & "&code=" & QueryValue(MachineCode))
+                Dim request As WebRequest = WebRequest.Create(My.Settings.PingAPIURL & "set_ping.php?username=" & QueryValue(UserName) & "&code=" & QueryValue(MachineCode))
                 request.Credentials = CredentialCache.DefaultCredentials
                 Dim response As HttpWebResponse = CType(request.GetResponse(), HttpWebResponse)
 
@@ -945,7 +945,7 @@ Module KaraokeCloudProAPI
 
             Try
 
-                Dim request As WebRequest = WebRequest.Create("http://www.showpings.example/api/last_ping.php?username=" & QueryValue(UserName) & "&code=" & QueryValue(MachineCode))
+                Dim request As WebRequest = WebRequest.Create(My.Settings.PingAPIURL & "last_ping.php?username=" & QueryValue(UserName) & "&code=" & QueryValue(MachineCode))
                 request.Credentials = CredentialCache.DefaultCredentials
                 Dim response As HttpWebResponse = CType(request.GetResponse(), HttpWebResponse)
 
@@ -977,7 +977,7 @@ Module KaraokeCloudProAPI
 
             Try
 
-                Dim request As WebRequest = WebRequest.Create("http://www.showpings.example/api/fetch_pings.php?username=" & QueryValue(UserName))
+                Dim request As WebRequest = WebRequest.Create(My.Settings.PingAPIURL & "fetch_pings.php?username=" & QueryValue(UserName))
                 request.Credentials = CredentialCache.DefaultCredentials
                 Dim response As HttpWebResponse = CType(request.GetResponse(), HttpWebResponse)
 

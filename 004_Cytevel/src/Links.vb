@@ -68,10 +68,10 @@ Module Links
         End If
         'end if to see if xml file exists
         'incase reading xml failed. set defaults
-        If US_PurchaseLink = "" Then US_PurchaseLink = "http://www.vendor.example/"
+        If US_PurchaseLink = "" Then US_PurchaseLink = My.Settings.DefaultLinkURL
         ' A missing file or element leaves these Nothing, which = "" also matches. Only these
         ' three links get defaults; the other four can stay Nothing.
-        If UK_PurchaseLink = "" Then UK_PurchaseLink = "http://www.vendor.example/"
-        If SupportLink = "" Then SupportLink = "http://www.vendor.example/"
+        If UK_PurchaseLink = "" Then UK_PurchaseLink = My.Settings.DefaultLinkURL
+        If SupportLink = "" Then SupportLink = My.Settings.DefaultLinkURL
     End Sub
 End Module

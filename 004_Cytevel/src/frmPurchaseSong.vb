@@ -110,13 +110,13 @@ Public Class frmPurchaseSong
             GetPriceOnce = True
 
 
-            If FrmMain.WebPathExists("http://www.djsoftware.example/downloads/cytevel/TrackPricing.txt") Then
+            If FrmMain.WebPathExists(My.Settings.TrackPricingURL) Then
                 If File_Exists(strFile) Then Kill(strFile)
                 If verboselog Then
                     FrmMain.LogConsole(">> Getting Price from server, Download Start " & TimeOfDay)
                     FrmMain.LogFile(">> Getting Price from server, Download Start " & TimeOfDay)
                 End If
-                My.Computer.Network.DownloadFile("http://www.djsoftware.example/downloads/cytevel/TrackPricing.txt", strFile)
+                My.Computer.Network.DownloadFile(My.Settings.TrackPricingURL, strFile)
                 If verboselog Then
                     FrmMain.LogConsole(">> Getting Price from server, Download End " & TimeOfDay)
                     FrmMain.LogFile(">> Getting Price from server, Download End " & TimeOfDay)
@@ -301,9 +301,9 @@ Public Class frmPurchaseSong
                 If Checkroute(CLong(tbxCardNo.Text)) Then
                     URL_String = ""
                     If Select_A_track = True Then
-                        URL_String = "https://tracks.musicvendor.example/aria_payment_service/?fn=" & Uri.EscapeDataString(tbxFirstName.Text) & "&ln=" & Uri.EscapeDataString(tbxLastName.Text) & "&ad=" & Uri.EscapeDataString(tbxAddress1.Text) & "&ad2=" & Uri.EscapeDataString(tbxAddress2.Text) & "&cy=" & Uri.EscapeDataString(tbxCity.Text) & "&st=" & Uri.EscapeDataString(tbxState.Text) & "&zip=" & Uri.EscapeDataString(tbxZip.Text) & "&ctry=" & Uri.EscapeDataString(dt.Rows(cbxCountry.SelectedIndex)(1).ToString) & "&ph=" & Uri.EscapeDataString(tbxPhone.Text) & "&em=" & Uri.EscapeDataString(tbxEMail.Text) & "&ct=" & Card_type & "&ccnum=" & Uri.EscapeDataString(tbxCardNo.Text) & "&mth=" & cbxMonth.SelectedItem.ToString & "&yr=" & Format((CInt(cbxYear.SelectedItem) Mod 100), "00") & "&smth =" & eMonth & "&syr=" & eYear & "&is=" & Uri.EscapeDataString(tbxIssue.Text) & "&ccv=" & Uri.EscapeDataString(tbxCCV.Text) & "&sw=" & Uri.EscapeDataString(My.Application.Info.Title.ToString) & "&ver=" & My.Application.Info.Version.ToString & "&pid="
+                        URL_String = My.Settings.SelectATrackPaymentURL & "?fn=" & Uri.EscapeDataString(tbxFirstName.Text) & "&ln=" & Uri.EscapeDataString(tbxLastName.Text) & "&ad=" & Uri.EscapeDataString(tbxAddress1.Text) & "&ad2=" & Uri.EscapeDataString(tbxAddress2.Text) & "&cy=" & Uri.EscapeDataString(tbxCity.Text) & "&st=" & Uri.EscapeDataString(tbxState.Text) & "&zip=" & Uri.EscapeDataString(tbxZip.Text) & "&ctry=" & Uri.EscapeDataString(dt.Rows(cbxCountry.SelectedIndex)(1).ToString) & "&ph=" & Uri.EscapeDataString(tbxPhone.Text) & "&em=" & Uri.EscapeDataString(tbxEMail.Text) & "&ct=" & Card_type & "&ccnum=" & Uri.EscapeDataString(tbxCardNo.Text) & "&mth=" & cbxMonth.SelectedItem.ToString & "&yr=" & Format((CInt(cbxYear.SelectedItem) Mod 100), "00") & "&smth =" & eMonth & "&syr=" & eYear & "&is=" & Uri.EscapeDataString(tbxIssue.Text) & "&ccv=" & Uri.EscapeDataString(tbxCCV.Text) & "&sw=" & Uri.EscapeDataString(My.Application.Info.Title.ToString) & "&ver=" & My.Application.Info.Version.ToString & "&pid="
                     Else
-                        URL_String = "https://www.tunestore.example/linkpoint/alpaypal.php?fn=" & Uri.EscapeDataString(tbxFirstName.Text) & "&ln=" & Uri.EscapeDataString(tbxLastName.Text) & "&ad=" & Uri.EscapeDataString(tbxAddress1.Text) & "&ad2=" & Uri.EscapeDataString(tbxAddress2.Text) & "&cy=" & Uri.EscapeDataString(tbxCity.Text) & "&st=" & Uri.EscapeDataString(tbxState.Text) & "&zip=" & Uri.EscapeDataString(tbxZip.Text) & "&ctry=" & Uri.EscapeDataString(dt.Rows(cbxCountry.SelectedIndex)(1).ToString) & "&ph=" & Uri.EscapeDataString(tbxPhone.Text) & "&em=" & Uri.EscapeDataString(tbxEMail.Text) & "&ccnum=" & Uri.EscapeDataString(tbxCardNo.Text) & "&mth=" & cbxMonth.SelectedItem.ToString & "&yr=" & Format((CInt(cbxYear.SelectedItem) Mod 100), "00") & "&ccv=" & Uri.EscapeDataString(tbxCCV.Text) & "&pid="
+                        URL_String = My.Settings.TrackPaymentURL & "?fn=" & Uri.EscapeDataString(tbxFirstName.Text) & "&ln=" & Uri.EscapeDataString(tbxLastName.Text) & "&ad=" & Uri.EscapeDataString(tbxAddress1.Text) & "&ad2=" & Uri.EscapeDataString(tbxAddress2.Text) & "&cy=" & Uri.EscapeDataString(tbxCity.Text) & "&st=" & Uri.EscapeDataString(tbxState.Text) & "&zip=" & Uri.EscapeDataString(tbxZip.Text) & "&ctry=" & Uri.EscapeDataString(dt.Rows(cbxCountry.SelectedIndex)(1).ToString) & "&ph=" & Uri.EscapeDataString(tbxPhone.Text) & "&em=" & Uri.EscapeDataString(tbxEMail.Text) & "&ccnum=" & Uri.EscapeDataString(tbxCardNo.Text) & "&mth=" & cbxMonth.SelectedItem.ToString & "&yr=" & Format((CInt(cbxYear.SelectedItem) Mod 100), "00") & "&ccv=" & Uri.EscapeDataString(tbxCCV.Text) & "&pid="
                     End If
                     Accepted = True
                     FrmMain.DownloadSong(URL_String)

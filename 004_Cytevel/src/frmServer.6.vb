@@ -529,7 +529,7 @@ Partial Public Class frmServer
     End Sub
 
     Private Sub mnuSignUpForSongbookDB_Click(sender As Object, e As EventArgs) Handles mnuSignUpForSongbookDB.Click
-        Dim ALTAVOPluginWEBPage As String = "https://www.songbookdb.com/?screen=registerALTAVOCytevelDJ"
+        Dim ALTAVOPluginWEBPage As String = My.Settings.SongbookDBSignUpURL
         System.Diagnostics.Process.Start(ALTAVOPluginWEBPage)
 
     End Sub

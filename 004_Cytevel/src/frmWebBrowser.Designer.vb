@@ -37,7 +37,7 @@ Partial Class frmWebBrowser
         Me.WebBrowser1.ScriptErrorsSuppressed = True
         Me.WebBrowser1.Size = New System.Drawing.Size(602, 407)
         Me.WebBrowser1.TabIndex = 132
-        Me.WebBrowser1.Url = New System.Uri("http://www.altavo.com", System.UriKind.Absolute)
+        Me.WebBrowser1.Url = New System.Uri(My.Settings.WebBrowserURL, System.UriKind.Absolute)
         '
         'btnOk
         '

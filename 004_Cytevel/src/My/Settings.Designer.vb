@@ -55,6 +55,114 @@ Namespace My
                 Me("Index") = value
             End Set
         End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://www.vendor.example/PCDJ/Ping.php")>  _
+        Public ReadOnly Property PingURL() As String
+            Get
+                Return CType(Me("PingURL"),String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://www.google.com")>  _
+        Public ReadOnly Property PingFallbackURL() As String
+            Get
+                Return CType(Me("PingFallbackURL"),String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://www.vendor.example/downloads/cytevel/Subscription_Pricing.txt")>  _
+        Public ReadOnly Property SubscriptionPricingCheckURL() As String
+            Get
+                Return CType(Me("SubscriptionPricingCheckURL"),String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("https://www.vendor.example/downloads/cytevel/Subscription_Pricing.txt")>  _
+        Public ReadOnly Property SubscriptionPricingURL() As String
+            Get
+                Return CType(Me("SubscriptionPricingURL"),String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://www.djsoftware.example/downloads/cytevel/TrackPricing.txt")>  _
+        Public ReadOnly Property TrackPricingURL() As String
+            Get
+                Return CType(Me("TrackPricingURL"),String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("https://tracks.musicvendor.example/aria_payment_service/")>  _
+        Public ReadOnly Property SelectATrackPaymentURL() As String
+            Get
+                Return CType(Me("SelectATrackPaymentURL"),String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("https://www.tunestore.example/linkpoint/alpaypal.php")>  _
+        Public ReadOnly Property TrackPaymentURL() As String
+            Get
+                Return CType(Me("TrackPaymentURL"),String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("https://www.tracksubscriptions.example/api/")>  _
+        Public ReadOnly Property UserAPIURL() As String
+            Get
+                Return CType(Me("UserAPIURL"),String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://www.showpings.example/api/")>  _
+        Public ReadOnly Property PingAPIURL() As String
+            Get
+                Return CType(Me("PingAPIURL"),String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://www.vendor.example/")>  _
+        Public ReadOnly Property DefaultLinkURL() As String
+            Get
+                Return CType(Me("DefaultLinkURL"),String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://www.altavo.com")>  _
+        Public ReadOnly Property WebBrowserURL() As String
+            Get
+                Return CType(Me("WebBrowserURL"),String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("https://www.songbookdb.com/?screen=registerALTAVOCytevelDJ")>  _
+        Public ReadOnly Property SongbookDBSignUpURL() As String
+            Get
+                Return CType(Me("SongbookDBSignUpURL"),String)
+            End Get
+        End Property
         
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
