@@ -333,6 +333,7 @@ Module ModData
         Dim Screen2TickerTxtColor As String
         Dim AddSingerOptions As Integer '<--- SingerDefOptions value, what happens to an imported singer's songs
         Dim Video_Sync As Integer
+        Dim AutoKaraokeAtStartup As Boolean '<--- mnuRunAutoKaraokeAtStartup: auto karaoke runs from start-up
         Dim StartupShowOption As Integer '<--- at start-up the last show (Rotation.rdb) is 0 asked for, 1 always loaded, 2 never loaded (a new show)
         Enum SingerDefOptions
             AskPerSinger = 0

@@ -103,7 +103,7 @@ Partial Public Class FrmMain
         If ModData.Skin = 1 Then
             vcstring = "/Grafix/skin 2/M_plx_VC.png"
         Else
-            vcstring = "/grafix/M_plx_VC.png"
+            vcstring = "/Grafix/M_plx_VC.png"
         End If
         strApplicationPath = System.Windows.Forms.Application.StartupPath.ToString()
         ' vcstring starts with a slash, so plain concatenation forms the path. A missing file

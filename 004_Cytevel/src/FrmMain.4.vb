@@ -731,7 +731,7 @@ Partial Public Class FrmMain
                     End With
 
                     ' changing the positions of the fader tracks
-                    PicBackgroundVolume.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/Skin 2/faderchan.png")
+                    PicBackgroundVolume.Image = Image.FromFile(My.Application.Info.DirectoryPath & "/Grafix/skin 2/faderchan.png")
                     PicBackgroundVolume.Left = 9
                     PicBackgroundVolume.Top = 42
                     Cue1.Text = "Cue"

@@ -70,10 +70,12 @@ Partial Public Class FrmMain
 
     ''' <summary>
     ''' Writes CaseList to the open case's .krc, eight strings a row in the order CaseScanner reads
-    ''' them, asking for a name when no case is open. Edited rows are queued for the search
-    ''' database, and the case is read into it again, so added and removed tracks are found.
+    ''' them, under Name when one is given, else asking for a name when no case is open. With
+    ''' UpdateSearch, edited rows are queued for the search database and the case is read into it
+    ''' again, so added and removed tracks are found.
     ''' </summary>
-    Public Sub SaveCase()
+    Public Sub SaveCase(Optional ByVal Name As String = "", Optional ByVal UpdateSearch As Boolean = True)
+        If Name <> "" Then CaseName = Name
         If CaseName = "" Then CaseName = Trim(InputBox("Name of the new case:", "Save Case"))
         If CaseName = "" Then Exit Sub
         bCaseSaveing = True
@@ -88,16 +90,18 @@ Partial Public Class FrmMain
         End Using
         Dim DB As _SearchDB.SearchDB = SearchDatabase()
         For Each Row As DataGridViewRow In CaseList.Rows
-            If CStr(Row.Cells(9).Value) = "Edited" Then
+            If UpdateSearch And CStr(Row.Cells(9).Value) = "Edited" Then
                 DB.AddTrackToUpdate = CaseName & vbTab & Row.Cells(1).Value & vbTab & Row.Cells(2).Value & vbTab & Row.Cells(3).Value & vbTab & _
                                       Row.Cells(8).Value & vbTab & Row.Cells(4).Value & vbTab & Row.Cells(7).Value & vbTab & "Edited"
             End If
             Row.Cells(9).Value = ""
         Next
-        DB.CaseName = CaseName
-        Dim Worker As New Threading.Thread(AddressOf DB.Do_UpdateCase)
-        Worker.IsBackground = True
-        Worker.Start()
+        If UpdateSearch Then
+            DB.CaseName = CaseName
+            Dim Worker As New Threading.Thread(AddressOf DB.Do_UpdateCase)
+            Worker.IsBackground = True
+            Worker.Start()
+        End If
         LastCase = CaseName
         Config.LastCase = CaseName
         lblCasesTreePath.Text = CaseName
@@ -107,9 +111,7 @@ Partial Public Class FrmMain
 
     Private Sub SaveCaseAsToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles SaveCaseAsToolStripMenuItem.Click
         Dim Name As String = Trim(InputBox("Save the case as:", "Save Case As", CaseName))
-        If Name = "" Then Exit Sub
-        CaseName = Name
-        SaveCase()
+        If Name <> "" Then SaveCase(Name)
     End Sub
 
     ''' <summary>
@@ -351,7 +353,7 @@ Partial Public Class FrmMain
         Return Count
     End Function
 
-    Private Sub FindMissingSongsToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FindMissingSongsToolStripMenuItem.Click
+    Private Sub FindMissingSongsToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FindMissingSongsToolStripMenuItem.Click, mnuCheckNow.Click
         MsgBox(FindMissingSongs() & " missing songs found in " & CaseName, MsgBoxStyle.Information, "Find Missing Songs")
     End Sub
 
@@ -379,7 +381,7 @@ Partial Public Class FrmMain
     ''' <summary>
     ''' Fills DiscID, Artist and Title from the file names, of every row or only of rows with no
     ''' artist yet (tracks just scanned in), saves the case and lets CaseScanner set the media
-    ''' types from the files; its ScanDone reloads the case.
+    ''' types from the files; its ScanDone reloads the case and rebuilds the search database.
     ''' </summary>
     Public Sub ScanCaseByNamingConvention(ByVal AllRows As Boolean)
         For Each Row As DataGridViewRow In CaseList.Rows
@@ -391,7 +393,7 @@ Partial Public Class FrmMain
                 MarkEdited(Row)
             End If
         Next
-        SaveCase()
+        SaveCase(, False)
         If CaseName = "" Then Exit Sub
         If oCaseScanner Is Nothing Then oCaseScanner = New CaseScanner.Scanner
         If oCaseScanner.ScanningBusy Then Exit Sub

@@ -98,10 +98,9 @@ Partial Public Class FrmMain
     End Sub
 
     ''' <summary>
-    ''' A row put in the list by hand (search, case or history list) is taken into the rotation: a
-    ''' new singer goes to the end of it, one out of rotation comes back, and the track is queued
-    ''' unless the singer already has it queued. Rows LoadSingersIntoRotation adds come from the
-    ''' rotation already. The list is then refilled from the rotation, one row a singer.
+    ''' A row put in the list by hand (search, case or history list) is taken into the rotation.
+    ''' Rows LoadSingersIntoRotation adds come from the rotation already. Mono fills the cells of a
+    ''' row added with values only after RowsAdded; such rows are taken in once the add is over.
     ''' </summary>
     Private Sub SingerList_RowsAdded(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowsAddedEventArgs) Handles SingerList.RowsAdded
         If DoUpdateSingers = False Then DoUpdateSingers = True
@@ -109,20 +108,45 @@ Partial Public Class FrmMain
         If CdgVisible() = False Then CmdLoadNextSinger.Enabled = True
         If DoingLoadSingersIntoRotation Then Exit Sub
 
-        OpenRotation()
+        Dim Added As New List(Of DataGridViewRow)
         For Row As Integer = e.RowIndex To e.RowIndex + e.RowCount - 1
-            Dim Singer As String = AutoCapitalize(Trim(CStr(SingerList.Item(0, Row).Value)))
-            Dim Song As String = CStr(SingerList.Item(1, Row).Value)
-            Dim File As String = CStr(SingerList.Item(2, Row).Value)
-            If Singer <> "" And File <> "" AndAlso Not TrackQueued(Singer, File, Song) Then
-                If Not oRotation.SingerExists(Singer) Then
-                    oRotation.NewSinger(Singer, oRotation.GetNextSingerPossition())
-                ElseIf Not oRotation.GetSingerInRotation(Singer) Then
-                    oRotation.SetSingerInRotation(Singer, True)
-                End If
-                If Trim(CStr(SingerList.Item(5, Row).Value)) = "" Then UpdateSingerMedia(Row)
-                oRotation.AddRecord(Singer, Song, File, CStr(SingerList.Item(3, Row).Value), CStr(SingerList.Item(4, Row).Value), _
-                                    CStr(SingerList.Item(5, Row).Value), "", "0", "0", CStr(SingerList.Item(7, Row).Value), "", "True")
+            Added.Add(SingerList.Rows(Row))
+        Next
+        If IsHandleCreated AndAlso Added(0).Cells(0).Value Is Nothing Then
+            BeginInvoke(New Action(Of List(Of DataGridViewRow))(AddressOf TakeRowsIntoRotation), Added)
+        Else
+            TakeRowsIntoRotation(Added)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' A new singer goes to the end of the rotation, one out of rotation comes back, and the
+    ''' track is queued unless the singer already has it queued. The list is then refilled from
+    ''' the rotation, one row a singer. Rows removed meanwhile are passed over.
+    ''' </summary>
+    Private Sub TakeRowsIntoRotation(ByVal Added As List(Of DataGridViewRow))
+        OpenRotation()
+        For Each Row As DataGridViewRow In Added
+            If Row.Index < 0 Then Continue For
+            Dim Singer As String = AutoCapitalize(Trim(CStr(Row.Cells(0).Value)))
+            Dim Song As String = CStr(Row.Cells(1).Value)
+            Dim File As String = CStr(Row.Cells(2).Value)
+            If Singer = "" Or File = "" Then Continue For
+            Dim Changed As Boolean = True
+            If Not oRotation.SingerExists(Singer) Then
+                oRotation.NewSinger(Singer, oRotation.GetNextSingerPossition())
+            ElseIf Not oRotation.GetSingerInRotation(Singer) Then
+                oRotation.SetSingerInRotation(Singer, True)
+            Else
+                Changed = False
+            End If
+            If Not TrackQueued(Singer, File, Song) Then
+                If Trim(CStr(Row.Cells(5).Value)) = "" Then UpdateSingerMedia(Row.Index)
+                oRotation.AddRecord(Singer, Song, File, CStr(Row.Cells(3).Value), CStr(Row.Cells(4).Value), _
+                                    CStr(Row.Cells(5).Value), "", "0", "0", CStr(Row.Cells(7).Value), "", "True")
+                Changed = True
+            End If
+            If Changed Then
                 DoLoadSingersIntoRotation = True
                 DoSendRotationChangeToClients = True
             End If

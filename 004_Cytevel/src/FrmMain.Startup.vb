@@ -18,7 +18,7 @@ Partial Public Class FrmMain
         UserPath = GetUserDataPath()
         System.IO.Directory.CreateDirectory(UserPath & "\" & My.Application.Info.Title)
         ' A first start takes its settings from the defaults shipped beside the program.
-        If Not File_Exists(UserPath & "\KJ.xml", False) Then System.IO.File.Copy(My.Application.Info.DirectoryPath & "\KJ.xml", UserPath & "\KJ.xml")
+        If Not File_Exists(UserPath & "\KJ.xml", False) Then System.IO.File.Copy(System.IO.Path.Combine(Get_App_Path(), "KJ.xml"), UserPath & "\KJ.xml")
         GetConfigXMLData()
         Init_UI_Message()
         GetLinksXMLData()

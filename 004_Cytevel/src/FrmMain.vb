@@ -626,7 +626,7 @@ Partial Public Class FrmMain
     Dim KaraokeCuePoint As Single
     Dim bIsVideo As Boolean
     Dim VideoFormat As String
-    Dim VideoHiden As Boolean
+    Dim VideoHiden As Boolean = True
     Dim bCTRL As Boolean
     Dim bShift As Boolean
     Dim m_idVST As Integer

@@ -349,6 +349,7 @@ Public Class frmConfig
         ' FadeLevel is 0–255 and is converted to a truncated percent. For example, 255 gives 100,
         ' and 130 / 2.55 = 50.98 gives 50. The status text rounds instead and would show 51.
         frmMain.SetLastBGM_Volume(Fix(ModData.Config.FadeLevel / 2.55))
+        SaveConfigXMLData()
         Me.Hide()
     End Sub
 

@@ -166,6 +166,24 @@ Namespace My
         
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://www.vendor.example/downloads/cytevel/CytevelSetup.exe")>  _
+        Public ReadOnly Property UpdateFullReleaseURL() As String
+            Get
+                Return CType(Me("UpdateFullReleaseURL"),String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://www.vendor.example/downloads/cytevel/CytevelBetaSetup.exe")>  _
+        Public ReadOnly Property UpdateBetaURL() As String
+            Get
+                Return CType(Me("UpdateBetaURL"),String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.Configuration.DefaultSettingValueAttribute("http://127.0.0.1:47292/")>  _
         Public ReadOnly Property CloudProServerURL() As String
             Get
