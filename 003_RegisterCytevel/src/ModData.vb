@@ -284,6 +284,7 @@ Module ModData
         Dim BGMEndFadeSilenceDetectorLevel As Integer
         Dim BGMPreFadeTime As Integer
         Dim BGMLoadNextTrackOnPause As Boolean
+        Dim BGMEndFadeDelayTime As Integer '<--- mnuBGMEndFadeDelayTime: ms the background music's return follows the karaoke track's end (negative: before it)
         ' 3.3.5 Version Additions Not Used
         Dim LockerEnable As Boolean
         Dim LockerPath As String
@@ -308,7 +309,7 @@ Module ModData
         Dim AutoCapitalizeSinger As Boolean
         ' 3.3.10 version additions
         Dim RotationListAutoSort As Boolean
-        Dim RotationShowQueuedOnly As Boolean
+        Dim Rotation_ShowQueuedOnly As Boolean
         ' 3.4.3 version additions
         Dim KaraokeVolume As Integer
         ' Later version additions
@@ -323,7 +324,6 @@ Module ModData
         Dim RemotesEnable_DisplayIncommingComms_Option As Boolean
         Dim RemotesShutdownClientOnExit As Boolean
         Dim Rotation_AlwaysPutSingersInRotationAtEnd As Boolean
-        Dim Rotation_ShowQueuedOnly As Boolean
         Dim SingerListEnabled As Boolean
         Dim TickerOverVideo As Boolean
         Dim UseLegacySearch As Boolean

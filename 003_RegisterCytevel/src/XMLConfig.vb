@@ -277,7 +277,7 @@ Module XMLConfig
 		xx.Append("<RotationListAutoSort>" & XML_Format(Config.RotationListAutoSort.ToString) & "</RotationListAutoSort>")
 		xx.Append(vbCrLf)
 		xx.Append(vbTab)
-		xx.Append("<RotationShowQueuedOnly>" & XML_Format(Config.RotationShowQueuedOnly.ToString) & "</RotationShowQueuedOnly>")
+		xx.Append("<RotationShowQueuedOnly>" & XML_Format(Config.Rotation_ShowQueuedOnly.ToString) & "</RotationShowQueuedOnly>")
 		xx.Append(vbCrLf)
 		xx.Append(vbTab)
 		xx.Append("<KaraokeVolume>" & XML_Format(Config.KaraokeVolume.ToString) & "</KaraokeVolume>")
@@ -341,6 +341,15 @@ Module XMLConfig
 		xx.Append(vbCrLf)
 		xx.Append(vbTab)
 		xx.Append("<Video_Sync>" & XML_Format(Config.Video_Sync.ToString) & "</Video_Sync>")
+		xx.Append(vbCrLf)
+		xx.Append(vbTab)
+		xx.Append("<BGMEndFadeDelayTime>" & XML_Format(Config.BGMEndFadeDelayTime.ToString) & "</BGMEndFadeDelayTime>")
+		xx.Append(vbCrLf)
+		xx.Append(vbTab)
+		xx.Append("<AutoKaraokeAtStartup>" & XML_Format(Config.AutoKaraokeAtStartup.ToString) & "</AutoKaraokeAtStartup>")
+		xx.Append(vbCrLf)
+		xx.Append(vbTab)
+		xx.Append("<StartupShowOption>" & XML_Format(Config.StartupShowOption.ToString) & "</StartupShowOption>")
 		xx.Append(vbCrLf)
 		xx.Append("</ConfigData>")
 
@@ -882,9 +891,9 @@ Module XMLConfig
 						End If
 					Case "RotationShowQueuedOnly"
 						If NodeValue = "True" Or NodeValue = "False" Then
-							Config.RotationShowQueuedOnly = NodeValue
+							Config.Rotation_ShowQueuedOnly = NodeValue
 						Else
-							Config.RotationShowQueuedOnly = False
+							Config.Rotation_ShowQueuedOnly = False
 						End If
 
 					Case "KaraokeVolume"
@@ -1021,6 +1030,27 @@ Module XMLConfig
 							Config.Video_Sync = NodeValue
 						Else
 							Config.Video_Sync = 0
+						End If
+
+					Case "BGMEndFadeDelayTime"
+						If IsNumeric(NodeValue) Then
+							Config.BGMEndFadeDelayTime = NodeValue
+						Else
+							Config.BGMEndFadeDelayTime = 0
+						End If
+
+					Case "AutoKaraokeAtStartup"
+						If NodeValue = "True" Or NodeValue = "False" Then
+							Config.AutoKaraokeAtStartup = NodeValue
+						Else
+							Config.AutoKaraokeAtStartup = False
+						End If
+
+					Case "StartupShowOption"
+						If IsNumeric(NodeValue) Then
+							Config.StartupShowOption = NodeValue
+						Else
+							Config.StartupShowOption = 0
 						End If
 
 					' The name "xml" is matched so the declaration node, if the reader reports

@@ -344,8 +344,9 @@ Module Basicfunctions
         Dim ListOfInstalledApps As New List(Of Basicfunctions.AppInfo)
 
         ' Only the machine-wide Uninstall key is read, in the registry view of this process, so
-        ' per-user installs are not listed. Missing values come back as Nothing.
-        For Each Skey As String In Microsoft.Win32.Registry.LocalMachine.OpenSubKey(Key).GetSubKeyNames
+        ' per-user installs are not listed. Missing values come back as Nothing. A registry without the
+        ' key (Mono's) lists none.
+        For Each Skey As String In If(Microsoft.Win32.Registry.LocalMachine.OpenSubKey(Key)?.GetSubKeyNames, New String() {})
             ListOfInstalledApps.Add(New Basicfunctions.AppInfo With {.Name = CType(Microsoft.Win32.Registry.LocalMachine.OpenSubKey(Key & Skey & "\").GetValue("DisplayName"), String), _
                                                       .UnInstallPath = CType(Microsoft.Win32.Registry.LocalMachine.OpenSubKey(Key & Skey & "\").GetValue("UninstallString"), String), _
                                                       .Path = CType(Microsoft.Win32.Registry.LocalMachine.OpenSubKey(Key & Skey & "\").GetValue("InstallLocation"), String)})

@@ -131,6 +131,10 @@ Partial Public Class FrmMain
         ShowDeckTip(CType(sender, Control))
     End Sub
 
+    Private Sub DeckControl_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Cue1.MouseLeave, BendUP1.MouseLeave, BendDn1.MouseLeave, LblTempo1.MouseLeave, TempoRange1.MouseLeave, btnFadeAndStop.MouseLeave, chkAutoPlay.MouseLeave, chk_M_Plex.MouseLeave, lblOffsetNum.MouseLeave
+        ToolTip1.Hide(CType(sender, Control))
+    End Sub
+
     Private Sub rdoAudioStream_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rdoAudioStreamA.CheckedChanged, rdoAudioStreamB.CheckedChanged
         ShowDeckButton(CType(sender, ButtonBase), 0)
     End Sub
@@ -280,6 +284,7 @@ Partial Public Class FrmMain
             lblBackgroundDurationEff1.Text = FormatTime(BgmLength)
             pbxBgmPlayerProgbar.Invalidate()
         End If
+        AutoPauseBackgroundMusic()
     End Sub
 
     ''' <summary>
@@ -367,7 +372,7 @@ Partial Public Class FrmMain
     ''' <summary>
     ''' A deck panel without a skin image gets the windows' black-to-BackColor gradient.
     ''' </summary>
-    Private Sub DeckPanel_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles pnlK_Deck.Paint, pnlMplex.Paint, pnl_K_Controls.Paint
+    Private Sub DeckPanel_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles pnlK_Deck.Paint, pnlMplex.Paint, pnl_K_Controls.Paint, pnlBackgroungPlayer.Paint
         Dim Pnl As Panel = CType(sender, Panel)
         If Pnl.BackgroundImage IsNot Nothing Or Pnl.Width <= 0 Or Pnl.Height <= 0 Then Exit Sub
         Dim rect As New Rectangle(0, 0, Pnl.Width, Pnl.Height)

@@ -20,12 +20,14 @@ Partial Public Class FrmMain
         ' A first start takes its settings from the defaults shipped beside the program.
         If Not File_Exists(UserPath & "\KJ.xml", False) Then System.IO.File.Copy(System.IO.Path.Combine(Get_App_Path(), "KJ.xml"), UserPath & "\KJ.xml")
         GetConfigXMLData()
+        System.IO.Directory.CreateDirectory(MyDocumentsAppFolder)
         Init_UI_Message()
         GetLinksXMLData()
         GetColumnData()
         GetSearchOptions()
         FrmLargeSearch.LoadSearchHistory()
         SearchDatabase()
+        LoadCasesTree()
 
         If Not TrialGate() Then
             DoExit = True
@@ -60,10 +62,30 @@ Partial Public Class FrmMain
         setListDrawDoubleBuffering(Config.DoubleBuffering)
         SetMenuColour()
         LoadAudioDevices()
+        mnuRunAutoKaraokeAtStartup.Checked = Config.AutoKaraokeAtStartup
+        If Config.AutoKaraokeAtStartup Then mnuAutoKaraokeRun.PerformClick()
 
         SplashScreen1.Close()
         SplashIsVisiable = False
         SystemStart = False
+        ScreenTimer.Enabled = True
+    End Sub
+
+    ''' <summary>
+    ''' Acts, on the window's thread, on the work other parts of the program flag for it.
+    ''' </summary>
+    Private Sub ScreenTimer_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ScreenTimer.Tick
+        If DoLoadSingersIntoRotation And Not DoingLoadSingersIntoRotation Then LoadSingersIntoRotation()
+        If DoReindexRotationDataTable Then ReindexRotationDataTable()
+        If DoUpdateRotationList And Not DoingUpdateRotationList Then UpdateRotationList()
+        If DoUpdateSingers And Not DoingUpdateSingers Then
+            DoUpdateSingers = False
+            UpdateSingers()
+        End If
+        If DoLoadNextBackgroundSong Then LoadNextBackgroundSong()
+        If DoResize Then ResizeMe()
+        If doMe_Maximized Then Me_Maximized()
+        If Do_Close_Me Then Close_me()
     End Sub
 
     ''' <summary>

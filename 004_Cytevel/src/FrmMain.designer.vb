@@ -471,7 +471,7 @@ Partial Class FrmMain
         '
         'ScreenTimer
         '
-        Me.ScreenTimer.Interval = 1000
+        Me.ScreenTimer.Interval = 100
         '
         'Close1
         '
@@ -1426,6 +1426,7 @@ Partial Class FrmMain
         Me.pnlK_Deck.Controls.Add(Me.chkAutoPlay)
         Me.pnlK_Deck.Anchor = CType(System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right, System.Windows.Forms.AnchorStyles)
         Me.pnlK_Deck.Location = New System.Drawing.Point(650, 36)
+        Me.pnlK_Deck.AllowDrop = True
         Me.pnlK_Deck.Name = "pnlK_Deck"
         Me.pnlK_Deck.Size = New System.Drawing.Size(626, 295)
         '
@@ -1516,6 +1517,7 @@ Partial Class FrmMain
         Me.pnl_K_Controls.Controls.Add(Me.LabelDurationEff1)
         Me.pnl_K_Controls.Controls.Add(Me.Performed1)
         Me.pnl_K_Controls.Location = New System.Drawing.Point(15, 48)
+        Me.pnl_K_Controls.AllowDrop = True
         Me.pnl_K_Controls.Name = "pnl_K_Controls"
         Me.pnl_K_Controls.Size = New System.Drawing.Size(574, 229)
         '
@@ -2602,6 +2604,7 @@ Partial Class FrmMain
         Me.LoadSound1.ImageIndex = 3
         Me.LoadSound1.ImageList = Me.ImageList1
         Me.LoadSound1.Location = New System.Drawing.Point(403, 173)
+        Me.LoadSound1.AllowDrop = True
         Me.LoadSound1.Name = "LoadSound1"
         Me.LoadSound1.Size = New System.Drawing.Size(24, 29)
         '
@@ -2634,6 +2637,7 @@ Partial Class FrmMain
         '
         Me.Stop1.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.Stop1.Location = New System.Drawing.Point(300, 173)
+        Me.Stop1.AllowDrop = True
         Me.Stop1.Name = "Stop1"
         Me.Stop1.Size = New System.Drawing.Size(53, 29)
         Me.Stop1.Text = "Stop"
@@ -2642,6 +2646,7 @@ Partial Class FrmMain
         '
         Me.Cue1.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.Cue1.Location = New System.Drawing.Point(268, 121)
+        Me.Cue1.AllowDrop = True
         Me.Cue1.Name = "Cue1"
         Me.Cue1.Size = New System.Drawing.Size(117, 41)
         Me.Cue1.Text = "Cue"
@@ -2652,6 +2657,7 @@ Partial Class FrmMain
         Me.Play1.ImageIndex = 1
         Me.Play1.ImageList = Me.imgStart
         Me.Play1.Location = New System.Drawing.Point(268, 73)
+        Me.Play1.AllowDrop = True
         Me.Play1.Name = "Play1"
         Me.Play1.Size = New System.Drawing.Size(117, 41)
         Me.Play1.Text = "Play"
@@ -2686,7 +2692,7 @@ Partial Class FrmMain
         Me.TempoRange1.Location = New System.Drawing.Point(157, 23)
         Me.TempoRange1.Name = "TempoRange1"
         Me.TempoRange1.Size = New System.Drawing.Size(62, 32)
-        Me.TempoRange1.Text = "Range"
+        Me.TempoRange1.Text = "8%"
         '
         'lblMedia
         '

@@ -40,7 +40,7 @@ Partial Public Class frmServer
             ' Item text is the socket handle; ItemsExists, RemoveItems and IsLegacy match clients
             ' by this text. Column 2 is later read as the client kind and column 4 as the legacy
             ' flag. Tag holds the socket used by every Send loop.
-            Dim item As New ListViewItem(New String() {client.Handle.ToString, client.LocalEndPoint.ToString, "", "", ""})
+            Dim item As New ListViewItem(New String() {client.Handle.ToString, client.RemoteEndPoint.ToString, "", "", ""})
             item.Tag = client
 
             ' Set before Send, which targets this field.
