@@ -40,7 +40,7 @@ Partial Public Class FrmMain
     ''' Plays a row of the background music list on player 1: LoadNextBackgroundSong plays the row
     ''' BGM_Next_Track points at.
     ''' </summary>
-    Public Sub PlayBackgroundRow(ByVal Row As Integer)
+    Private Sub PlayBackgroundRow(ByVal Row As Integer)
         BGM_Next_Track = Row
         LoadNextBackgroundSong()
     End Sub
@@ -162,7 +162,7 @@ Partial Public Class FrmMain
     ''' end fade delay, or before the end (BgmEndFadeDue), it comes back: the paused track, or with
     ''' Pause And Load Next Track the next one.
     ''' </summary>
-    Public Sub AutoPauseBackgroundMusic()
+    Private Sub AutoPauseBackgroundMusic()
         Select Case BGMAutoPauseState
             Case 0
                 If Config.BGMAutoPause And bPlaying And Not bPaused And AudioDjStudio1.GetPlayerStatus(1) = AudioDjStudio.enumPlayerStatus.Playing And Not BgmEndFadeDue() Then
@@ -598,6 +598,7 @@ Partial Public Class FrmMain
 
     Private Sub BgmButton_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAutoBGM_Play.MouseLeave, btnAutoBGM_Stop.MouseLeave, btnAutoBGM_Next.MouseLeave
         ShowBgmButton(CType(sender, ButtonBase), 0)
+        ToolTip1.Hide(CType(sender, Control))
     End Sub
 
     Private Sub btnAutoBGM_Next_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnAutoBGM_Next.MouseDown
@@ -611,6 +612,7 @@ Partial Public Class FrmMain
 
     Private Sub ChkBackgroundMusic_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ChkBackgroundMusic.MouseLeave
         If ButtonImageList.Images.Count > ButtonGray Then ChkBackgroundMusic.BackgroundImage = ButtonImageList.Images(ButtonGray)
+        ToolTip1.Hide(ChkBackgroundMusic)
     End Sub
 
     Private Sub btnAddMusic_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnAddMusic.MouseDown
@@ -624,6 +626,7 @@ Partial Public Class FrmMain
 
     Private Sub btnAddMusic_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAddMusic.MouseLeave
         If ButtonImageListWide.Images.Count > ButtonGray Then btnAddMusic.BackgroundImage = ButtonImageListWide.Images(ButtonGray)
+        ToolTip1.Hide(btnAddMusic)
     End Sub
 
 #End Region

@@ -10,10 +10,10 @@ Partial Public Class FrmMain
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Where the left button went down on SingerList; a drag starts once the mouse has moved
-    ''' farther than the system drag size from here.
+    ''' Where the left button went down on the singer, search or case list; a drag starts once the
+    ''' mouse has moved farther than the system drag size from here.
     ''' </summary>
-    Dim SingerListMouseDownAt As Point
+    Dim ListMouseDownAt As Point
 
 #Region "Singer list"
 
@@ -29,7 +29,7 @@ Partial Public Class FrmMain
         Dim ht As DataGridView.HitTestInfo = SingerList.HitTest(e.X, e.Y)
         If e.Button = Windows.Forms.MouseButtons.Left Then
             SingerListMouseIsDown = ht.RowIndex >= 0
-            SingerListMouseDownAt = e.Location
+            ListMouseDownAt = e.Location
         ElseIf e.Button = Windows.Forms.MouseButtons.Right Then
             If ht.RowIndex >= 0 And ht.ColumnIndex >= 0 Then SingerList.CurrentCell = SingerList(ht.ColumnIndex, ht.RowIndex)
         End If
@@ -41,8 +41,8 @@ Partial Public Class FrmMain
     ''' </summary>
     Private Sub SingerList_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles SingerList.MouseMove
         If Not SingerListMouseIsDown Or e.Button <> Windows.Forms.MouseButtons.Left Then Exit Sub
-        If Math.Abs(e.X - SingerListMouseDownAt.X) < SystemInformation.DragSize.Width And Math.Abs(e.Y - SingerListMouseDownAt.Y) < SystemInformation.DragSize.Height Then Exit Sub
-        Dim Row As Integer = SingerList.HitTest(SingerListMouseDownAt.X, SingerListMouseDownAt.Y).RowIndex
+        If Math.Abs(e.X - ListMouseDownAt.X) < SystemInformation.DragSize.Width And Math.Abs(e.Y - ListMouseDownAt.Y) < SystemInformation.DragSize.Height Then Exit Sub
+        Dim Row As Integer = SingerList.HitTest(ListMouseDownAt.X, ListMouseDownAt.Y).RowIndex
         SingerListMouseIsDown = False
         If Row < 0 Then Exit Sub
         SingerListDragStart = True
@@ -53,6 +53,43 @@ Partial Public Class FrmMain
     Private Sub SingerList_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles SingerList.MouseUp
         SingerListMouseIsDown = False
         SingerListDragStart = False
+    End Sub
+
+    ''' <summary>
+    ''' The search and case lists' rows are dragged to the rotation, FrmUserDB's songs or the deck,
+    ''' which read SearchListDragStart and CaseListDragStart to know where a row comes from.
+    ''' </summary>
+    Private Sub TrackList_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles SearchList.MouseDown, CaseList.MouseDown
+        If e.Button <> Windows.Forms.MouseButtons.Left Then Exit Sub
+        Dim OnRow As Boolean = CType(sender, DataGridView).HitTest(e.X, e.Y).RowIndex >= 0
+        If sender Is SearchList Then SearchListMouseIsDown = OnRow Else CaseListMouseIsDown = OnRow
+        ListMouseDownAt = e.Location
+    End Sub
+
+    Private Sub TrackList_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles SearchList.MouseMove, CaseList.MouseMove
+        Dim List As DataGridView = CType(sender, DataGridView)
+        If Not (SearchListMouseIsDown And List Is SearchList Or CaseListMouseIsDown And List Is CaseList) Or e.Button <> Windows.Forms.MouseButtons.Left Then Exit Sub
+        If Math.Abs(e.X - ListMouseDownAt.X) < SystemInformation.DragSize.Width And Math.Abs(e.Y - ListMouseDownAt.Y) < SystemInformation.DragSize.Height Then Exit Sub
+        Dim Row As Integer = List.HitTest(ListMouseDownAt.X, ListMouseDownAt.Y).RowIndex
+        SearchListMouseIsDown = False
+        CaseListMouseIsDown = False
+        If Row < 0 Then Exit Sub
+        If List Is SearchList Then
+            SearchListDragStart = True
+            _DraggingFileName = CStr(SearchList.Item(3, Row).Value)
+        Else
+            CaseListDragStart = True
+            _DraggingFileName = CStr(CaseList.Item(4, Row).Value)
+        End If
+        List.DoDragDrop(List.Rows(Row), DragDropEffects.Copy)
+        SearchListDragStart = False
+        CaseListDragStart = False
+        _DraggingFileName = ""
+    End Sub
+
+    Private Sub TrackList_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles SearchList.MouseUp, CaseList.MouseUp
+        SearchListMouseIsDown = False
+        CaseListMouseIsDown = False
     End Sub
 
     ''' <summary>
@@ -229,7 +266,8 @@ Partial Public Class FrmMain
             If NewSinger <> "" Then
                 FrmUserDB.Show()
                 FrmUserDB.Load_Singer(NewSinger)
-                FrmUserDB.SelectSinger = NewSinger
+                ' A saved singer's name may carry its venue in brackets; the show lists them without.
+                FrmUserDB.SelectSinger = System.Text.RegularExpressions.Regex.Replace(NewSinger, "\[([^\]]*)\]", "").Trim
                 FrmUserDB.BringToFront()
             End If
         End If

@@ -56,12 +56,16 @@ Partial Public Class FrmMain
         oCloud_Log.InitCloudLog()
         oCloud_Log.GetCloudLogDb()
 
-        ' UpdateTextSize also sets the font correction that LoadGraphics scales its fonts by.
+        ' UpdateTextSize also sets the font correction that LoadGraphics scales its fonts by, and
+        ' LoadGraphics sets the deck to the last volume.
         UpdateTextSize()
+        iLastVolume = Config.KaraokeVolume
         LoadGraphics()
         setListDrawDoubleBuffering(Config.DoubleBuffering)
         SetMenuColour()
         LoadAudioDevices()
+        SetLastBGM_Volume(Fix(Config.FadeLevel / 2.55))
+        chkAutoBGM_RemoveSilence.Checked = Config.BM_PlayerEndCut
         mnuRunAutoKaraokeAtStartup.Checked = Config.AutoKaraokeAtStartup
         If Config.AutoKaraokeAtStartup Then mnuAutoKaraokeRun.PerformClick()
 

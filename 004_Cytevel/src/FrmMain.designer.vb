@@ -619,6 +619,7 @@ Partial Class FrmMain
         'SingerList
         '
         Me.SingerList.Anchor = CType(System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right, System.Windows.Forms.AnchorStyles)
+        Me.SingerList.AllowDrop = True
         Me.SingerList.AllowUserToAddRows = False
         Me.SingerList.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.SingerList.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.Rotation_Col_Singer, Me.Rotation_Col_Song, Me.DataGridViewTextBoxColumn4, Me.Key, Me._case, Me.slstMediaType, Me.InQue, Me.Track_ID})
@@ -743,6 +744,7 @@ Partial Class FrmMain
         Me.BackgroundMusicList.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.DataGridViewTextBoxColumn5, Me.DataGridViewTextBoxColumn6, Me.DataGridViewTextBoxColumn7, Me.DataGridViewTextBoxColumn8, Me.DataGridViewTextBoxColumn9, Me.Played})
         Me.BackgroundMusicList.ContextMenuStrip = Me.cmsBackgroundMusic
         Me.BackgroundMusicList.Location = New System.Drawing.Point(248, 536)
+        Me.BackgroundMusicList.AllowDrop = True
         Me.BackgroundMusicList.Name = "BackgroundMusicList"
         Me.BackgroundMusicList.RowHeadersVisible = False
         Me.BackgroundMusicList.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
@@ -769,6 +771,7 @@ Partial Class FrmMain
         Me.pnlBackgroungPlayer.Anchor = CType(System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left, System.Windows.Forms.AnchorStyles)
         Me.pnlBackgroungPlayer.ContextMenuStrip = Me.cmsBGM
         Me.pnlBackgroungPlayer.Location = New System.Drawing.Point(4, 472)
+        Me.pnlBackgroungPlayer.AllowDrop = True
         Me.pnlBackgroungPlayer.Name = "pnlBackgroungPlayer"
         Me.pnlBackgroungPlayer.Size = New System.Drawing.Size(240, 240)
         '

@@ -668,6 +668,7 @@ Module _SearchDB
                         If _CancelSearch = True Then
 
                             _CancelSearch = False
+                            IsBusy = False
                             RaiseEventSafe(DoSearch_DoneEvent, New Object() {True})
 
                             Exit Sub
@@ -780,6 +781,7 @@ Module _SearchDB
                         If _CancelSearch = True Then
 
                             _CancelSearch = False
+                            IsBusy = False
                             RaiseEventSafe(DoSearch_DoneEvent, New Object() {True})
 
                             Exit Sub

@@ -3,6 +3,7 @@
 //   /api/ping.php, set_ping, last_ping, fetch_pings    registered machines and pings kept while it runs
 //   /aria_payment_service/, /linkpoint/alpaypal.php   the payment services: every payment is declined
 //   /files/CBK_Cat.zip, /files/<InternalID>.mp3|.cdg   the catalogue zip and the track files
+//   /track_exists.php, add_track.php, increment_playcount.php   the play-count service (CloudProServer), counts kept while it runs
 //   anything else                                      the file under data/web (the online check PCDJ/Ping.php,
 //                                                      the price lists under downloads/cytevel, the home page)
 using System;
@@ -20,6 +21,7 @@ namespace CloudServices
     {
         private readonly HttpListener Listener = new HttpListener();
         private readonly Dictionary<string, Dictionary<string, string>> Machines = new Dictionary<string, Dictionary<string, string>>(StringComparer.OrdinalIgnoreCase);
+        private readonly Dictionary<string, int> PlayCounts = new Dictionary<string, int>(StringComparer.OrdinalIgnoreCase);
         private readonly Dictionary<string, Dictionary<string, DateTime>> Pings = new Dictionary<string, Dictionary<string, DateTime>>(StringComparer.OrdinalIgnoreCase);
 
         public WebServer(string Prefix)
@@ -47,6 +49,8 @@ namespace CloudServices
                     lock (Machines) Api(Context, PathName.Substring(5), Query["username"], Query["code"]);
                 else if (PathName == "/aria_payment_service/" || PathName == "/linkpoint/alpaypal.php")
                     Send(Context, 200, "Declined");
+                else if (PathName == "/track_exists.php" || PathName == "/add_track.php" || PathName == "/increment_playcount.php")
+                    lock (PlayCounts) PlayCount(Context, PathName, Query["internalid"] ?? "", Query["playcount"]);
                 else if (PathName == "/files/CBK_Cat.zip")
                     Send(Context, 200, Program.CatalogueZip, "application/zip");
                 else if (PathName.StartsWith("/files/"))
@@ -114,6 +118,17 @@ namespace CloudServices
                 case "fetch_pings.php": Send(Context, 200, string.Join("\n", UserPings.Select(p => p.Key + "\t" + p.Value.ToString("yyyy-MM-dd HH:mm:ss")))); break;
                 default: Send(Context, 404, "Not found"); break;
             }
+        }
+
+        private void PlayCount(HttpListenerContext Context, string Call, string InternalID, string Plays)
+        {
+            int Count;
+            if (Call == "/track_exists.php") { Send(Context, 200, PlayCounts.ContainsKey(InternalID) ? "1" : "0"); return; }
+            if (InternalID == "" || !int.TryParse(Plays, out Count)) { Send(Context, 400, "Bad request"); return; }
+            int Held;
+            PlayCounts.TryGetValue(InternalID, out Held);
+            PlayCounts[InternalID] = (Call == "/add_track.php" ? 0 : Held) + Count;
+            Send(Context, 200, PlayCounts[InternalID].ToString());
         }
 
         private static void SendFile(HttpListenerContext Context, string FileName)

@@ -12,7 +12,7 @@ Public Class StartupTests
     Private WithEvents Dismiss As New Timer With {.Interval = 200}
 
     Public Sub New()
-        Directory.CreateDirectory(Folder)
+        Directory.CreateDirectory(Path.Combine(Folder, "Cytevel"))
         ' The user's data folder the program asks the system for (SHGetFolderPath) is this one.
         Environment.SetEnvironmentVariable("XDG_DATA_HOME", Folder)
         NewSettings()
@@ -54,7 +54,7 @@ Public Class StartupTests
     End Sub
 
     Private Function StartProgram() As FrmMain
-        Dim Main As FrmMain = Global.Cytevel.My.MyProject.Forms.FrmMain
+        Dim Main As New FrmMain
         Dismiss.Start()
         Main.Show()
         Return Main
@@ -89,14 +89,14 @@ Public Class StartupTests
         WriteToSecurity()
         NewSettings()
         Dismiss.Start()
-        Assert.True(Global.Cytevel.My.MyProject.Forms.FrmMain.TrialGate())
+        Assert.True(New FrmMain().TrialGate())
         Assert.Equal(5, CInt(Config.Counter))
         Assert.Contains("9 days left", DialogText)
 
         Config.AntiRollback = GetDays() + 30
         WriteToSecurity()
         NewSettings()
-        Assert.True(Global.Cytevel.My.MyProject.Forms.FrmMain.TrialGate())
+        Assert.True(New FrmMain().TrialGate())
         Assert.Equal(5, CInt(Config.Counter))
     End Sub
 

@@ -1,0 +1,92 @@
+Imports System.IO
+
+''' <summary>
+''' The cloud jobs against the stand-ins (stubs/CloudServices) started here on the ports Cytevel is
+''' pointed at: HTTP on CYTEVEL_HOST_URL's port (CI: 18760), WCF on the next (this project's App.config: 18761).
+''' </summary>
+Public Class CloudTests
+    Implements IDisposable
+
+    Private ReadOnly Folder As String = Path.Combine(Path.GetTempPath(), "CytevelCloud_" & Guid.NewGuid.ToString("N"))
+    Private ReadOnly Paid As String = Path.Combine(Folder, "paid")
+    Private ReadOnly Services As Process
+
+    Public Sub New()
+        Directory.CreateDirectory(Path.Combine(Folder, "Cytevel"))
+        Directory.CreateDirectory(Paid)
+        GetUserPath.UserPath = Folder
+        ModData.MyDocumentsAppFolder = Folder
+        ModData.Config.LibPath = Folder
+        KaraokeCloudProAPI.DownloadPath = Folder & "\"
+        Dim Exe As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "..", "stubs", "CloudServices", "bin", "Debug", "net48", "CloudServices.exe"))
+        Dim Host As New Uri(If(Environment.GetEnvironmentVariable("CYTEVEL_HOST_URL"), "http://127.0.0.1:18760"))
+        Services = Process.Start(New ProcessStartInfo("mono", """" & Exe & """ --http " & Host.Port & " --wcf " & Host.Port + 1 & " --paid """ & Paid & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim Limit As Date = Now.AddSeconds(20)
+        Do
+            Try
+                Using Client As New Net.WebClient
+                    Assert.False(Services.HasExited, "The stand-ins could not start (ports in use?)")
+                    Client.DownloadString(Host.AbsoluteUri & "api/check_password.php")
+                End Using
+                Exit Do
+            Catch ex As Net.WebException When Now < Limit
+                Threading.Thread.Sleep(200)
+            End Try
+        Loop
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If Not Services.HasExited Then Services.Kill()
+        Services.WaitForExit()
+        Directory.Delete(Folder, True)
+    End Sub
+
+    Private Shared Function LogIn(ByVal User As String, ByVal Pass As String) As Boolean
+        KaraokeCloudProAPI.UserName = User
+        KaraokeCloudProAPI.Password = Pass
+        Session_ID = StartSession()
+        Return Not (Session_ID = "" OrElse Session_ID.StartsWith("F:") OrElse Session_ID.StartsWith("Error"))
+    End Function
+
+    <Fact>
+    Public Sub LogInAcceptsOnlyTheRightPassword()
+        Assert.False(LogIn("demo", "wrong"))
+        Assert.True(LogIn("demo", "demo123"))
+    End Sub
+
+    <Fact>
+    Public Sub CatalogueBuildsCaseOfAvailableTracks()
+        Dim Built As Boolean = False
+        Dim Builder As New CaseBuilder
+        AddHandler Builder.CaseBuildEnded, Sub(Complete As Boolean) Built = Complete
+        Builder.BuildCase()
+        Assert.True(Built)
+        Dim Rows As New List(Of String())
+        Using Reader As New BinaryReader(File.OpenRead(Path.Combine(Folder, "Karaoke Cloud Pro.KRC")))
+            While Reader.BaseStream.Position < Reader.BaseStream.Length
+                Rows.Add(Enumerable.Range(0, 8).Select(Function(i) Reader.ReadString).ToArray)
+            End While
+        End Using
+        ' Track 1004 has no files on the service, so it is left out.
+        Assert.Equal(New String() {"SC100101 [SC]", "SC100201 [SC]", "PRI100302 [EK]"}, Rows.Select(Function(r) r(7)).ToArray)
+        Assert.Equal(New String() {"The Test Tones", "Middle A", "Pop", Folder & "\SC100101 - The Test Tones - Middle A.cbk", "KCP"}, {Rows(0)(1), Rows(0)(2), Rows(0)(3), Rows(0)(4), Rows(0)(6)})
+    End Sub
+
+    <Fact>
+    Public Sub QueuedTrackDownloadsIntoCbkOnlyWhenSubscribed()
+        Call New CaseBuilder().BuildCase()
+        Assert.True(LogIn("demo", "demo123"))
+        Dim Cbk As String = Path.Combine(Folder, "SC100101 - The Test Tones - Middle A.CBK")
+
+        FrmMain.QueueCloudTrack("SC100101 - The Test Tones - Middle A")
+        Assert.Equal(0, FrmMain.DownloadQueuedTracks(Nothing))
+        Assert.False(File.Exists(Cbk))
+
+        File.WriteAllText(Path.Combine(Paid, "demo"), "")
+        FrmMain.QueueCloudTrack("SC100101 - The Test Tones - Middle A")
+        Assert.Equal(1, FrmMain.DownloadQueuedTracks(Nothing))
+        Assert.True(File.Exists(Cbk))
+        Assert.True(New FileInfo(Cbk).Length > 0)
+    End Sub
+
+End Class
