@@ -89,4 +89,25 @@ Public Class CloudTests
         Assert.True(New FileInfo(Cbk).Length > 0)
     End Sub
 
+    <Fact>
+    Public Sub APurchaseIsDeclinedAndNothingIsSaved()
+        Dim Shown As String = ""
+        Dim Dismiss As New Timer With {.Interval = 200}
+        AddHandler Dismiss.Tick, Sub()
+                                     For Each Open As Form In Application.OpenForms
+                                         If Open.GetType.Name = "MessageBoxForm" AndAlso Open.Visible Then
+                                             Shown = Open.Text
+                                             Open.Close()
+                                             Exit For
+                                         End If
+                                     Next
+                                 End Sub
+        Config.Select_A_TrackSavePath = Folder
+        Dismiss.Start()
+        Global.Cytevel.My.MyProject.Forms.FrmMain.DownloadSong(Global.Cytevel.My.MySettings.Default.TrackPaymentURL & "?fn=Ann&ln=Lee&ccnum=4111111111111111&pid=")
+        Dismiss.Stop()
+        Assert.Equal("Purchase Failed", Shown)
+        Assert.Empty(Directory.GetFiles(Folder, "*.mp3"))
+    End Sub
+
 End Class
