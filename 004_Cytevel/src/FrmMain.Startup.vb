@@ -66,6 +66,8 @@ Partial Public Class FrmMain
         LoadAudioDevices()
         SetLastBGM_Volume(Fix(Config.FadeLevel / 2.55))
         chkAutoBGM_RemoveSilence.Checked = Config.BM_PlayerEndCut
+        txtBtmTicker.Visible = Config.TickerEnable
+        RefreshTicker()
         mnuRunAutoKaraokeAtStartup.Checked = Config.AutoKaraokeAtStartup
         If Config.AutoKaraokeAtStartup Then mnuAutoKaraokeRun.PerformClick()
 

@@ -304,7 +304,7 @@ Public Class frmConfig
 
         ModData.Config.TickerBtm = txtBtmTicker.Text
 
-        frmMain.txtBtmTicker.Text = ModData.Config.TickerBtm.Replace(Chr(13) + Chr(10), "    ")
+        frmMain.txtBtmTicker.Text = ModData.Config.TickerBtm.Replace("&", "&&").Replace(Chr(13) + Chr(10), "    ")
         Form3.txtBtmTicker.Text = ModData.Config.TickerBtm.Replace("&", "&&").Replace(Chr(13) + Chr(10), "    ")
 
         ModData.Config.TickerEnable = chKTickerEnable.Checked
