@@ -59,23 +59,6 @@ Partial Public Class FrmMain
         cmsConfig.Show(cmdConfig, 0, cmdConfig.Height)
     End Sub
 
-    Private Sub cmdConfig_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles cmdConfig.MouseDown
-        SetButtonImage(cmdConfig, ButtonImageList, 1)
-    End Sub
-
-    Private Sub cmdConfig_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdConfig.MouseHover
-        SetButtonImage(cmdConfig, ButtonImageList, 2)
-        ToolTip1.SetToolTip(cmdConfig, "Menu")
-    End Sub
-
-    Private Sub cmdConfig_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdConfig.MouseLeave
-        SetButtonImage(cmdConfig, ButtonImageList, 0)
-    End Sub
-
-    Private Sub cmdConfig_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles cmdConfig.MouseUp
-        SetButtonImage(cmdConfig, ButtonImageList, 2)
-    End Sub
-
     ''' <summary>
     ''' Ticks the menu's display and option items from Config each time it opens.
     ''' </summary>
@@ -203,23 +186,6 @@ Partial Public Class FrmMain
 #End Region
 
 #Region "Window"
-
-    Private Sub CmdMax_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles CmdMax.MouseDown
-        SetButtonImage(CmdMax, ButtonImageList, 1)
-    End Sub
-
-    Private Sub CmdMax_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles CmdMax.MouseHover
-        SetButtonImage(CmdMax, ButtonImageList, 2)
-        ToolTip1.SetToolTip(CmdMax, If(WindowState = FormWindowState.Maximized, "Restore", UI_Messages.Max))
-    End Sub
-
-    Private Sub CmdMax_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles CmdMax.MouseLeave
-        SetButtonImage(CmdMax, ButtonImageList, 0)
-    End Sub
-
-    Private Sub CmdMax_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles CmdMax.MouseUp
-        SetButtonImage(CmdMax, ButtonImageList, 2)
-    End Sub
 
     ''' <summary>
     ''' The grip in the corner sizes the window by the mouse's travel, unless the default size is

@@ -568,38 +568,29 @@ Partial Public Class FrmMain
         If Images.Images.Count > Index Then Button.BackgroundImage = Images.Images(Index)
     End Sub
 
-    Private Sub cmdUserDB_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles cmdUserDB.MouseDown
-        SetButtonImage(cmdUserDB, ButtonImageList, 1)
+    ''' <summary>
+    ''' The small top-bar buttons: pressed (1), hovered and released (2), left (0), with their tooltip.
+    ''' </summary>
+    Private Sub TopButton_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles cmdConfig.MouseDown, CmdMax.MouseDown, cmdUserDB.MouseDown, cmdHistory.MouseDown
+        SetButtonImage(CType(sender, Button), ButtonImageList, 1)
     End Sub
 
-    Private Sub cmdUserDB_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdUserDB.MouseHover
-        SetButtonImage(cmdUserDB, ButtonImageList, 2)
-        ToolTip1.SetToolTip(cmdUserDB, "Singer Database")
+    Private Sub TopButton_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdConfig.MouseHover, CmdMax.MouseHover, cmdUserDB.MouseHover, cmdHistory.MouseHover
+        SetButtonImage(CType(sender, Button), ButtonImageList, 2)
+        Select Case True
+            Case sender Is cmdConfig : ToolTip1.SetToolTip(cmdConfig, "Menu")
+            Case sender Is CmdMax : ToolTip1.SetToolTip(CmdMax, If(WindowState = FormWindowState.Maximized, "Restore", UI_Messages.Max))
+            Case sender Is cmdUserDB : ToolTip1.SetToolTip(cmdUserDB, "Singer Database")
+            Case sender Is cmdHistory : ToolTip1.SetToolTip(cmdHistory, "History")
+        End Select
     End Sub
 
-    Private Sub cmdUserDB_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdUserDB.MouseLeave
-        SetButtonImage(cmdUserDB, ButtonImageList, 0)
+    Private Sub TopButton_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdConfig.MouseLeave, CmdMax.MouseLeave, cmdUserDB.MouseLeave, cmdHistory.MouseLeave
+        SetButtonImage(CType(sender, Button), ButtonImageList, 0)
     End Sub
 
-    Private Sub cmdUserDB_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles cmdUserDB.MouseUp
-        SetButtonImage(cmdUserDB, ButtonImageList, 2)
-    End Sub
-
-    Private Sub cmdHistory_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles cmdHistory.MouseDown
-        SetButtonImage(cmdHistory, ButtonImageList, 1)
-    End Sub
-
-    Private Sub cmdHistory_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdHistory.MouseHover
-        SetButtonImage(cmdHistory, ButtonImageList, 2)
-        ToolTip1.SetToolTip(cmdHistory, "History")
-    End Sub
-
-    Private Sub cmdHistory_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdHistory.MouseLeave
-        SetButtonImage(cmdHistory, ButtonImageList, 0)
-    End Sub
-
-    Private Sub cmdHistory_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles cmdHistory.MouseUp
-        SetButtonImage(cmdHistory, ButtonImageList, 2)
+    Private Sub TopButton_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles cmdConfig.MouseUp, CmdMax.MouseUp, cmdUserDB.MouseUp, cmdHistory.MouseUp
+        SetButtonImage(CType(sender, Button), ButtonImageList, 2)
     End Sub
 
     Private Sub CmdLoadNextSinger_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles CmdLoadNextSinger.MouseDown
