@@ -208,8 +208,9 @@ End Module
 Module modColorStrings
 
     Public Function StringToColor(ByVal StrColor As String) As System.Drawing.Color
-        ' Parses a decimal integer and forces alpha to 255, so "16711680" gives opaque red. Text
-        ' that is not numeric throws.
+        ' Parses a decimal integer and forces alpha to 255, so "16711680" gives opaque red. The
+        ' ribbon's "Transparent" gives Color.Transparent; other text that is not numeric throws.
+        If StrColor = "Transparent" Then Return System.Drawing.Color.Transparent
         Return System.Drawing.Color.FromArgb(CType(StrColor, Integer) Or &HFF000000)
     End Function
 

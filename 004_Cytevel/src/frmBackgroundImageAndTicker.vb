@@ -258,6 +258,7 @@ Partial Public Class frmBackgroundImageAndTicker
                     ' the previous XML behind.
                     Kill(FilePath)
                 End If
+                IO.Directory.CreateDirectory(Slidepath) ' Nothing else makes the folder for a new user.
                 FileOpen(fn, FilePath, OpenMode.Binary) ' Create or open file.
                 FilePut(fn, DataToWrite.ToString)
                 FileClose(fn)
@@ -728,7 +729,7 @@ Partial Public Class frmBackgroundImageAndTicker
     ''' The chosen background and colours go to Form3 straight away. Config defaults are not
     ''' touched; that is done by Set As Default.
     ''' </summary>
-    Private Sub dgvBackgrounds_CellContentDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvBackgrounds.CellContentDoubleClick
+    Private Sub dgvBackgrounds_CellContentDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvBackgrounds.CellDoubleClick
         If e.RowIndex >= 0 Then
             Dim ImagePath As String = CStr(dgvBackgrounds.Rows(e.RowIndex).Cells(3).Value)
             If Basicfunctions.File_Exists(ImagePath, False) = True Then
@@ -823,7 +824,7 @@ Partial Public Class frmBackgroundImageAndTicker
         FrmMain.UpdateSingers()
     End Sub
 
-    Private Sub dgvTickerMessages_CellContentDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvTickerMessages.CellContentDoubleClick
+    Private Sub dgvTickerMessages_CellContentDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvTickerMessages.CellDoubleClick
         If e.RowIndex >= 0 Then
             ' Every "&" is doubled and every line break becomes four spaces. For example, "Rock &
             ' Roll" becomes "Rock && Roll". Any message containing {SingerList} is handed to

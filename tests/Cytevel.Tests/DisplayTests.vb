@@ -147,4 +147,44 @@ Public Class DisplayTests
         Assert.Equal("Ann", Screen2._lblSinger_No_2.Text)
     End Sub
 
+    <Fact>
+    Public Sub TickerDialog_OnAFreshUser_SavesAMessageAndATransparentSlide()
+        ' As the start-up's text size sets it; the dialogs size their fonts by it.
+        ModData.FontCorrection = 1
+        Dim Dialog As New frmBackgroundImageAndTicker
+        ' The dialog's folder under the user's Documents, here one that does not exist yet.
+        Dim Slides As String = Path.Combine(Folder, "ALTAVO Cytevel")
+        GetType(frmBackgroundImageAndTicker).GetField("Slidepath", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(Dialog, Slides)
+        Dim Shown As String = ""
+        Dim Dismiss As New Timer With {.Interval = 200}
+        AddHandler Dismiss.Tick, Sub()
+                                     For Each Open As Form In Application.OpenForms
+                                         If TypeOf Open Is frmMessage AndAlso Open.Visible Then
+                                             DirectCast(Open, frmMessage).txtMessage.Text = "Happy hour"
+                                             DirectCast(Open, frmMessage).OK_Button.PerformClick()
+                                             Exit For
+                                         ElseIf TypeOf Open Is frmBackground AndAlso Open.Visible Then
+                                             DirectCast(Open, frmBackground).OK_Button.PerformClick()
+                                             Exit For
+                                         ElseIf Open.GetType.Name = "MessageBoxForm" AndAlso Open.Visible Then
+                                             Shown = Open.Text
+                                             Open.Close()
+                                             Exit For
+                                         End If
+                                     Next
+                                 End Sub
+        Dismiss.Start()
+        Dialog.Show()
+        Raise(Dialog.tsmiAddMessage, "OnClick")
+        Raise(Dialog.mnuAddImage, "OnClick")
+        Raise(Dialog.Timer1, "OnTick")
+        Dismiss.Stop()
+        Dialog.Dispose()
+
+        Assert.Equal("", Shown)
+        Dim Saved As String = File.ReadAllText(Path.Combine(Slides, "Ticker_Backgrounds.xml"))
+        Assert.Contains("<MessageString>Happy hour</MessageString>", Saved)
+        Assert.Contains("<TickerRibbonColor>Transparent</TickerRibbonColor>", Saved)
+    End Sub
+
 End Class
