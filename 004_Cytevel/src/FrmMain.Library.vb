@@ -553,6 +553,17 @@ Partial Public Class FrmMain
         lblStatus.Text = "Data restored from " & FolderBrowserDialog1.SelectedPath
     End Sub
 
+    ''' <summary>
+    ''' Utilities > File Manager: the library folder in the system's file manager.
+    ''' </summary>
+    Private Sub MnuFileManagerApp_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MnuFileManagerApp.Click
+        Try
+            Process.Start(LibraryFolder())
+        Catch
+            MsgBox("Cytevel is unable to find a file manager so Cytevel cannot open the library folder!!", MsgBoxStyle.Exclamation, "Error")
+        End Try
+    End Sub
+
 #End Region
 
 #Region "Preview"
