@@ -113,7 +113,7 @@ Public Class frmBackground
     Private Sub btnSetDefaultImage_Click(sender As Object, e As EventArgs) Handles btnSetDefaultImage.Click
         ' This local shadows the field. Me.ImageFile is only set after the file is found, and it
         ' is cleared when the file is missing.
-        Dim ImageFile As String = My.Application.Info.DirectoryPath & "\Grafix\DefaultBackground.png"
+        Dim ImageFile As String = My.Application.Info.DirectoryPath & "/Grafix/DefaultBackground.png"
         If File_Exists(ImageFile, False) Then
             pbxBackgroundThum.BackgroundImageLayout = ImageLayout.Zoom
             pbxBackgroundThum.BackgroundImage = Image.FromFile(ImageFile) 'Put the background picture thumnail in
