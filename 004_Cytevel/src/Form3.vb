@@ -552,9 +552,11 @@ ByVal dwNewLong As Integer) As Integer
     End Sub
 
     ''' <summary>
-    ''' Closing only hides the form, and the main form's Screen 2 checkbox is cleared to match.
+    ''' The user's close only hides the form, and the main form's Screen 2 checkbox is cleared to
+    ''' match; at the program's exit the form closes.
     ''' </summary>
     Private Sub Form3_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        If e.CloseReason <> CloseReason.UserClosing Then Exit Sub
         e.Cancel = True
         Me.Hide()
         FrmMain.ChkScreen2.Checked = False

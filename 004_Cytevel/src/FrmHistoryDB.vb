@@ -206,6 +206,8 @@ ErrorHandler:
         SaveHistory(GetUserPath.UserPath & "\" & My.Application.Info.Title & "\History\Default.hst")
     End Sub
     Private Sub SingerList_RowsRemoved(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowsRemovedEventArgs) Handles SingerList.RowsRemoved
+        ' The list empties itself when the window is disposed (at the exit): that is no change to save.
+        If Disposing Then Exit Sub
         SaveHistory(GetUserPath.UserPath & "\" & My.Application.Info.Title & "\History\Default.hst")
     End Sub
     Private Sub CmdOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdOK.Click

@@ -244,6 +244,11 @@ Partial Public Class FrmMain
         Dim ID As String = CStr(SingerList.Item(7, Row).Value)
         If Not LoadDeck(File) Then Exit Sub
         SetPitch(CStr(SingerList.Item(3, Row).Value))
+        LastSingerData.Singer = Singer
+        LastSingerData.Song = SongText
+        LastSingerData.FileName = KJ_Player.Lastfile
+        LastSingerData.Key = CStr(SingerList.Item(3, Row).Value)
+        LastSingerData._Case = CStr(SingerList.Item(4, Row).Value)
 
         oRotation.SetSongInRotation(Singer, File, False, SongText)
         oRotation.UpdateLastSungDate(Singer, File)

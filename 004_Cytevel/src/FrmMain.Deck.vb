@@ -311,11 +311,14 @@ Partial Public Class FrmMain
     Private Sub AddToHistory(ByVal Singer As String, ByVal Song As String, ByVal FileName As String, ByVal Key As String, ByVal InCase As String)
         Dim SungTime As String = Now.ToString("HH:mm")
         Dim SungDate As String = Now.ToString("MMM-dd-yyyy")
+        Dim HistoryFolder As String = GetUserPath.UserPath & "\" & My.Application.Info.Title & "\History"
         If EnumForm("FrmHistoryDB") Then
-            FrmHistoryDB.SingerList.Rows.Add(Singer, Song, FileName, Key, SungTime, SungDate, InCase)
+            Directory.CreateDirectory(HistoryFolder)
+            Dim Row As New DataGridViewRow
+            Row.CreateCells(FrmHistoryDB.SingerList, Singer, Song, FileName, Key, SungTime, SungDate, InCase)
+            FrmHistoryDB.SingerList.Rows.Add(Row)
             Exit Sub
         End If
-        Dim HistoryFolder As String = GetUserPath.UserPath & "\" & My.Application.Info.Title & "\History"
         Dim HistoryFile As String = HistoryFolder & "\Default.hst"
         If FileExists(HistoryFile) AndAlso FileLen(HistoryFile) > 4 AndAlso GetFileVersion(HistoryFile) <> HISTORY_FILE_VERSION Then
             LogFile(">Error, History file in an older format, performance not added, " & FileName)

@@ -559,6 +559,14 @@ Partial Public Class FrmMain
         FrmHistoryDB.BringToFront()
     End Sub
 
+    Private Sub Close1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Close1.Click
+        Close_me()
+    End Sub
+
+    Private Sub Min1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Min1.Click
+        WindowState = FormWindowState.Minimized
+    End Sub
+
     ''' <summary>
     ''' The skin's button images: ButtonImageList holds blank (0), Active (1) and MouseOver (2),
     ''' ButtonImageListLarge Inactive (0), MouseOver (1) and Active (2). A skin that loads fewer

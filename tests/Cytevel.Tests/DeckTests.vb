@@ -151,6 +151,65 @@ Public Class DeckTests
     End Sub
 
     <Fact>
+    Public Sub APerformanceLoadedByLoadNextSingerIsInTheHistoryWithItsSinger()
+        Dim Track As String = MakeTrack("bob", 0.5F)
+        Queue("Bob", 1, Track)
+        Main.LoadSingersIntoRotation()
+        Main.LoadNextSinger()
+        Raise(Main.Play1, "OnClick", EventArgs.Empty)
+        Threading.Thread.Sleep(800)
+        Tick(Main.TimerPosition)
+
+        Dim Sung As FrmHistoryDB.SH2 = Assert.Single(History())
+        Assert.Equal("Bob", Sung.Singer)
+        Assert.Equal("Artist - Bob", Sung.Song)
+        Assert.Equal("Case", Sung._Case)
+    End Sub
+
+    <Fact>
+    Public Sub WithTheHistoryWindowOpenAPerformanceIsSavedAndTheFileKeepsItsTrailer()
+        ModData.Config.FontSize = 9
+        ModData.FontCorrection = 1
+        Dim Window As FrmHistoryDB = Global.Cytevel.My.MyProject.Forms.FrmHistoryDB
+        ' An error box the save shows is answered as a user would.
+        Dim Dismiss As New Timer With {.Interval = 200}
+        AddHandler Dismiss.Tick, Sub()
+                                     For Each Open As Form In Application.OpenForms
+                                         If Open.GetType.Name = "MessageBoxForm" Then Open.Close() : Exit For
+                                     Next
+                                 End Sub
+        Dismiss.Start()
+        Window.Show()
+        Try
+            Dim Track As String = MakeTrack("open", 0.5F)
+            LoadAndPlay(Track)
+            Threading.Thread.Sleep(800)
+            Tick(Main.TimerPosition)
+            Assert.Equal(Track, Assert.Single(History()).FileName)
+        Finally
+            Dismiss.Dispose()
+            Window.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TheHistoryFileIsUnchangedWhenTheExitClosesTheHistoryWindow()
+        ModData.Config.FontSize = 9
+        ModData.FontCorrection = 1
+        LoadAndPlay(MakeTrack("kept", 0.5F))
+        Threading.Thread.Sleep(800)
+        Tick(Main.TimerPosition)
+        Dim HistoryFile As String = Path.Combine(Folder, "Cytevel", "History", "Default.hst")
+        Dim Before As Byte() = File.ReadAllBytes(HistoryFile)
+
+        Dim Window As FrmHistoryDB = Global.Cytevel.My.MyProject.Forms.FrmHistoryDB
+        Window.Show()
+        Window.Close()
+
+        Assert.Equal(Before, File.ReadAllBytes(HistoryFile))
+    End Sub
+
+    <Fact>
     Public Sub EachPerformanceIsAddedAfterTheOnesBefore()
         Dim Track As String = MakeTrack("twice", 0.5F)
         For Each Key As String In {"1", "-2"}
