@@ -467,14 +467,21 @@ Partial Public Class FrmMain
 
     ''' <summary>
     ''' Loads the current row of the active list into the deck; a row of the rotation also sets
-    ''' its key.
+    ''' its key and is the singer now performing.
     ''' </summary>
     Public Sub LoadSelectedTrack()
         Dim Grid As DataGridView = ActiveGrid()
         If Grid.CurrentRow Is Nothing Then Exit Sub
         Dim Row As Integer = Grid.CurrentRow.Index
         If Grid Is SingerList Then
-            If LoadDeck(CStr(SingerList.Item(2, Row).Value)) Then SetPitch(CStr(SingerList.Item(3, Row).Value))
+            If LoadDeck(CStr(SingerList.Item(2, Row).Value)) Then
+                SetPitch(CStr(SingerList.Item(3, Row).Value))
+                LastSingerData.Singer = CStr(SingerList.Item(0, Row).Value)
+                LastSingerData.Song = CStr(SingerList.Item(1, Row).Value)
+                LastSingerData.FileName = KJ_Player.Lastfile
+                LastSingerData.Key = CStr(SingerList.Item(3, Row).Value)
+                LastSingerData._Case = CStr(SingerList.Item(4, Row).Value)
+            End If
         ElseIf Grid Is CaseList Then
             LoadDeck(CStr(CaseList.Item(4, Row).Value))
         Else
