@@ -242,13 +242,7 @@ Partial Public Class FrmMain
         Dim SongText As String = CStr(SingerList.Item(1, Row).Value)
         Dim File As String = CStr(SingerList.Item(2, Row).Value)
         Dim ID As String = CStr(SingerList.Item(7, Row).Value)
-        If Not LoadDeck(File) Then Exit Sub
-        SetPitch(CStr(SingerList.Item(3, Row).Value))
-        LastSingerData.Singer = Singer
-        LastSingerData.Song = SongText
-        LastSingerData.FileName = KJ_Player.Lastfile
-        LastSingerData.Key = CStr(SingerList.Item(3, Row).Value)
-        LastSingerData._Case = CStr(SingerList.Item(4, Row).Value)
+        If Not LoadRotationRow(SingerList.Rows(Row)) Then Exit Sub
 
         oRotation.SetSongInRotation(Singer, File, False, SongText)
         oRotation.UpdateLastSungDate(Singer, File)
@@ -474,14 +468,7 @@ Partial Public Class FrmMain
         If Grid.CurrentRow Is Nothing Then Exit Sub
         Dim Row As Integer = Grid.CurrentRow.Index
         If Grid Is SingerList Then
-            If LoadDeck(CStr(SingerList.Item(2, Row).Value)) Then
-                SetPitch(CStr(SingerList.Item(3, Row).Value))
-                LastSingerData.Singer = CStr(SingerList.Item(0, Row).Value)
-                LastSingerData.Song = CStr(SingerList.Item(1, Row).Value)
-                LastSingerData.FileName = KJ_Player.Lastfile
-                LastSingerData.Key = CStr(SingerList.Item(3, Row).Value)
-                LastSingerData._Case = CStr(SingerList.Item(4, Row).Value)
-            End If
+            LoadRotationRow(SingerList.Rows(Row))
         ElseIf Grid Is CaseList Then
             LoadDeck(CStr(CaseList.Item(4, Row).Value))
         Else

@@ -756,20 +756,28 @@ Partial Public Class FrmMain
         CaseListDragStart = False
         If Row Is Nothing OrElse Row.Index < 0 Then Return False
         If Row.DataGridView Is SingerList Then
-            If Not LoadDeck(CStr(Row.Cells(2).Value)) Then Return False
-            SetPitch(CStr(Row.Cells(3).Value))
-            LastSingerData.Singer = CStr(Row.Cells(0).Value)
-            LastSingerData.Song = CStr(Row.Cells(1).Value)
-            LastSingerData.FileName = KJ_Player.Lastfile
-            LastSingerData.Key = CStr(Row.Cells(3).Value)
-            LastSingerData._Case = CStr(Row.Cells(4).Value)
-            Return True
+            Return LoadRotationRow(Row)
         ElseIf Row.DataGridView Is CaseList Then
             Return LoadDeck(CStr(Row.Cells(4).Value))
         ElseIf Row.DataGridView Is SearchList Then
             Return LoadDeck(CStr(Row.Cells(3).Value))
         End If
         Return False
+    End Function
+
+    ''' <summary>
+    ''' Loads a rotation row's file with its key; the row's singer is the one now performing, whose
+    ''' performance goes into the history at the track's end.
+    ''' </summary>
+    Private Function LoadRotationRow(ByVal Row As DataGridViewRow) As Boolean
+        If Not LoadDeck(CStr(Row.Cells(2).Value)) Then Return False
+        SetPitch(CStr(Row.Cells(3).Value))
+        LastSingerData.Singer = CStr(Row.Cells(0).Value)
+        LastSingerData.Song = CStr(Row.Cells(1).Value)
+        LastSingerData.FileName = KJ_Player.Lastfile
+        LastSingerData.Key = CStr(Row.Cells(3).Value)
+        LastSingerData._Case = CStr(Row.Cells(4).Value)
+        Return True
     End Function
 
 #End Region
