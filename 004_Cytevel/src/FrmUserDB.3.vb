@@ -552,9 +552,10 @@ Partial Public Class FrmUserDB
         mnuUncheckAll.Font = cmsSingerMenu.Font
 
         ' The saved window geometry is applied last, after the fonts have changed the control
-        ' sizes.
-        Me.Width = ModData.Cords.SD_Width
-        Me.Height = ModData.Cords.SD_Height
+        ' sizes. Mono does not hold the window to its MinimumSize, so nothing saved yet (0) opens
+        ' it at that size, as Windows does.
+        Me.Width = Math.Max(ModData.Cords.SD_Width, MinimumSize.Width)
+        Me.Height = Math.Max(ModData.Cords.SD_Height, MinimumSize.Height)
         Me.Left = ModData.Cords.SD_Left
         Me.Top = ModData.Cords.SD_Top
 

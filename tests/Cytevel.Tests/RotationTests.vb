@@ -165,6 +165,18 @@ Public Class RotationJobTests
     End Sub
 
     <Fact>
+    Public Sub TheSingerDatabaseOpensAtAUsableSizeTheFirstTime()
+        ModData.Cords = New ModData.F_Cords
+        Dim UserDB As FrmUserDB = Global.Cytevel.My.MyProject.Forms.FrmUserDB
+        UserDB.Show()
+        Application.DoEvents()
+
+        Assert.True(UserDB.Width >= 858 And UserDB.Height >= 467, UserDB.Size.ToString)
+        Assert.True(UserDB.SingerLst.Height > 100, UserDB.SingerLst.Height.ToString)
+        UserDB.Close()
+    End Sub
+
+    <Fact>
     Public Sub AHistoryEntryIsQueuedAgainForItsSinger()
         ' A Default.hst as FrmHistoryDB.SaveHistory writes it: SH2 records, then the version.
         Dim Entry As New FrmHistoryDB.SH2
