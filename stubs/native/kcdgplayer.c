@@ -1,5 +1,6 @@
 /* Stands in for KCdgPlayer.dll, the CDG (karaoke graphics) renderer whose entry points FrmMain
- * Declares. A plain stand-in: it draws nothing. It opens the CDG file, takes the length from
+ * Declares. A plain stand-in: it draws nothing. It opens the CDG file (a backslash in its path
+ * is a separator, as for the Windows component), takes the length from
  * the file size (CDG runs 300 packets of 24 bytes a second), and keeps the position, which runs
  * in real time while playing unless the player was opened with an external timer, in which case
  * the position is what the caller sets. It keeps visibility, geometry, caption and the settings
@@ -52,9 +53,13 @@ static void set_position(struct player *p, long long ms)
 static int open_player(const char *cdg, int internal_timer)
 {
     struct stat st;
+    char path[4096];
+    size_t i;
     int h;
 
-    if (!cdg || stat(cdg, &st) != 0 || !S_ISREG(st.st_mode)) return 0;
+    if (!cdg || strlen(cdg) >= sizeof path) return 0;
+    for (i = 0; (path[i] = cdg[i] == '\\' ? '/' : cdg[i]) != 0; i++) ;
+    if (stat(path, &st) != 0 || !S_ISREG(st.st_mode)) return 0;
     for (h = 0; h < MAX_PLAYERS && players[h].used; h++) ;
     if (h == MAX_PLAYERS) return 0;
     memset(&players[h], 0, sizeof players[h]);

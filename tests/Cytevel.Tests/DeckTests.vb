@@ -130,6 +130,16 @@ Public Class DeckTests
     End Sub
 
     <Fact>
+    Public Sub AScannedCdgPairOpensItsGraphics()
+        MakeTrack("scanned", 1, True)
+        Main.CaseList.Rows.Clear()
+        Main.ScanFolderIntoCase(Folder)
+
+        LoadAndPlay(CStr(Main.CaseList.Item(4, 0).Value))
+        Assert.True(Main.CdgVisible())
+    End Sub
+
+    <Fact>
     Public Sub AtTheEndWithAutoPlayTheNextSingerLoadsAndStarts()
         Dim BobsTrack As String = MakeTrack("bob", 1)
         Dim CatsTrack As String = MakeTrack("cat", 1)
