@@ -367,6 +367,15 @@ Partial Public Class FrmMain
             lblBackgroundMusicDeck.Font = FontNorm
             If SingerList.ColumnHeadersHeight > 15 Then lblBackgroundMusicDeck.Height = SingerList.ColumnHeadersHeight
         End If
+        ' Mono copies a grid's Font into its cell style only once and sizes no row to it, so the
+        ' rows take the new font and the height WinForms gives a row of it (font height + 9) here.
+        For Each List As DataGridView In {CaseList, BackgroundMusicList, SingerList, SearchList}
+            List.DefaultCellStyle.Font = List.Font
+            List.RowTemplate.Height = List.Font.Height + 9
+            For Each Row As DataGridViewRow In List.Rows
+                Row.Height = List.RowTemplate.Height
+            Next
+        Next
         ' Only 8, 9, 10, 12, 14 and 16 have menu items. Sizes 11, 13 and 15 pass the range check
         ' but leave every check mark as it was.
         Select Case Config.FontSize

@@ -516,6 +516,9 @@ Partial Class FrmMain
         Me.SearchList.Name = "SearchList"
         Me.SearchList.RowHeadersVisible = False
         Me.SearchList.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
+        Me.SearchList.DefaultCellStyle.BackColor = System.Drawing.Color.FromArgb(40, 40, 40)
+        Me.SearchList.DefaultCellStyle.ForeColor = System.Drawing.Color.White
+        Me.SearchList.AlternatingRowsDefaultCellStyle.BackColor = System.Drawing.Color.FromArgb(65, 65, 65)
         Me.SearchList.Size = New System.Drawing.Size(398, 170)
         '
         'pbxDrag
@@ -614,6 +617,9 @@ Partial Class FrmMain
         Me.CaseList.Name = "CaseList"
         Me.CaseList.RowHeadersVisible = False
         Me.CaseList.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
+        Me.CaseList.DefaultCellStyle.BackColor = System.Drawing.Color.FromArgb(40, 40, 40)
+        Me.CaseList.DefaultCellStyle.ForeColor = System.Drawing.Color.White
+        Me.CaseList.AlternatingRowsDefaultCellStyle.BackColor = System.Drawing.Color.FromArgb(65, 65, 65)
         Me.CaseList.Size = New System.Drawing.Size(398, 176)
         '
         'SingerList
@@ -628,6 +634,9 @@ Partial Class FrmMain
         Me.SingerList.Name = "SingerList"
         Me.SingerList.RowHeadersVisible = False
         Me.SingerList.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
+        Me.SingerList.DefaultCellStyle.BackColor = System.Drawing.Color.FromArgb(40, 40, 40)
+        Me.SingerList.DefaultCellStyle.ForeColor = System.Drawing.Color.White
+        Me.SingerList.AlternatingRowsDefaultCellStyle.BackColor = System.Drawing.Color.FromArgb(65, 65, 65)
         Me.SingerList.Size = New System.Drawing.Size(626, 377)
         '
         'AddToRotation2
@@ -748,6 +757,9 @@ Partial Class FrmMain
         Me.BackgroundMusicList.Name = "BackgroundMusicList"
         Me.BackgroundMusicList.RowHeadersVisible = False
         Me.BackgroundMusicList.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
+        Me.BackgroundMusicList.DefaultCellStyle.BackColor = System.Drawing.Color.FromArgb(40, 40, 40)
+        Me.BackgroundMusicList.DefaultCellStyle.ForeColor = System.Drawing.Color.White
+        Me.BackgroundMusicList.AlternatingRowsDefaultCellStyle.BackColor = System.Drawing.Color.FromArgb(65, 65, 65)
         Me.BackgroundMusicList.Size = New System.Drawing.Size(398, 176)
         Me.BackgroundMusicList.Visible = False
         '
