@@ -73,7 +73,7 @@ Partial Class FrmMain
 #Region "Cloud workers"
 
     ''' <summary>
-    ''' Downloads the queued tracks one at a time into .CBK files; each reports its name and result.
+    ''' Downloads the queued tracks one at a time into .cbk files; each reports its name and result.
     ''' </summary>
     Private Sub bgwDownloadLockerSongs_DoWork(ByVal sender As Object, ByVal e As DoWorkEventArgs) Handles bgwDownloadLockerSongs.DoWork
         TrackDownloadInProgress = True

@@ -18,12 +18,12 @@ Partial Public Class FrmMain
 #Region "Cases: folder, tree, load and save"
 
     ''' <summary>
-    ''' The folder the .krc cases live in: Config.LibPath, or the Library folder the search
-    ''' database reads when no path is set.
+    ''' The folder the .krc cases live in: Config.LibPath. An empty LibPath takes the Library
+    ''' folder the search database reads, so every reader of LibPath sees the same folder.
     ''' </summary>
     Public Function LibraryFolder() As String
-        If Config.LibPath <> "" Then Return Config.LibPath
-        Return GetUserPath.GetUserDataPath() & "\Cytevel\Library"
+        If Config.LibPath = "" Then Config.LibPath = GetUserPath.GetUserDataPath() & "\Cytevel\Library"
+        Return Config.LibPath
     End Function
 
     Private Function CaseFile(ByVal Name As String) As String
@@ -32,16 +32,15 @@ Partial Public Class FrmMain
 
     ''' <summary>
     ''' Fills LibraryTreeView with one node per case in the library folder: the case name as text,
-    ''' the file as the node's Name.
+    ''' the file as the node's Name. The start-up calls it first, so the folder is made there.
     ''' </summary>
     Public Sub LoadCasesTree()
         LibraryTreeView.BeginUpdate()
         LibraryTreeView.Nodes.Clear()
-        If Directory.Exists(LibraryFolder()) Then
-            For Each FileName As String In Directory.GetFiles(LibraryFolder(), "*.krc")
-                LibraryTreeView.Nodes.Add(FileName, DecodeReserveCharacters(IO.Path.GetFileNameWithoutExtension(FileName)))
-            Next
-        End If
+        vbMakeFolder(LibraryFolder())
+        For Each FileName As String In Directory.GetFiles(LibraryFolder(), "*.krc")
+            LibraryTreeView.Nodes.Add(FileName, DecodeReserveCharacters(IO.Path.GetFileNameWithoutExtension(FileName)))
+        Next
         LibraryTreeView.Sort()
         LibraryTreeView.EndUpdate()
     End Sub

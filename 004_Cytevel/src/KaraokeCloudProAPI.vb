@@ -113,7 +113,7 @@ Module KaraokeCloudProAPI
         Dim KeyName As String = ""
 
         RowCount = 0
-        Dim fs As New FileStream(ModData.Config.LibPath & "\Karaoke Cloud Pro.KRC", FileMode.Create, FileAccess.Write)
+        Dim fs As New FileStream(ModData.Config.LibPath & "\Karaoke Cloud Pro.krc", FileMode.Create, FileAccess.Write)
         Dim bw As New BinaryWriter(fs)
 
         Dim fsLut As New FileStream(ModData.Config.LibPath & "\Karaoke Cloud Pro.IDT", FileMode.Create, FileAccess.Write)
@@ -1345,7 +1345,7 @@ Module KaraokeCloudProAPI
                     My.Computer.Network.DownloadFile(AnotherTrack, Path & SaveAs & ".cdg")
 
                     DownType = "8"
-                    Zipfile = DownloadPath & SaveAs & ".CBK"
+                    Zipfile = DownloadPath & SaveAs & ".cbk"
                     EncriptStr = Encription.Encrypt(AntiCopy.GetCode("c").ToString)
                     System.Threading.Thread.Sleep(50)
                     Unzip.ZipFolder2(Zipfile, Path, EncriptStr)

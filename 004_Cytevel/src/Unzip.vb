@@ -1,7 +1,7 @@
 Imports Ionic.Zip
 
 ''' <summary>
-''' Zip work: packing a downloaded track folder into a passworded .CBK, unpacking the catalogue,
+''' Zip work: packing a downloaded track folder into a passworded .cbk, unpacking the catalogue,
 ''' and unpacking a zipped karaoke track for its tag.
 ''' </summary>
 Module Unzip

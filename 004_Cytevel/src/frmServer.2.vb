@@ -53,7 +53,7 @@ Partial Public Class frmServer
 
         ' Load the songbook files if any
         lstCase.Items.Clear()
-        CaseListLoad(CasePath, "***.KRC")
+        CaseListLoad(CasePath, "***.krc")
         lstCase.SelectedItem = LoadedCase
 
         ' The first IPv4 address wins. If the host has none, lblIP keeps its designer text.

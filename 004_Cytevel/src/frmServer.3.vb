@@ -200,7 +200,7 @@ Partial Public Class frmServer
 
             If InStr(1, msg, Chr(&H8), CompareMethod.Binary) <> 0 Then
                 'Send The Live Case
-                Send(Chr(&H8) & lstCase.SelectedItem & ".KRC", LastClientReceived, True)
+                Send(Chr(&H8) & lstCase.SelectedItem & ".krc", LastClientReceived, True)
                 iCommsTimer = 20
 
             End If

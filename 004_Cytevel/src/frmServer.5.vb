@@ -644,9 +644,9 @@ Partial Public Class frmServer
     'Carga el case seleccionado
     Private Sub lstCase_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lstCase.SelectedIndexChanged
         LoadedCase = CStr(lstCase.SelectedItem)
-        ' The file name is the decoded case name plus ".KRC", while LoadedCase keeps the list text
+        ' The file name is the decoded case name plus ".krc", while LoadedCase keeps the list text
         ' as shown.
-        LoadGridFromFile(CasePath & "\" & DecodeReserveCharacters(CStr(lstCase.SelectedItem)) & ".KRC")
+        LoadGridFromFile(CasePath & "\" & DecodeReserveCharacters(CStr(lstCase.SelectedItem)) & ".krc")
         ' Saved even when the load failed.
         Config.RemoteCase = LoadedCase
     End Sub

@@ -264,8 +264,8 @@ Partial Public Class frmServer
     ''' <summary>
     ''' Subdirectories are walked before each directory's own files. Results are appended to
     ''' Cases_List without clearing it, so the caller must clear it first. An unreadable directory
-    ''' throws and ends the whole listing. A three-letter pattern such as "*.KRC" also matches
-    ''' longer extensions that begin with KRC.
+    ''' throws and ends the whole listing. A three-letter pattern such as "*.krc" also matches
+    ''' longer extensions that begin with krc.
     ''' </summary>
     Private Sub RecursiveDirectoryList(sDirectory As String, sExt As String)
         Dim dirInfo As New DirectoryInfo(sDirectory)
@@ -320,7 +320,7 @@ Partial Public Class frmServer
         ' start of every search.
         Cases_List.Clear()
         Found_List.Clear()
-        RecursiveDirectoryList(Config.LibPath, "*.KRC")
+        RecursiveDirectoryList(Config.LibPath, "*.krc")
         Dim I As Integer = 0
         For C2 As Integer = 0 To Cases_List.Count - 1
             Dim Case_File As String = Cases_List(C2).ToString()

@@ -15,6 +15,7 @@ Public Class CloudTests
         Directory.CreateDirectory(Path.Combine(Folder, "Cytevel"))
         Directory.CreateDirectory(Paid)
         GetUserPath.UserPath = Folder
+        Environment.SetEnvironmentVariable("XDG_DATA_HOME", Folder)
         ModData.MyDocumentsAppFolder = Folder
         ModData.Config.LibPath = Folder
         KaraokeCloudProAPI.DownloadPath = Folder & "\"
@@ -38,6 +39,7 @@ Public Class CloudTests
     Public Sub Dispose() Implements IDisposable.Dispose
         If Not Services.HasExited Then Services.Kill()
         Services.WaitForExit()
+        Environment.SetEnvironmentVariable("XDG_DATA_HOME", Nothing)
         Directory.Delete(Folder, True)
     End Sub
 
@@ -56,13 +58,17 @@ Public Class CloudTests
 
     <Fact>
     Public Sub CatalogueBuildsCaseOfAvailableTracks()
+        ' A fresh user: no library path until the start-up's case tree sets the default one.
+        Dim Main As FrmMain = Global.Cytevel.My.MyProject.Forms.FrmMain
+        ModData.Config.LibPath = ""
+        Main.LoadCasesTree()
         Dim Built As Boolean = False
         Dim Builder As New CaseBuilder
         AddHandler Builder.CaseBuildEnded, Sub(Complete As Boolean) Built = Complete
         Builder.BuildCase()
         Assert.True(Built)
         Dim Rows As New List(Of String())
-        Using Reader As New BinaryReader(File.OpenRead(Path.Combine(Folder, "Karaoke Cloud Pro.KRC")))
+        Using Reader As New BinaryReader(File.OpenRead(Path.Combine(Folder, "Cytevel", "Library", "Karaoke Cloud Pro.krc")))
             While Reader.BaseStream.Position < Reader.BaseStream.Length
                 Rows.Add(Enumerable.Range(0, 8).Select(Function(i) Reader.ReadString).ToArray)
             End While
@@ -70,13 +76,15 @@ Public Class CloudTests
         ' Track 1004 has no files on the service, so it is left out.
         Assert.Equal(New String() {"SC100101 [SC]", "SC100201 [SC]", "PRI100302 [EK]"}, Rows.Select(Function(r) r(7)).ToArray)
         Assert.Equal(New String() {"The Test Tones", "Middle A", "Pop", Folder & "\SC100101 - The Test Tones - Middle A.cbk", "KCP"}, {Rows(0)(1), Rows(0)(2), Rows(0)(3), Rows(0)(4), Rows(0)(6)})
+        Main.LoadCasesTree()
+        Assert.Contains("Karaoke Cloud Pro", Main.LibraryTreeView.Nodes.Cast(Of TreeNode).Select(Function(N) N.Text))
     End Sub
 
     <Fact>
     Public Sub QueuedTrackDownloadsIntoCbkOnlyWhenSubscribed()
         Call New CaseBuilder().BuildCase()
         Assert.True(LogIn("demo", "demo123"))
-        Dim Cbk As String = Path.Combine(Folder, "SC100101 - The Test Tones - Middle A.CBK")
+        Dim Cbk As String = Path.Combine(Folder, "SC100101 - The Test Tones - Middle A.cbk")
 
         FrmMain.QueueCloudTrack("SC100101 - The Test Tones - Middle A")
         Assert.Equal(0, FrmMain.DownloadQueuedTracks(Nothing))

@@ -286,6 +286,34 @@ Public Class ServerTests
     End Sub
 
     ''' <summary>
+    ''' A fresh user's request by file name alone is found in a case the program saved and
+    ''' auto-accepted.
+    ''' </summary>
+    <Fact>
+    Public Sub RequestByFileNameIsFoundInASavedCase()
+        Dim Folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "CytevelServer_" & Guid.NewGuid.ToString("N"))
+        Environment.SetEnvironmentVariable("XDG_DATA_HOME", Folder)
+        ModData.Config.LibPath = ""
+        Dim C As Client = Nothing
+        OnUi(Sub()
+                 Main.CaseList.Rows.Clear()
+                 Main.CaseList.Rows.Add("", "Gamma Trio", "Night Ride", "", "/k/Gamma Trio - Night Ride.mp3", "", "", "A", "", "")
+                 Main.SaveCase("Remote Songs", False)
+                 Server.chkAutoAccept.Checked = True
+                 C = New Client()
+                 C.Send("<RequestSong Singer=""Gus File"" Artist=""Gamma Trio"" Title=""Night Ride"" FileName=""Gamma Trio - Night Ride.mp3""/>")
+             End Sub)
+        ' The search worker reports through Mono's one WinForms context, made on whichever thread
+        ' made the first control: this one too is pumped while waiting.
+        Dim Added As Boolean = C.WaitFor("<Response RequestAdded=""OK""/>")
+        C.Dispose()
+        OnUi(Sub() Server.chkAutoAccept.Checked = False)
+        Assert.True(Added)
+        Environment.SetEnvironmentVariable("XDG_DATA_HOME", Nothing)
+        IO.Directory.Delete(Folder, True)
+    End Sub
+
+    ''' <summary>
     ''' A legacy upload holds the line for one second (20 timer ticks): another terminal asking
     ''' inside it is told the line is busy, and gets the upload once the second is over.
     ''' </summary>
