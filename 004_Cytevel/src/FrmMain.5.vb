@@ -30,7 +30,6 @@ Partial Public Class FrmMain
                                 CStr(State(3)), _
                                 CStr(State(4)), _
                                 GetFileName(CStr(State(5))), _
-                                " ", _
                                 CStr(State(6)), _
                                 CStr(State(7)))
                 ' Runs only for the first row added, so later rows do not reset the selection.

@@ -52,7 +52,7 @@ Partial Class FrmMain
     ''' </summary>
     Private Sub mnuRetrieveTrack_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuRetrieveTrack.Click
         If SearchList.CurrentRow Is Nothing Then Exit Sub
-        Dim SaveAs As String = IO.Path.GetFileNameWithoutExtension(CStr(SearchList.Item(7, SearchList.CurrentRow.Index).Value))
+        Dim SaveAs As String = IO.Path.GetFileNameWithoutExtension(CStr(SearchList.Item(3, SearchList.CurrentRow.Index).Value))
         QueueCloudTrack(SaveAs)
         If Not bgwDownloadLockerSongs.IsBusy Then bgwDownloadLockerSongs.RunWorkerAsync()
     End Sub

@@ -113,7 +113,7 @@ Public Class LibraryTests
         ModData.Config.UseLegacySearch = Legacy
         ModData.Config.SearchAllWords = False
         Dim CaseName As String = "Songs " & Legacy.ToString
-        Main.CaseList.Rows.Add("", "ABBA", "Waterloo", "Pop", MakeTrack("SF001 - ABBA - Waterloo.mp3"), "", "", "", "SF001", "New")
+        Main.CaseList.Rows.Add("", "ABBA", "Waterloo", "Pop", MakeTrack("SF001 - ABBA - Waterloo.mp3"), "", "", "A", "SF001", "New")
         Main.CaseList.Rows.Add("", "Queen", "Bohemian Rhapsody", "Rock", MakeTrack("Queen - Bohemian Rhapsody.mp3"), "", "", "", "", "New")
         Main.SaveCase(CaseName)
         Pump(Function() _SearchDB.SearchTable.Select("Case = '" & CaseName & "' AND Media <> 'INACTIVE'").Length = 2 And Not Main.IsSearchBusy())
@@ -123,6 +123,14 @@ Public Class LibraryTests
         SearchOptions.SaveSearchOptions()
 
         Assert.Equal({"Waterloo"}, Search("waterloo").ToArray)
+        ' Disk ID and Media show under their headers, and Retrieve Track asks for the row's own file.
+        Dim Cell As Func(Of String, Object) = Function(Header) Main.SearchList.Rows(0).Cells(Main.SearchList.Columns.Cast(Of DataGridViewColumn).First(Function(C) C.HeaderText = Header).Index).Value
+        Assert.Equal({"SF001", "A"}, {Cell("Disk ID"), Cell("Media")})
+        Main.SearchList.CurrentCell = Main.SearchList.Rows(0).Cells(0)
+        Main.LoadingBarText = ""
+        Main.mnuRetrieveTrack.PerformClick()
+        Pump(Function() Main.LoadingBarText <> "")
+        Assert.Equal("Could not retrieve SF001 - ABBA - Waterloo", Main.LoadingBarText)
         Assert.Equal({"Bohemian Rhapsody"}, Search("queen").ToArray)
         Main.mnuSearchTitle.PerformClick()
         Assert.Empty(Search("waterloo"))
