@@ -17,8 +17,9 @@ Partial Public Class FrmMain
 
         UserPath = GetUserDataPath()
         System.IO.Directory.CreateDirectory(UserPath & "\" & My.Application.Info.Title)
-        ' A first start takes its settings from the defaults shipped beside the program.
+        ' A first start takes its settings and genre list from the defaults shipped beside the program.
         If Not File_Exists(UserPath & "\KJ.xml", False) Then System.IO.File.Copy(System.IO.Path.Combine(Get_App_Path(), "KJ.xml"), UserPath & "\KJ.xml")
+        If Not File_Exists(UserPath & "\" & My.Application.Info.Title & "\ID3genre.txt", False) Then System.IO.File.Copy(System.IO.Path.Combine(Get_App_Path(), "ID3genre.txt"), UserPath & "\" & My.Application.Info.Title & "\ID3genre.txt")
         GetConfigXMLData()
         System.IO.Directory.CreateDirectory(MyDocumentsAppFolder)
         Init_UI_Message()
