@@ -951,6 +951,7 @@ Partial Class FrmMain
         '
         'MnuShowFileName
         '
+        Me.MnuShowFileName.Checked = True
         Me.MnuShowFileName.Name = "MnuShowFileName"
         Me.MnuShowFileName.Text = "File Name"
         '
@@ -2021,6 +2022,7 @@ Partial Class FrmMain
         '
         Me.FileName.HeaderText = "File"
         Me.FileName.Name = "FileName"
+        Me.FileName.Visible = False
         '
         'SrchMediaType
         '
@@ -2180,11 +2182,13 @@ Partial Class FrmMain
         '
         'GenreToolStripMenuItem
         '
+        Me.GenreToolStripMenuItem.Checked = True
         Me.GenreToolStripMenuItem.Name = "GenreToolStripMenuItem"
         Me.GenreToolStripMenuItem.Text = "Genre"
         '
         'ShowFileToolStripMenuItem
         '
+        Me.ShowFileToolStripMenuItem.Checked = True
         Me.ShowFileToolStripMenuItem.Name = "ShowFileToolStripMenuItem"
         Me.ShowFileToolStripMenuItem.Text = "Path"
         '
@@ -2196,11 +2200,13 @@ Partial Class FrmMain
         '
         'GenreToolStripMenuItem1
         '
+        Me.GenreToolStripMenuItem1.Checked = True
         Me.GenreToolStripMenuItem1.Name = "GenreToolStripMenuItem1"
         Me.GenreToolStripMenuItem1.Text = "Genre"
         '
         'InCaseToolStripMenuItem
         '
+        Me.InCaseToolStripMenuItem.Checked = True
         Me.InCaseToolStripMenuItem.Name = "InCaseToolStripMenuItem"
         Me.InCaseToolStripMenuItem.Text = "Case"
         '
@@ -2303,11 +2309,13 @@ Partial Class FrmMain
         '
         'cmsBackgroundMusicShowGenre
         '
+        Me.cmsBackgroundMusicShowGenre.Checked = True
         Me.cmsBackgroundMusicShowGenre.Name = "cmsBackgroundMusicShowGenre"
         Me.cmsBackgroundMusicShowGenre.Text = "Genre"
         '
         'cmsBackgroundMusicShowFile
         '
+        Me.cmsBackgroundMusicShowFile.Checked = True
         Me.cmsBackgroundMusicShowFile.Name = "cmsBackgroundMusicShowFile"
         Me.cmsBackgroundMusicShowFile.Text = "File"
         '
@@ -2394,6 +2402,7 @@ Partial Class FrmMain
         '
         'DiskIDToolStripMenuItem
         '
+        Me.DiskIDToolStripMenuItem.Checked = True
         Me.DiskIDToolStripMenuItem.Name = "DiskIDToolStripMenuItem"
         Me.DiskIDToolStripMenuItem.Text = "Disk ID"
         '
@@ -2404,6 +2413,7 @@ Partial Class FrmMain
         '
         'mnuDiskID
         '
+        Me.mnuDiskID.Checked = True
         Me.mnuDiskID.Name = "mnuDiskID"
         Me.mnuDiskID.Text = "Disk ID"
         '
