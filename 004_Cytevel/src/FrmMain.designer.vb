@@ -963,6 +963,7 @@ Partial Class FrmMain
         '
         'MnuShowFileName
         '
+        Me.MnuShowFileName.Checked = True
         Me.MnuShowFileName.Name = "MnuShowFileName"
         Me.MnuShowFileName.Text = "File Name"
         '
@@ -2033,6 +2034,7 @@ Partial Class FrmMain
         '
         Me.FileName.HeaderText = "File"
         Me.FileName.Name = "FileName"
+        Me.FileName.Visible = False
         '
         'SrchMediaType
         '
@@ -2192,11 +2194,13 @@ Partial Class FrmMain
         '
         'GenreToolStripMenuItem
         '
+        Me.GenreToolStripMenuItem.Checked = True
         Me.GenreToolStripMenuItem.Name = "GenreToolStripMenuItem"
         Me.GenreToolStripMenuItem.Text = "Genre"
         '
         'ShowFileToolStripMenuItem
         '
+        Me.ShowFileToolStripMenuItem.Checked = True
         Me.ShowFileToolStripMenuItem.Name = "ShowFileToolStripMenuItem"
         Me.ShowFileToolStripMenuItem.Text = "Path"
         '
@@ -2208,11 +2212,13 @@ Partial Class FrmMain
         '
         'GenreToolStripMenuItem1
         '
+        Me.GenreToolStripMenuItem1.Checked = True
         Me.GenreToolStripMenuItem1.Name = "GenreToolStripMenuItem1"
         Me.GenreToolStripMenuItem1.Text = "Genre"
         '
         'InCaseToolStripMenuItem
         '
+        Me.InCaseToolStripMenuItem.Checked = True
         Me.InCaseToolStripMenuItem.Name = "InCaseToolStripMenuItem"
         Me.InCaseToolStripMenuItem.Text = "Case"
         '
@@ -2315,11 +2321,13 @@ Partial Class FrmMain
         '
         'cmsBackgroundMusicShowGenre
         '
+        Me.cmsBackgroundMusicShowGenre.Checked = True
         Me.cmsBackgroundMusicShowGenre.Name = "cmsBackgroundMusicShowGenre"
         Me.cmsBackgroundMusicShowGenre.Text = "Genre"
         '
         'cmsBackgroundMusicShowFile
         '
+        Me.cmsBackgroundMusicShowFile.Checked = True
         Me.cmsBackgroundMusicShowFile.Name = "cmsBackgroundMusicShowFile"
         Me.cmsBackgroundMusicShowFile.Text = "File"
         '
@@ -2406,6 +2414,7 @@ Partial Class FrmMain
         '
         'DiskIDToolStripMenuItem
         '
+        Me.DiskIDToolStripMenuItem.Checked = True
         Me.DiskIDToolStripMenuItem.Name = "DiskIDToolStripMenuItem"
         Me.DiskIDToolStripMenuItem.Text = "Disk ID"
         '
@@ -2416,6 +2425,7 @@ Partial Class FrmMain
         '
         'mnuDiskID
         '
+        Me.mnuDiskID.Checked = True
         Me.mnuDiskID.Name = "mnuDiskID"
         Me.mnuDiskID.Text = "Disk ID"
         '
