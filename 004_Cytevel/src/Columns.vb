@@ -195,13 +195,24 @@ Module Columns
 
     ''' <summary>
     ''' Reads Columns.xml back into ModData.ListColumns and applies it to the four lists and their
-    ''' menu check marks. When the file does not exist, nothing changes, and even the default
-    ''' positions below are not set.
+    ''' menu check marks. When the file does not exist, only the pinned columns below are placed.
     ''' </summary>
     Public Sub GetColumnData()
         Dim AppName As String = My.Application.Info.Title
         Dim FileName As String
         FileName = GetUserPath.UserPath & "\" & AppName & "\" & "Columns.xml"
+
+        ' The columns with no saved position are pinned first, on every start, so a first start
+        ' without Columns.xml shows (and then saves) the layout a restart reads back. Each
+        ' DisplayIndex assignment reorders the other columns, so the layout depends on this order.
+        ' CaseList columns 0, 5 and 7, SearchList columns 6 and 3, SingerList columns 5 and 2.
+        FrmMain.CaseList.Columns(7).DisplayIndex = 0
+        FrmMain.CaseList.Columns(0).DisplayIndex = 8
+        FrmMain.CaseList.Columns(5).DisplayIndex = 7
+        FrmMain.SearchList.Columns(6).DisplayIndex = 0
+        FrmMain.SearchList.Columns(3).DisplayIndex = 7
+        FrmMain.SingerList.Columns(5).DisplayIndex = 0
+        FrmMain.SingerList.Columns(2).DisplayIndex = 5
 
         If IO.File.Exists(FileName) = True Then
             Try
@@ -589,14 +600,6 @@ Module Columns
                     End Select
                 Loop
 
-                ' CaseList columns 0, 5 and 7 have no saved position. They are placed first, and
-                ' the saved positions are then applied around them. Each DisplayIndex assignment
-                ' reorders the other columns, so the final layout depends on this order. A saved
-                ' position applied later can shift a column placed earlier.
-                FrmMain.CaseList.Columns(7).DisplayIndex = 0
-                FrmMain.CaseList.Columns(0).DisplayIndex = 8
-                FrmMain.CaseList.Columns(5).DisplayIndex = 7
-
                 ' Widths and positions are applied in column-number order, not in display order.
                 FrmMain.CaseList.Columns(1).Width = ModData.ListColumns.CaseListArtistWidth
                 FrmMain.CaseList.Columns(1).DisplayIndex = ModData.ListColumns.CaseListArtistIndex
@@ -646,11 +649,6 @@ Module Columns
                     FrmMain.CaseList.Columns(8).Visible = False
                 End If
 
-                ' SearchList column 6 is pinned first and column 3 last before the saved positions
-                ' are applied.
-                FrmMain.SearchList.Columns(6).DisplayIndex = 0
-                FrmMain.SearchList.Columns(3).DisplayIndex = 7
-
                 FrmMain.SearchList.Columns(0).Width = ModData.ListColumns.SearchListArtistWidth
                 FrmMain.SearchList.Columns(0).DisplayIndex = ModData.ListColumns.SearchListArtistIndex
                 FrmMain.SearchList.Columns(1).Width = ModData.ListColumns.SearchListTitleWidth
@@ -697,11 +695,7 @@ Module Columns
                     FrmMain.mnuDiskID.CheckState = CheckState.Unchecked
                 End If
 
-                ' SingerList column 5 is pinned first and column 2 at position 5 before the saved
-                ' positions are applied. Only Singer and Song get a saved width.
-                FrmMain.SingerList.Columns(5).DisplayIndex = 0
-                FrmMain.SingerList.Columns(2).DisplayIndex = 5
-
+                ' Only Singer and Song get a saved width.
                 FrmMain.SingerList.Columns(0).Width = ModData.ListColumns.RotationListSingerWidth
                 FrmMain.SingerList.Columns(0).DisplayIndex = ModData.ListColumns.RotationListSingerIndex
                 FrmMain.SingerList.Columns(1).Width = ModData.ListColumns.RotationListSongWidth

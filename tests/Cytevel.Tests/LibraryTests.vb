@@ -215,4 +215,25 @@ Public Class LibraryTests
         Assert.Equal("|Queen|Bohemian Rhapsody|A", Rows("Queen - Bohemian Rhapsody.mp3"))
     End Sub
 
+    <Fact>
+    Public Sub ColumnOrder_AFirstStartsOrderComesBackAfterTwoRestarts()
+        Dim Lists() As DataGridView = {Main.CaseList, Main.SearchList, Main.SingerList, Main.BackgroundMusicList}
+        ' A start shows the designer's order, then reads Columns.xml.
+        Dim Start As Func(Of String) = Function()
+                                           For Each List As DataGridView In Lists
+                                               For Each Column As DataGridViewColumn In List.Columns
+                                                   Column.DisplayIndex = Column.Index
+                                               Next
+                                           Next
+                                           Columns.GetColumnData()
+                                           Return String.Join("|", Lists.Select(Function(List) String.Join(",", List.Columns.Cast(Of DataGridViewColumn).OrderBy(Function(Column) Column.DisplayIndex).Select(Function(Column) Column.Name))))
+                                       End Function
+        Dim First As String = Start()
+
+        Columns.SaveColumnData()
+        Assert.Equal(First, Start())
+        Columns.SaveColumnData()
+        Assert.Equal(First, Start())
+    End Sub
+
 End Class
