@@ -194,6 +194,21 @@ Module Columns
     End Sub
 
     ''' <summary>
+    ''' Puts a column at a display position, as .NET's DisplayIndex does. Mono sorts the column set
+    ''' onto a taken position by column number against the one already there, so it can land one
+    ''' place late (moved left) or early (moved right); that other column is then moved past it.
+    ''' </summary>
+    Private Sub SetDisplayIndex(ByVal Column As DataGridViewColumn, ByVal Index As Integer)
+        Column.DisplayIndex = Index
+        For Each Other As DataGridViewColumn In Column.DataGridView.Columns
+            If Other IsNot Column And Other.DisplayIndex = Index Then
+                Other.DisplayIndex = 2 * Column.DisplayIndex - Index
+                Exit For
+            End If
+        Next
+    End Sub
+
+    ''' <summary>
     ''' Reads Columns.xml back into ModData.ListColumns and applies it to the four lists and their
     ''' menu check marks. When the file does not exist, only the pinned columns below are placed.
     ''' </summary>
@@ -206,13 +221,13 @@ Module Columns
         ' without Columns.xml shows (and then saves) the layout a restart reads back. Each
         ' DisplayIndex assignment reorders the other columns, so the layout depends on this order.
         ' CaseList columns 0, 5 and 7, SearchList columns 6 and 3, SingerList columns 5 and 2.
-        FrmMain.CaseList.Columns(7).DisplayIndex = 0
-        FrmMain.CaseList.Columns(0).DisplayIndex = 8
-        FrmMain.CaseList.Columns(5).DisplayIndex = 7
-        FrmMain.SearchList.Columns(6).DisplayIndex = 0
-        FrmMain.SearchList.Columns(3).DisplayIndex = 7
-        FrmMain.SingerList.Columns(5).DisplayIndex = 0
-        FrmMain.SingerList.Columns(2).DisplayIndex = 5
+        SetDisplayIndex(FrmMain.CaseList.Columns(7), 0)
+        SetDisplayIndex(FrmMain.CaseList.Columns(0), 8)
+        SetDisplayIndex(FrmMain.CaseList.Columns(5), 7)
+        SetDisplayIndex(FrmMain.SearchList.Columns(6), 0)
+        SetDisplayIndex(FrmMain.SearchList.Columns(3), 7)
+        SetDisplayIndex(FrmMain.SingerList.Columns(5), 0)
+        SetDisplayIndex(FrmMain.SingerList.Columns(2), 5)
 
         If IO.File.Exists(FileName) = True Then
             Try
