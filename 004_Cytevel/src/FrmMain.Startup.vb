@@ -70,6 +70,8 @@ Partial Public Class FrmMain
         RefreshTicker()
         mnuRunAutoKaraokeAtStartup.Checked = Config.AutoKaraokeAtStartup
         If Config.AutoKaraokeAtStartup Then mnuAutoKaraokeRun.PerformClick()
+        ' A saved Remote Enable starts the requests server (its Load) now; the window stays hidden.
+        If Config.RemoteEnabled Then frmServer.Show() : frmServer.Hide()
 
         SplashScreen1.Close()
         SplashIsVisiable = False
@@ -87,6 +89,10 @@ Partial Public Class FrmMain
         If DoUpdateSingers And Not DoingUpdateSingers Then
             DoUpdateSingers = False
             UpdateSingers()
+        End If
+        If DoSendRotationChangeToClients Then
+            DoSendRotationChangeToClients = False
+            If Config.RemoteEnabled Then frmServer.SendRotationChange("Added", "", "", "", "", "")
         End If
         If DoLoadNextBackgroundSong Then LoadNextBackgroundSong()
         If DoResize Then ResizeMe()

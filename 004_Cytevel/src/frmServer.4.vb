@@ -438,7 +438,7 @@ Partial Public Class frmServer
                             Else
                                 FrmMain.AddToRotation(TrackRequest)
                                 Send("<Response RequestAdded=""OK""/>", LastClientReceived, False)
-                                SendTrackAccepted(True, TrackRequest.Singer, TrackRequest.Artist, TrackRequest.Title, TrackRequest.TrackFile, TrackRequest.Index)
+                                SendTrackAccepted(True, TrackRequest.Singer, TrackRequest.Artist, TrackRequest.Title, TrackRequest.TrackFile, TrackRequest.Track_ID)
                             End If
 
                             CancelAlert()

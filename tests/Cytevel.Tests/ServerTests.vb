@@ -286,6 +286,56 @@ Public Class ServerTests
     End Sub
 
     ''' <summary>
+    ''' An auto-accepted request for a track of a case the program saved is answered with the
+    ''' track's own Track_ID, not its Index.
+    ''' </summary>
+    <Fact>
+    Public Sub AutoAcceptedRequestIsAnsweredWithItsTrackID()
+        Dim Folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "CytevelServer_" & Guid.NewGuid.ToString("N"))
+        OnUi(Sub()
+                 IO.Directory.CreateDirectory(IO.Path.Combine(Folder, "Cytevel"))
+                 Environment.SetEnvironmentVariable("XDG_DATA_HOME", Folder)
+                 GetUserPath.UserPath = Folder
+                 ModData.Config.LibPath = ""
+                 Dim Track As String = IO.Path.Combine(Folder, "Sade - Smooth Operator.mp3")
+                 IO.File.WriteAllBytes(Track, New Byte(127) {})
+                 Main.CaseList.Rows.Clear()
+                 Main.CaseList.Rows.Add("", "Sade", "Smooth Operator", "Pop", Track, "", "", "", "", "New")
+                 Main.SaveCase("Requests")
+                 Assert.True(WaitUntil(Function() Main.Get_ID_From_Filename("Requests", Track) <> ""))
+                 Dim ID As String = Main.Get_ID_From_Filename("Requests", Track)
+                 Server.chkAutoAccept.Checked = True
+                 Try
+                     Using C As New Client()
+                         C.Send("<RequestSong Singer=""Hal Auto"" Artist=""Sade"" Title=""Smooth Operator"" FileName=""" & Track & """ Index=""11"" Track_ID=""" & ID & """/>")
+                         Assert.True(C.WaitFor("<TrackAccepted Singer=""Hal Auto"" Artist=""Sade"" Title=""Smooth Operator"" FileName=""" & Track & """ Track_ID=""" & ID & """/>"))
+                     End Using
+                 Finally
+                     Server.chkAutoAccept.Checked = False
+                 End Try
+             End Sub)
+        IO.Directory.Delete(Folder, True)
+    End Sub
+
+    ''' <summary>
+    ''' The main window's flag pump tells connected clients of a track entering the rotation.
+    ''' </summary>
+    <Fact>
+    Public Sub ClientIsToldOfATrackAddedToTheRotation()
+        OnUi(Sub()
+                 Main.ScreenTimer.Enabled = True
+                 Try
+                     Using C As New Client()
+                         RequestAndAccept(C, "Ida Added", "Sade", "Kiss Of Life")
+                         Assert.True(C.WaitFor("<Msg QueueListChanged=""Added"""))
+                     End Using
+                 Finally
+                     Main.ScreenTimer.Enabled = False
+                 End Try
+             End Sub)
+    End Sub
+
+    ''' <summary>
     ''' A legacy upload holds the line for one second (20 timer ticks): another terminal asking
     ''' inside it is told the line is busy, and gets the upload once the second is over.
     ''' </summary>

@@ -116,6 +116,36 @@ Public Class StartupTests
         Assert.True(Main.IsDisposed)
     End Sub
 
+    ''' <summary>
+    ''' A saved Remote Enable starts the requests server with the program: a client connects and
+    ''' is listed while the server's window stays closed.
+    ''' </summary>
+    <Fact>
+    Public Sub SavedRemoteEnableListensFromStartUp()
+        Dim Free As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        Free.Start()
+        Dim Port As Integer = CType(Free.LocalEndpoint, Net.IPEndPoint).Port
+        Free.Stop()
+        File.WriteAllText(Path.Combine(Folder, "KJ.xml"), File.ReadAllText(Path.Combine(Get_App_Path(), "KJ.xml")) _
+            .Replace("<RemotePort></RemotePort>", "<RemotePort>" & Port & "</RemotePort>").Replace("<RemoteEnable></RemoteEnable>", "<RemoteEnable>True</RemoteEnable>"))
+        Dim Main As FrmMain = StartProgram()
+        Dim Server As frmServer = Global.Cytevel.My.MyProject.Forms.frmServer
+        Try
+            Using Client As New Net.Sockets.TcpClient("127.0.0.1", Port)
+                Dim Limit As Date = Now.AddSeconds(5)
+                Do Until Server.lsvClients.Items.Count > 0 Or Now > Limit
+                    Application.DoEvents()
+                Loop
+                Assert.Equal(1, Server.lsvClients.Items.Count)
+                Assert.False(Server.Visible)
+            End Using
+        Finally
+            Server.chkEnable.Checked = False
+            Server.Close()
+            Main.Close()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub SettingsAreSavedAndReadBack()
         GetUserPath.UserPath = Folder
