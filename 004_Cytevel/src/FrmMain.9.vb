@@ -365,8 +365,8 @@ Partial Public Class FrmMain
 #Region "Deck"
 
     ''' <summary>
-    ''' Loads a track into the karaoke deck (player 0). An MP3 with a CDG beside it, a zip holding
-    ''' the pair, or the CDG itself opens the graphics too; a video shows in picbxVideo and on
+    ''' Loads a track into the karaoke deck (player 0). An MP3 with a CDG beside it, a zip or cloud .cbk
+    ''' holding the pair, or the CDG itself opens the graphics too; a video shows in picbxVideo and on
     ''' screen 2. Key and (unless locked) tempo go back to 0.
     ''' </summary>
     Public Sub LoadPlayer1(ByVal FileName As String)
@@ -397,6 +397,10 @@ Partial Public Class FrmMain
                 Return False
             End If
             AudioFile = UnZipPath & "\" & Unzipped_MP3
+        ElseIf FileName.ToLower.EndsWith(".cbk") Then
+            ' A cloud track: DownloadTrack packed "name.mp3" and "name.cdg" with this computer's password.
+            Unzip.ExtractZIP_Passworded(FileName, GetUserPath.UserPath & "\" & My.Application.Info.Title & "\UnZip", Encription.Encrypt(AntiCopy.GetCode("c").ToString))
+            AudioFile = GetUserPath.UserPath & "\" & My.Application.Info.Title & "\UnZip\" & IO.Path.GetFileNameWithoutExtension(FileName) & ".mp3"
         ElseIf FileName.ToLower.EndsWith(".cdg") Then
             AudioFile = LeftString(FileName, Len(FileName) - 3) & "mp3"
         End If
@@ -419,6 +423,7 @@ Partial Public Class FrmMain
         KjPlayerPercent = 0
         KaraokeCuePoint = 0
         sLoadedFile = FileName
+        If FileName.ToLower.EndsWith(".cbk") Then oCloud_Log.KCP_FileName = FileName : DoCloudLog = True
 
         ExtractTag.GetTag(AudioFile, False)
         Dim TitleText As String = IO.Path.GetFileNameWithoutExtension(FileName)

@@ -89,6 +89,13 @@ Partial Public Class FrmMain
             UpdateSingers()
         End If
         If DoLoadNextBackgroundSong Then LoadNextBackgroundSong()
+        If DoCloudLog Then
+            ' The counts sent are cleared before the log is saved, so a restart does not send them again.
+            DoCloudLog = False
+            oCloud_Log.UpdateCloudLogDb()
+            oCloud_Log.UpdateServer()
+            oCloud_Log.SaveCloudLogDb()
+        End If
         If DoResize Then ResizeMe()
         If doMe_Maximized Then Me_Maximized()
         If Do_Close_Me Then Close_me()

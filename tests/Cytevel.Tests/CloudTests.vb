@@ -38,6 +38,7 @@ Public Class CloudTests
     Public Sub Dispose() Implements IDisposable.Dispose
         If Not Services.HasExited Then Services.Kill()
         Services.WaitForExit()
+        Environment.SetEnvironmentVariable("XDG_DATA_HOME", Nothing)
         Directory.Delete(Folder, True)
     End Sub
 
@@ -46,6 +47,45 @@ Public Class CloudTests
         KaraokeCloudProAPI.Password = Pass
         Session_ID = StartSession()
         Return Not (Session_ID = "" OrElse Session_ID.StartsWith("F:") OrElse Session_ID.StartsWith("Error"))
+    End Function
+
+    ''' <summary>
+    ''' Starts the program on this user folder (its Load, as the user starts it), answering the
+    ''' trial dialog and closing the message boxes.
+    ''' </summary>
+    Private Function StartProgram() As FrmMain
+        Environment.SetEnvironmentVariable("XDG_DATA_HOME", Folder)
+        ModData.Config.Version = ""
+        Dim Dismiss As New Timer With {.Interval = 200}
+        AddHandler Dismiss.Tick, Sub()
+                                     For Each Open As Form In Application.OpenForms
+                                         If TypeOf Open Is Demo_Select AndAlso Open.Visible Then
+                                             DirectCast(Open, Demo_Select).cmdClose.PerformClick()
+                                             Exit For
+                                         ElseIf Open.GetType.Name = "MessageBoxForm" AndAlso Open.Visible Then
+                                             Open.Close()
+                                             Exit For
+                                         End If
+                                     Next
+                                 End Sub
+        Dim Main As New FrmMain
+        Dismiss.Start()
+        Main.Show()
+        Dismiss.Stop()
+        ModData.Config.LibPath = Folder
+        Return Main
+    End Function
+
+    ''' <summary>
+    ''' Retrieves a cloud track as a paid user; the .cbk the download wrote.
+    ''' </summary>
+    Private Function Retrieve(ByVal SaveAs As String) As String
+        Call New CaseBuilder().BuildCase()
+        File.WriteAllText(Path.Combine(Paid, "demo"), "")
+        Assert.True(LogIn("demo", "demo123"))
+        FrmMain.QueueCloudTrack(SaveAs)
+        Assert.Equal(1, FrmMain.DownloadQueuedTracks(Nothing))
+        Return Path.Combine(Folder, SaveAs & ".CBK")
     End Function
 
     <Fact>
@@ -87,6 +127,36 @@ Public Class CloudTests
         Assert.Equal(1, FrmMain.DownloadQueuedTracks(Nothing))
         Assert.True(File.Exists(Cbk))
         Assert.True(New FileInfo(Cbk).Length > 0)
+    End Sub
+
+    <Fact>
+    Public Sub ARetrievedCbkLoadsOnTheDeckWithItsGraphics()
+        Dim Main As FrmMain = StartProgram()
+        Try
+            Main.LoadPlayer1(Retrieve("SC100101 - The Test Tones - Middle A"))
+            Assert.True(ModData.KJ_Player.Length > 0)
+            Assert.Equal("CDG", Main.lblMedia.Text)
+        Finally
+            Main.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub APlayedCbkRaisesItsPlayCountOnTheService()
+        Dim Main As FrmMain = StartProgram()
+        Try
+            Dim Cbk As String = Retrieve("SC100101 - The Test Tones - Middle A")
+            For Play As Integer = 1 To 2
+                Main.LoadPlayer1(Cbk)
+                Main.ScreenTimer.GetType.GetMethod("OnTick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Main.ScreenTimer, New Object() {EventArgs.Empty})
+            Next
+            ' The log keys a track by its InternalID with "-" before the last character; adding 0 answers the count.
+            Using Client As New Net.WebClient
+                Assert.Equal("2", Client.DownloadString(Global.Cytevel.My.MySettings.Default.CloudProServerURL & "increment_playcount.php?internalid=SC10010-1&playcount=0"))
+            End Using
+        Finally
+            Main.Close()
+        End Try
     End Sub
 
     <Fact>
