@@ -69,6 +69,10 @@ Partial Public Class FrmMain
         txtBtmTicker.Visible = Config.TickerEnable
         RefreshTicker()
         mnuRunAutoKaraokeAtStartup.Checked = Config.AutoKaraokeAtStartup
+        mnuS_A_T_AutoDownload.Checked = Config.Select_A_TrackEnable
+        mnuS_A_T_Hide.Checked = Config.Select_A_TrackHideCase
+        mnuIncludeTracksToBeRetrieved.Checked = Config.MasterTSVIncAllCloud
+        If Config.Select_A_TrackEnable Then mnuS_A_T_UpdateNow.PerformClick()
         If Config.AutoKaraokeAtStartup Then mnuAutoKaraokeRun.PerformClick()
 
         SplashScreen1.Close()

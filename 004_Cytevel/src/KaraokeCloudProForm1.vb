@@ -113,6 +113,8 @@ Public Class KaraokeCloudProForm1
         BtnUpdateCaseNow.Enabled = True
         If Complete Then
             lblStatus.Text = "Case updated."
+            FrmMain.LoadCasesTree()
+            FrmMain.RebuildSearchDB()
         Else
             lblStatus.Text = "Case update failed."
         End If

@@ -572,7 +572,7 @@ Module _SearchDB
                         Record.DiscID = Row("DiskID")
                         i += 1
 
-                        If Record.MediaType <> "INACTIVE" Then
+                        If Record.MediaType <> "INACTIVE" And Not (ModData.Config.Select_A_TrackHideCase And InStr(CaseName, Chr(187), CompareMethod.Text) > 0) Then
 
                             ' Chr(187) cases are left out unless Select_A_TrackSearchStore is on.
                             If InStr(CaseName, Chr(187), CompareMethod.Text) > 0 And ModData.Config.Select_A_TrackSearchStore = False Then
@@ -730,7 +730,7 @@ Module _SearchDB
 
                         CaseName = Row("Case")
 
-                        If Record.MediaType <> "INACTIVE" Then
+                        If Record.MediaType <> "INACTIVE" And Not (ModData.Config.Select_A_TrackHideCase And InStr(CaseName, Chr(187), CompareMethod.Text) > 0) Then
 
                             ' The whole search string must appear in one enabled field, with the
                             ' same And/Or pairing as the word search.
@@ -1085,8 +1085,6 @@ Module _SearchDB
             SortString = GetUserPath.GetUserDataPath() & "\Cytevel\Library\Select-A-Track\"
             TotalTracks = 0
 
-            TotalTracks = IO.Directory.GetFiles(SortString, "*.krc", IO.SearchOption.TopDirectoryOnly).Count
-
             ProcessedTracks = 0
             TotalEntrys = 0
 
@@ -1098,6 +1096,9 @@ Module _SearchDB
             LastTrack_ID = GetMax_Track_ID()
 
             Try
+
+                ' Without the folder this ends in the Catch below, which reports it and clears IsBusy.
+                TotalTracks = IO.Directory.GetFiles(SortString, "*.krc", IO.SearchOption.TopDirectoryOnly).Count
 
                 TDSD = SearchTable.Select(SqlString)
 
