@@ -55,7 +55,6 @@ Public Class CloudTests
     ''' trial dialog and closing the message boxes.
     ''' </summary>
     Private Function StartProgram() As FrmMain
-        Environment.SetEnvironmentVariable("XDG_DATA_HOME", Folder)
         ModData.Config.Version = ""
         Dim Dismiss As New Timer With {.Interval = 200}
         AddHandler Dismiss.Tick, Sub()
@@ -73,12 +72,24 @@ Public Class CloudTests
         Dismiss.Start()
         Main.Show()
         Dismiss.Stop()
-        ModData.Config.LibPath = Folder
         Return Main
     End Function
 
     ''' <summary>
-    ''' Retrieves a cloud track as a paid user; the .cbk the download wrote.
+    ''' Runs the window's messages until Done holds (at most 20 s).
+    ''' </summary>
+    Private Shared Sub Pump(ByVal Done As Func(Of Boolean))
+        Dim Limit As Date = Now.AddSeconds(20)
+        Do Until Done() Or Now > Limit
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        Loop
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>
+    ''' Retrieves a cloud track as a paid user; the .cbk the download wrote. The program runs the
+    ''' download off its window's thread, so it is called before a window is started here.
     ''' </summary>
     Private Function Retrieve(ByVal SaveAs As String) As String
         Call New CaseBuilder().BuildCase()
@@ -86,7 +97,7 @@ Public Class CloudTests
         Assert.True(LogIn("demo", "demo123"))
         FrmMain.QueueCloudTrack(SaveAs)
         Assert.Equal(1, FrmMain.DownloadQueuedTracks(Nothing))
-        Return Path.Combine(Folder, SaveAs & ".CBK")
+        Return Path.Combine(Folder, SaveAs & ".cbk")
     End Function
 
     <Fact>
@@ -120,6 +131,29 @@ Public Class CloudTests
     End Sub
 
     <Fact>
+    Public Sub AnUpdatedCaseShowsInTheCaseTreeAndTheSearch()
+        Dim Main As FrmMain = Global.Cytevel.My.MyProject.Forms.FrmMain
+        Dim Cloud As KaraokeCloudProForm1 = Global.Cytevel.My.MyProject.Forms.KaraokeCloudProForm1
+        ' A fresh user: the start-up's case tree sets the library folder.
+        ModData.Config.LibPath = ""
+        Main.LoadCasesTree()
+        File.WriteAllText(Path.Combine(Paid, "demo"), "")
+        Cloud.Show()
+        Cloud.txtUserName.Text = "demo"
+        Cloud.txtPassword.Text = "demo123"
+        Cloud.cbxEnable.Checked = True
+        Cloud.btnLogin.PerformClick()
+        Cloud.BtnUpdateCaseNow.PerformClick()
+        Pump(Function() _SearchDB.SearchTable.Columns.Contains("Case") AndAlso _SearchDB.SearchTable.Select("Case = 'Karaoke Cloud Pro'").Length = 3 And Not Main.IsSearchBusy())
+        Assert.Contains("Karaoke Cloud Pro", Main.LibraryTreeView.Nodes.Cast(Of TreeNode).Select(Function(Node) Node.Text))
+
+        Main.txtSearch.Text = "Middle A"
+        Main.Search()
+        Pump(Function() Main.SearchList.RowCount > 0 And Not Main.IsSearchBusy())
+        Assert.Equal("Middle A", CStr(Main.SearchList.Item(1, 0).Value))
+    End Sub
+
+    <Fact>
     Public Sub QueuedTrackDownloadsIntoCbkOnlyWhenSubscribed()
         Call New CaseBuilder().BuildCase()
         Assert.True(LogIn("demo", "demo123"))
@@ -138,9 +172,10 @@ Public Class CloudTests
 
     <Fact>
     Public Sub ARetrievedCbkLoadsOnTheDeckWithItsGraphics()
+        Dim Cbk As String = Retrieve("SC100101 - The Test Tones - Middle A")
         Dim Main As FrmMain = StartProgram()
         Try
-            Main.LoadPlayer1(Retrieve("SC100101 - The Test Tones - Middle A"))
+            Main.LoadPlayer1(Cbk)
             Assert.True(ModData.KJ_Player.Length > 0)
             Assert.Equal("CDG", Main.lblMedia.Text)
         Finally
@@ -150,9 +185,9 @@ Public Class CloudTests
 
     <Fact>
     Public Sub APlayedCbkRaisesItsPlayCountOnTheService()
+        Dim Cbk As String = Retrieve("SC100101 - The Test Tones - Middle A")
         Dim Main As FrmMain = StartProgram()
         Try
-            Dim Cbk As String = Retrieve("SC100101 - The Test Tones - Middle A")
             For Play As Integer = 1 To 2
                 Main.LoadPlayer1(Cbk)
                 Main.ScreenTimer.GetType.GetMethod("OnTick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Main.ScreenTimer, New Object() {EventArgs.Empty})
