@@ -70,6 +70,10 @@ Partial Public Class FrmMain
         txtBtmTicker.Visible = Config.TickerEnable
         RefreshTicker()
         mnuRunAutoKaraokeAtStartup.Checked = Config.AutoKaraokeAtStartup
+        mnuS_A_T_AutoDownload.Checked = Config.Select_A_TrackEnable
+        mnuS_A_T_Hide.Checked = Config.Select_A_TrackHideCase
+        mnuIncludeTracksToBeRetrieved.Checked = Config.MasterTSVIncAllCloud
+        If Config.Select_A_TrackEnable Then mnuS_A_T_UpdateNow.PerformClick()
         If Config.AutoKaraokeAtStartup Then mnuAutoKaraokeRun.PerformClick()
         ' A saved Remote Enable starts the requests server (its Load) now; the window stays hidden.
         If Config.RemoteEnabled Then frmServer.Show() : frmServer.Hide()
@@ -96,6 +100,13 @@ Partial Public Class FrmMain
             If Config.RemoteEnabled Then frmServer.SendRotationChange("Added", "", "", "", "", "")
         End If
         If DoLoadNextBackgroundSong Then LoadNextBackgroundSong()
+        If DoCloudLog Then
+            ' The counts sent are cleared before the log is saved, so a restart does not send them again.
+            DoCloudLog = False
+            oCloud_Log.UpdateCloudLogDb()
+            oCloud_Log.UpdateServer()
+            oCloud_Log.SaveCloudLogDb()
+        End If
         If DoResize Then ResizeMe()
         If doMe_Maximized Then Me_Maximized()
         If Do_Close_Me Then Close_me()

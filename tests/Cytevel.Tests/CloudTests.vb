@@ -50,6 +50,56 @@ Public Class CloudTests
         Return Not (Session_ID = "" OrElse Session_ID.StartsWith("F:") OrElse Session_ID.StartsWith("Error"))
     End Function
 
+    ''' <summary>
+    ''' Starts the program on this user folder (its Load, as the user starts it), answering the
+    ''' trial dialog and closing the message boxes.
+    ''' </summary>
+    Private Function StartProgram() As FrmMain
+        ModData.Config.Version = ""
+        Dim Dismiss As New Timer With {.Interval = 200}
+        AddHandler Dismiss.Tick, Sub()
+                                     For Each Open As Form In Application.OpenForms
+                                         If TypeOf Open Is Demo_Select AndAlso Open.Visible Then
+                                             DirectCast(Open, Demo_Select).cmdClose.PerformClick()
+                                             Exit For
+                                         ElseIf Open.GetType.Name = "MessageBoxForm" AndAlso Open.Visible Then
+                                             Open.Close()
+                                             Exit For
+                                         End If
+                                     Next
+                                 End Sub
+        Dim Main As New FrmMain
+        Dismiss.Start()
+        Main.Show()
+        Dismiss.Stop()
+        Return Main
+    End Function
+
+    ''' <summary>
+    ''' Runs the window's messages until Done holds (at most 20 s).
+    ''' </summary>
+    Private Shared Sub Pump(ByVal Done As Func(Of Boolean))
+        Dim Limit As Date = Now.AddSeconds(20)
+        Do Until Done() Or Now > Limit
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        Loop
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>
+    ''' Retrieves a cloud track as a paid user; the .cbk the download wrote. The program runs the
+    ''' download off its window's thread, so it is called before a window is started here.
+    ''' </summary>
+    Private Function Retrieve(ByVal SaveAs As String) As String
+        Call New CaseBuilder().BuildCase()
+        File.WriteAllText(Path.Combine(Paid, "demo"), "")
+        Assert.True(LogIn("demo", "demo123"))
+        FrmMain.QueueCloudTrack(SaveAs)
+        Assert.Equal(1, FrmMain.DownloadQueuedTracks(Nothing))
+        Return Path.Combine(Folder, SaveAs & ".cbk")
+    End Function
+
     <Fact>
     Public Sub LogInAcceptsOnlyTheRightPassword()
         Assert.False(LogIn("demo", "wrong"))
@@ -81,6 +131,29 @@ Public Class CloudTests
     End Sub
 
     <Fact>
+    Public Sub AnUpdatedCaseShowsInTheCaseTreeAndTheSearch()
+        Dim Main As FrmMain = Global.Cytevel.My.MyProject.Forms.FrmMain
+        Dim Cloud As KaraokeCloudProForm1 = Global.Cytevel.My.MyProject.Forms.KaraokeCloudProForm1
+        ' A fresh user: the start-up's case tree sets the library folder.
+        ModData.Config.LibPath = ""
+        Main.LoadCasesTree()
+        File.WriteAllText(Path.Combine(Paid, "demo"), "")
+        Cloud.Show()
+        Cloud.txtUserName.Text = "demo"
+        Cloud.txtPassword.Text = "demo123"
+        Cloud.cbxEnable.Checked = True
+        Cloud.btnLogin.PerformClick()
+        Cloud.BtnUpdateCaseNow.PerformClick()
+        Pump(Function() _SearchDB.SearchTable.Columns.Contains("Case") AndAlso _SearchDB.SearchTable.Select("Case = 'Karaoke Cloud Pro'").Length = 3 And Not Main.IsSearchBusy())
+        Assert.Contains("Karaoke Cloud Pro", Main.LibraryTreeView.Nodes.Cast(Of TreeNode).Select(Function(Node) Node.Text))
+
+        Main.txtSearch.Text = "Middle A"
+        Main.Search()
+        Pump(Function() Main.SearchList.RowCount > 0 And Not Main.IsSearchBusy())
+        Assert.Equal("Middle A", CStr(Main.SearchList.Item(1, 0).Value))
+    End Sub
+
+    <Fact>
     Public Sub QueuedTrackDownloadsIntoCbkOnlyWhenSubscribed()
         Call New CaseBuilder().BuildCase()
         Assert.True(LogIn("demo", "demo123"))
@@ -95,6 +168,37 @@ Public Class CloudTests
         Assert.Equal(1, FrmMain.DownloadQueuedTracks(Nothing))
         Assert.True(File.Exists(Cbk))
         Assert.True(New FileInfo(Cbk).Length > 0)
+    End Sub
+
+    <Fact>
+    Public Sub ARetrievedCbkLoadsOnTheDeckWithItsGraphics()
+        Dim Cbk As String = Retrieve("SC100101 - The Test Tones - Middle A")
+        Dim Main As FrmMain = StartProgram()
+        Try
+            Main.LoadPlayer1(Cbk)
+            Assert.True(ModData.KJ_Player.Length > 0)
+            Assert.Equal("CDG", Main.lblMedia.Text)
+        Finally
+            Main.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub APlayedCbkRaisesItsPlayCountOnTheService()
+        Dim Cbk As String = Retrieve("SC100101 - The Test Tones - Middle A")
+        Dim Main As FrmMain = StartProgram()
+        Try
+            For Play As Integer = 1 To 2
+                Main.LoadPlayer1(Cbk)
+                Main.ScreenTimer.GetType.GetMethod("OnTick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Main.ScreenTimer, New Object() {EventArgs.Empty})
+            Next
+            ' The log keys a track by its InternalID with "-" before the last character; adding 0 answers the count.
+            Using Client As New Net.WebClient
+                Assert.Equal("2", Client.DownloadString(Global.Cytevel.My.MySettings.Default.CloudProServerURL & "increment_playcount.php?internalid=SC10010-1&playcount=0"))
+            End Using
+        Finally
+            Main.Close()
+        End Try
     End Sub
 
     <Fact>
