@@ -30,7 +30,13 @@ Public Class LibraryTests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         Pump(Function() Not Main.IsSearchBusy())
-        Directory.Delete(Folder, True)
+        Try
+            Directory.Delete(Folder, True)
+        Catch ex As IOException
+            ' A search-database thread started just before may not have marked itself busy yet.
+            Pump(Function() Not Main.IsSearchBusy())
+            Directory.Delete(Folder, True)
+        End Try
     End Sub
 
     ''' <summary>
