@@ -282,6 +282,13 @@ ByVal dwNewLong As Integer) As Integer
             End If
         Catch
         End Try
+        ' The slide the backgrounds dialog set at default (startup), shown as its double-click shows it.
+        If Config.Screen2BackgroundImage <> "" Then
+            If Basicfunctions.File_Exists(Config.Screen2BackgroundImage, False) Then Me.BackgroundImage = Image.FromFile(Config.Screen2BackgroundImage)
+            txtBtmTicker.ForeColor = StringToColor(Config.Screen2TickerTxtColor)
+            txtBtmTicker.BackColor = StringToColor(Config.Screen2TickerRibbonColor)
+            LBLMask.BackColor = txtBtmTicker.BackColor
+        End If
 
 
         If Config.TickerEnable Then

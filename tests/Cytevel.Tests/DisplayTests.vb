@@ -148,9 +148,13 @@ Public Class DisplayTests
     End Sub
 
     <Fact>
-    Public Sub TickerDialog_OnAFreshUser_SavesAMessageAndATransparentSlide()
+    Public Sub TickerDialog_OnAFreshUser_SavesAMessageAndATransparentSlideThatScreen2StartsWith()
         ' As the start-up's text size sets it; the dialogs size their fonts by it.
         ModData.FontCorrection = 1
+        Dim Picture As String = Path.Combine(Folder, "Stage.png")
+        Using Image As New Drawing.Bitmap(4, 4)
+            Image.Save(Picture, Drawing.Imaging.ImageFormat.Png)
+        End Using
         Dim Dialog As New frmBackgroundImageAndTicker
         ' The dialog's folder under the user's Documents, here one that does not exist yet.
         Dim Slides As String = Path.Combine(Folder, "ALTAVO Cytevel")
@@ -164,6 +168,7 @@ Public Class DisplayTests
                                              DirectCast(Open, frmMessage).OK_Button.PerformClick()
                                              Exit For
                                          ElseIf TypeOf Open Is frmBackground AndAlso Open.Visible Then
+                                             DirectCast(Open, frmBackground).ImageFile = Picture
                                              DirectCast(Open, frmBackground).OK_Button.PerformClick()
                                              Exit For
                                          ElseIf Open.GetType.Name = "MessageBoxForm" AndAlso Open.Visible Then
@@ -178,8 +183,15 @@ Public Class DisplayTests
         Raise(Dialog.tsmiAddMessage, "OnClick")
         Raise(Dialog.mnuAddImage, "OnClick")
         Raise(Dialog.Timer1, "OnTick")
+        Dialog.dgvBackgrounds.CurrentCell = Dialog.dgvBackgrounds.Rows(0).Cells(0)
+        Raise(Dialog.mnuSetAsDefault, "OnClick")
         Dismiss.Stop()
         Dialog.Dispose()
+        Dim NextStart As New Form3
+        NextStart.Show()
+        Assert.Equal(4, NextStart.BackgroundImage.Width)
+        Assert.Equal(Drawing.Color.Transparent, NextStart.txtBtmTicker.BackColor)
+        NextStart.Dispose()
 
         Assert.Equal("", Shown)
         Dim Saved As String = File.ReadAllText(Path.Combine(Slides, "Ticker_Backgrounds.xml"))
