@@ -134,8 +134,11 @@ Public Class CloudTests
     Public Sub AnUpdatedCaseShowsInTheCaseTreeAndTheSearch()
         Dim Main As FrmMain = Global.Cytevel.My.MyProject.Forms.FrmMain
         Dim Cloud As KaraokeCloudProForm1 = Global.Cytevel.My.MyProject.Forms.KaraokeCloudProForm1
-        ' A fresh user: the start-up's case tree sets the library folder.
+        ' A fresh user: the start-up's case tree sets the library folder, KJ.xml's empty
+        ' Select-A-TrackSearchStore reads as True and no SearchOptions.xml searches every field.
         ModData.Config.LibPath = ""
+        ModData.Config.Select_A_TrackSearchStore = True
+        SearchOptions.GetSearchOptions()
         Main.LoadCasesTree()
         File.WriteAllText(Path.Combine(Paid, "demo"), "")
         Cloud.Show()
