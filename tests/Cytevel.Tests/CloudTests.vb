@@ -147,7 +147,7 @@ Public Class CloudTests
         Cloud.cbxEnable.Checked = True
         Cloud.btnLogin.PerformClick()
         Cloud.BtnUpdateCaseNow.PerformClick()
-        Pump(Function() _SearchDB.SearchTable.Columns.Contains("Case") AndAlso _SearchDB.SearchTable.Select("Case = 'Karaoke Cloud Pro'").Length = 3 And Not Main.IsSearchBusy())
+        Pump(Function() Not Main.IsSearchBusy() AndAlso _SearchDB.SearchTable.Columns.Contains("Case") AndAlso _SearchDB.SearchTable.Select("Case = 'Karaoke Cloud Pro'").Length = 3)
         Assert.Contains("Karaoke Cloud Pro", Main.LibraryTreeView.Nodes.Cast(Of TreeNode).Select(Function(Node) Node.Text))
 
         Main.txtSearch.Text = "Middle A"

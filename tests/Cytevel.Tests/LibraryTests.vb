@@ -122,7 +122,7 @@ Public Class LibraryTests
         Main.CaseList.Rows.Add("", "ABBA", "Waterloo", "Pop", MakeTrack("SF001 - ABBA - Waterloo.mp3"), "", "", "A", "SF001", "New")
         Main.CaseList.Rows.Add("", "Queen", "Bohemian Rhapsody", "Rock", MakeTrack("Queen - Bohemian Rhapsody.mp3"), "", "", "", "", "New")
         Main.SaveCase(CaseName)
-        Pump(Function() _SearchDB.SearchTable.Select("Case = '" & CaseName & "' AND Media <> 'INACTIVE'").Length = 2 And Not Main.IsSearchBusy())
+        Pump(Function() Not Main.IsSearchBusy() AndAlso _SearchDB.SearchTable.Select("Case = '" & CaseName & "' AND Media <> 'INACTIVE'").Length = 2)
         For Each Item As ToolStripMenuItem In {Main.mnuSearchArtist, Main.mnuSearchTitle, Main.mnuSearchGenre, Main.mnuSearchDiskID, Main.mnuSearchFilename}
             Item.Checked = Item Is Main.mnuSearchArtist Or Item Is Main.mnuSearchTitle
         Next
@@ -207,7 +207,7 @@ Public Class LibraryTests
         MakeTracks()
         Main.ScanFolderIntoCase(Tracks)
         Main.SaveCase("Named")
-        Pump(Function() _SearchDB.SearchTable.Select("Case = 'Named' AND Media <> 'INACTIVE'").Length = 3 And Not Main.IsSearchBusy())
+        Pump(Function() Not Main.IsSearchBusy() AndAlso _SearchDB.SearchTable.Select("Case = 'Named' AND Media <> 'INACTIVE'").Length = 3)
 
         Main.ScanCaseByNamingConvention(False)
         Pump(Function() Main.lblStatus.Text = "Named: 3 tracks")
