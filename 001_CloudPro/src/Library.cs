@@ -64,7 +64,9 @@ namespace CloudPro
 
                 try
                 {
-                    sessionResponse = accountClient.LoginUser(sessionRequest);
+                    // Run on a pool thread: under Mono the call posts its reply to the caller's
+                    // SynchronizationContext, which a window's thread waiting here never runs.
+                    sessionResponse = System.Threading.Tasks.Task.Run(() => accountClient.LoginUser(sessionRequest)).GetAwaiter().GetResult();
                 }
 
                 finally
