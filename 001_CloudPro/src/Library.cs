@@ -7,6 +7,12 @@ namespace CloudPro
     public class Library
     {
         /// <summary>
+        /// Makes a service call on a pool thread and waits for it: under Mono the call posts its
+        /// reply to the caller's SynchronizationContext, which a window's thread waiting here never runs.
+        /// </summary>
+        private static T OffContext<T>(Func<T> call) => System.Threading.Tasks.Task.Run(call).GetAwaiter().GetResult();
+
+        /// <summary>
         /// Returns the catalogue address, or error text starting with "Error:- ".
         /// </summary>
         public string Get_LibraryURL(string _DeveloperKey)
@@ -23,7 +29,7 @@ namespace CloudPro
                 // still reaches the caller. Success is checked only after the client is closed.
                 try
                 {
-                    catResponse = libClient.GetCatalogURL(newCat);
+                    catResponse = OffContext(() => libClient.GetCatalogURL(newCat));
                 }
 
                 finally
@@ -64,9 +70,7 @@ namespace CloudPro
 
                 try
                 {
-                    // Run on a pool thread: under Mono the call posts its reply to the caller's
-                    // SynchronizationContext, which a window's thread waiting here never runs.
-                    sessionResponse = System.Threading.Tasks.Task.Run(() => accountClient.LoginUser(sessionRequest)).GetAwaiter().GetResult();
+                    sessionResponse = OffContext(() => accountClient.LoginUser(sessionRequest));
                 }
 
                 finally
@@ -149,7 +153,7 @@ namespace CloudPro
 
                 try
                 {
-                    FileInfo = LibraryClient.GetTrackFile(FileRequest);
+                    FileInfo = OffContext(() => LibraryClient.GetTrackFile(FileRequest));
                 }
 
                 finally
