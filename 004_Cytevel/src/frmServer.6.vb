@@ -314,7 +314,7 @@ Partial Public Class frmServer
         Dim RequestData As RequestData = data(0)
         Dim SrcDiscID As String = ""
         Dim SrcUpperDiscID As String = ""
-        Dim Track_File As String = ""
+        Dim Track_File As String = RequestData.TrackFile
         Dim Row As New Record1
         ' Both lists are shared with ProgressChanged and frmChooseTrack, so they are reset at the
         ' start of every search.
@@ -360,9 +360,10 @@ Partial Public Class frmServer
                             ' This is a case-insensitive substring test, not an exact match. An
                             ' empty requested TrackFile is found at position 1 in every path, so
                             ' it matches every row.
-                            If InStr(Trim(Row.FileName.ToLower), Trim(RequestData.TrackFile.ToLower), CompareMethod.Text) Then
+                            If InStr(Trim(Row.FileName.ToLower), Trim(Track_File.ToLower), CompareMethod.Text) Then
                                 ' The matched path is written into the copy before it is added, so
-                                ' each found entry carries its own library path.
+                                ' each found entry carries its own library path; the search key
+                                ' stays the requested name (Track_File).
                                 RequestData.TrackFile = Row.FileName
                                 Dim Found As Boolean = False
                                 For c As Integer = 0 To Found_List.Count - 1

@@ -346,6 +346,59 @@ Public Class ServerTests
     End Sub
 
     ''' <summary>
+    ''' A request by a file-name part that two tracks share opens the chooser with both, and the
+    ''' track picked there enters the rotation.
+    ''' </summary>
+    <Fact>
+    Public Sub RequestMatchingTwoTracksLetsTheHostChoose()
+        Dim Folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "CytevelServer_" & Guid.NewGuid.ToString("N"))
+        Environment.SetEnvironmentVariable("XDG_DATA_HOME", Folder)
+        ModData.Config.LibPath = ""
+        Dim Listed As Integer = 0
+        ' The chooser is modal on whichever thread the search worker reports to: picked from here.
+        Dim Picker As New Thread(Sub()
+                                     Dim Deadline As Date = Now.AddSeconds(10)
+                                     While Listed = 0 And Now < Deadline
+                                         Thread.Sleep(100)
+                                         Try
+                                             For Each Open As Form In Application.OpenForms
+                                                 Dim Chooser As frmChooseTrack = TryCast(Open, frmChooseTrack)
+                                                 If Chooser IsNot Nothing AndAlso Chooser.Visible Then
+                                                     Chooser.Invoke(Sub()
+                                                                        Listed = Chooser.lstTracks.Items.Count
+                                                                        Chooser.lstTracks.SelectedIndex = 1
+                                                                        Chooser.OK_Button.PerformClick()
+                                                                    End Sub)
+                                                     Exit For
+                                                 End If
+                                             Next
+                                         Catch ex As InvalidOperationException
+                                         End Try
+                                     End While
+                                 End Sub)
+        Picker.IsBackground = True
+        Picker.Start()
+        Dim C As Client = Nothing
+        OnUi(Sub()
+                 Main.CaseList.Rows.Clear()
+                 Main.CaseList.Rows.Add("", "Delta Duo", "Red Ride", "", "/k/Delta Duo - Red Ride.mp3", "", "", "A", "", "")
+                 Main.CaseList.Rows.Add("", "Delta Duo", "Blue Ride", "", "/k/Delta Duo - Blue Ride.mp3", "", "", "A", "", "")
+                 Main.SaveCase("Two Rides", False)
+                 Server.chkAutoAccept.Checked = True
+                 C = New Client()
+                 C.Send("<RequestSong Singer=""Jo Choose"" Artist=""Delta Duo"" Title=""Blue Ride"" FileName=""Delta Duo - ""/>")
+             End Sub)
+        Dim Added As Boolean = C.WaitFor("<Response RequestAdded=""OK""/>")
+        C.Dispose()
+        OnUi(Sub() Server.chkAutoAccept.Checked = False)
+        Assert.True(Added)
+        Assert.Equal(2, Listed)
+        Assert.Single(Rotation.Rotation_DT.Select("Singer = 'Jo Choose' AND File = '/k/Delta Duo - Blue Ride.mp3'"))
+        Environment.SetEnvironmentVariable("XDG_DATA_HOME", Nothing)
+        IO.Directory.Delete(Folder, True)
+    End Sub
+
+    ''' <summary>
     ''' The main window's flag pump tells connected clients of a track entering the rotation.
     ''' </summary>
     <Fact>
