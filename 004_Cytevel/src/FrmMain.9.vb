@@ -472,13 +472,7 @@ Partial Public Class FrmMain
         Dim Grid As DataGridView = ActiveGrid()
         If Grid.CurrentRow Is Nothing Then Exit Sub
         Dim Row As Integer = Grid.CurrentRow.Index
-        If Grid Is SingerList Then
-            LoadRotationRow(SingerList.Rows(Row))
-        ElseIf Grid Is CaseList Then
-            LoadDeck(CStr(CaseList.Item(4, Row).Value))
-        Else
-            LoadDeck(CStr(SearchList.Item(3, Row).Value))
-        End If
+        LoadListRow(Grid.CurrentRow)
         LastLoadIndex = Row
     End Sub
 

@@ -746,8 +746,8 @@ Partial Public Class FrmMain
     End Sub
 
     ''' <summary>
-    ''' Loads the file of a dropped row as LoadSelectedTrack does for its list; a rotation row sets
-    ''' its key and is the singer now performing. The drag flags are cleared.
+    ''' Loads the file of a dropped row as LoadSelectedTrack does for its list's current row; a
+    ''' rotation row sets its key and is the singer now performing. The drag flags are cleared.
     ''' </summary>
     Private Function LoadDroppedRow(ByVal e As System.Windows.Forms.DragEventArgs) As Boolean
         Dim Row As DataGridViewRow = CType(e.Data.GetData(GetType(DataGridViewRow)), DataGridViewRow)
@@ -755,6 +755,13 @@ Partial Public Class FrmMain
         SearchListDragStart = False
         CaseListDragStart = False
         If Row Is Nothing OrElse Row.Index < 0 Then Return False
+        Return LoadListRow(Row)
+    End Function
+
+    ''' <summary>
+    ''' Loads a rotation, case or search row's file; a row of any other list is left alone.
+    ''' </summary>
+    Private Function LoadListRow(ByVal Row As DataGridViewRow) As Boolean
         If Row.DataGridView Is SingerList Then
             Return LoadRotationRow(Row)
         ElseIf Row.DataGridView Is CaseList Then

@@ -57,9 +57,11 @@ Partial Public Class FrmMain
 
     ''' <summary>
     ''' The search and case lists' rows are dragged to the rotation, FrmUserDB's songs or the deck,
-    ''' which read SearchListDragStart and CaseListDragStart to know where a row comes from.
+    ''' which read SearchListDragStart and CaseListDragStart to know where a row comes from. A press
+    ''' makes the list the active one, whose row the Load button loads.
     ''' </summary>
     Private Sub TrackList_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles SearchList.MouseDown, CaseList.MouseDown
+        ActiveList = If(sender Is SearchList, ListControls.SearchList, CasesList_Active)
         If e.Button <> Windows.Forms.MouseButtons.Left Then Exit Sub
         Dim OnRow As Boolean = CType(sender, DataGridView).HitTest(e.X, e.Y).RowIndex >= 0
         If sender Is SearchList Then SearchListMouseIsDown = OnRow Else CaseListMouseIsDown = OnRow

@@ -312,6 +312,33 @@ Public Class DeckTests
         Assert.Equal(80S, Main.AudioDjStudio1.StreamVolumeLevelGet(0))
     End Sub
 
+    ''' <summary>
+    ''' After a search, a case row pressed is the one Load puts on the deck; with a background-music
+    ''' row the deck stays as it was.
+    ''' </summary>
+    <Fact>
+    Public Sub LoadTakesThePressedCaseRowAndLeavesABackgroundMusicRowAlone()
+        Dim Found As String = MakeTrack("found", 1)
+        Dim Picked As String = MakeTrack("picked", 1)
+        Main.SearchList.Rows.Add("Beta Duo", "Found", "", Found, "Case", "found.mp3", " ", "K", "")
+        Main.SearchList.CurrentCell = Main.SearchList.Item(0, 0)
+        Raise(Main.txtSearch, "OnGotFocus", EventArgs.Empty)
+        Main.CaseList.Rows.Clear()
+        Main.CaseList.Rows.Add("", "Alpha Band", "Picked", "", Picked, "", "", "A", "", "")
+        Main.CaseList.CurrentCell = Main.CaseList.Item(1, 0)
+        Raise(Main.CaseList, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+        Raise(Main.LoadSound1, "OnClick", EventArgs.Empty)
+        Assert.Equal(Picked, ModData.KJ_Player.Lastfile)
+
+        Main.BackgroundMusicList.Rows.Clear()
+        Main.BackgroundMusicList.Rows.Add("Gamma", "Tune", Found, "", "", "")
+        Main.BackgroundMusicList.CurrentCell = Main.BackgroundMusicList.Item(0, 0)
+        Raise(Main.BackgroundMusicList, "OnGotFocus", EventArgs.Empty)
+        Raise(Main.LoadSound1, "OnClick", EventArgs.Empty)
+        Assert.Equal(Picked, ModData.KJ_Player.Lastfile)
+        Main.BackgroundMusicList.Rows.Clear()
+    End Sub
+
     <Fact>
     Public Sub ARotationRowDroppedOnPlayPlaysInItsKeyAndABackgroundMusicRowIsRefused()
         Dim Track As String = MakeTrack("drop", 1)
