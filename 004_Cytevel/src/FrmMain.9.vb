@@ -41,7 +41,7 @@ Partial Public Class FrmMain
     ''' Appends one line, the date and time then the text, to Log.txt in the user's data folder.
     ''' A failed write is dropped, so logging never stops the caller.
     ''' </summary>
-    Public Sub LogFile(ByVal LogText As String)
+    Public Shared Sub LogFile(ByVal LogText As String)
         Dim FileName As String = GetUserPath.UserPath & "\" & My.Application.Info.Title & "\Log.txt"
         Try
             SyncLock LogLock
@@ -422,7 +422,7 @@ Partial Public Class FrmMain
         KjPlayerPercent = 0
         KaraokeCuePoint = 0
         sLoadedFile = FileName
-        If FileName.ToLower.EndsWith(".cbk") Then oCloud_Log.KCP_FileName = FileName : DoCloudLog = True
+        If FileName.ToLower.EndsWith(".cbk") Then oCloud_Log.KCP_FileName = FileName
 
         ExtractTag.GetTag(AudioFile, False)
         Dim TitleText As String = IO.Path.GetFileNameWithoutExtension(FileName)
@@ -544,6 +544,8 @@ Partial Public Class FrmMain
             AudioDjStudio1.ResumeSound(0)
         Else
             AudioDjStudio1.PlaySound(0)
+            ' A cloud track counts as played each time it starts, not when it resumes.
+            If sLoadedFile.ToLower.EndsWith(".cbk") Then DoCloudLog = True
         End If
         Dim Position As Integer = AudioDjStudio1.GetPlaybackPosition(0)
         For Each CdgHandle As Integer In CdgHandles()

@@ -98,6 +98,7 @@ Partial Class FrmMain
             Track.SaveAs = Item.SaveAs
             Track.Path = GetUserPath.UserPath & "\" & My.Application.Info.Title & "\KCP_Temp\"
             AddHandler Track.DownloadEnded, Sub(Complete As Boolean) Ended = Complete
+            AddHandler Track.LogMessage, AddressOf LogFile
             Track.Download()
             If Ended Then Done += 1
             SyncLock KaraokeCloudPro_Downloadlist_DT

@@ -1346,6 +1346,7 @@ Module KaraokeCloudProAPI
 
                     DownType = "8"
                     Zipfile = DownloadPath & SaveAs & ".cbk"
+                    vbMakeFolder(DownloadPath)
                     EncriptStr = Encription.Encrypt(AntiCopy.GetCode("c").ToString)
                     System.Threading.Thread.Sleep(50)
                     Unzip.ZipFolder2(Zipfile, Path, EncriptStr)

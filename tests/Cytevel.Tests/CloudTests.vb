@@ -88,16 +88,19 @@ Public Class CloudTests
     End Sub
 
     ''' <summary>
-    ''' Retrieves a cloud track as a paid user; the .cbk the download wrote. The program runs the
-    ''' download off its window's thread, so it is called before a window is started here.
+    ''' Retrieves a cloud track as a paid new user into the Save To folder the cloud window reads
+    ''' (not made yet); the .cbk the download wrote. The program runs the download off its window's
+    ''' thread, so it is called before a window is started here.
     ''' </summary>
     Private Function Retrieve(ByVal SaveAs As String) As String
         Call New CaseBuilder().BuildCase()
         File.WriteAllText(Path.Combine(Paid, "demo"), "")
         Assert.True(LogIn("demo", "demo123"))
+        GetSubscription()
+        KaraokeCloudProAPI.DownloadPath = Subscription.SaveTo & "\"
         FrmMain.QueueCloudTrack(SaveAs)
         Assert.Equal(1, FrmMain.DownloadQueuedTracks(Nothing))
-        Return Path.Combine(Folder, SaveAs & ".cbk")
+        Return Path.Combine(Folder, "Karaoke Cloud Pro", SaveAs & ".cbk")
     End Function
 
     <Fact>
@@ -174,6 +177,17 @@ Public Class CloudTests
     End Sub
 
     <Fact>
+    Public Sub ARetrievalWithTheServiceStoppedNamesItsCauseInTheLog()
+        Call New CaseBuilder().BuildCase()
+        Assert.True(LogIn("demo", "demo123"))
+        Services.Kill()
+        Services.WaitForExit()
+        FrmMain.QueueCloudTrack("SC100101 - The Test Tones - Middle A")
+        Assert.Equal(0, FrmMain.DownloadQueuedTracks(Nothing))
+        Assert.Contains(">> TrackIsAvailable Error", File.ReadAllText(Path.Combine(Folder, "Cytevel", "Log.txt")))
+    End Sub
+
+    <Fact>
     Public Sub ARetrievedCbkLoadsOnTheDeckWithItsGraphics()
         Dim Cbk As String = Retrieve("SC100101 - The Test Tones - Middle A")
         Dim Main As FrmMain = StartProgram()
@@ -190,15 +204,23 @@ Public Class CloudTests
     Public Sub APlayedCbkRaisesItsPlayCountOnTheService()
         Dim Cbk As String = Retrieve("SC100101 - The Test Tones - Middle A")
         Dim Main As FrmMain = StartProgram()
+        Dim Tick As Action = Sub() Main.ScreenTimer.GetType.GetMethod("OnTick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Main.ScreenTimer, New Object() {EventArgs.Empty})
+        ' The log keys a track by its InternalID with "-" before the last character, the catalogue's
+        ' own id; adding 0 answers the count.
+        Dim Count As Func(Of String) = Function() New Net.WebClient().DownloadString(Global.Cytevel.My.MySettings.Default.CloudProServerURL & "increment_playcount.php?internalid=SC10010-1&playcount=0")
         Try
+            ' A load alone is no play; each start is one, a resume after a pause is not.
+            Main.LoadPlayer1(Cbk)
+            Tick()
+            Assert.Equal("0", Count())
             For Play As Integer = 1 To 2
-                Main.LoadPlayer1(Cbk)
-                Main.ScreenTimer.GetType.GetMethod("OnTick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Main.ScreenTimer, New Object() {EventArgs.Empty})
+                Main.Play1.PerformClick()
+                Main.Play1.PerformClick()
+                Main.Play1.PerformClick()
+                Tick()
+                Main.Stop1.PerformClick()
             Next
-            ' The log keys a track by its InternalID with "-" before the last character; adding 0 answers the count.
-            Using Client As New Net.WebClient
-                Assert.Equal("2", Client.DownloadString(Global.Cytevel.My.MySettings.Default.CloudProServerURL & "increment_playcount.php?internalid=SC10010-1&playcount=0"))
-            End Using
+            Assert.Equal("2", Count())
         Finally
             Main.Close()
         End Try
