@@ -318,31 +318,42 @@ Public Class ServerTests
     End Sub
 
     ''' <summary>
-    ''' A fresh user's request by file name alone is found in a case the program saved and
-    ''' auto-accepted.
+    ''' Saves a case of these tracks (artist, title, file) for a fresh user, sends the request
+    ''' with auto-accept on and tells whether the client was told it was added.
     ''' </summary>
-    <Fact>
-    Public Sub RequestByFileNameIsFoundInASavedCase()
+    Private Shared Function AddedFromASavedCase(ByVal Request As String, ByVal ParamArray Tracks As String()()) As Boolean
         Dim Folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "CytevelServer_" & Guid.NewGuid.ToString("N"))
         Environment.SetEnvironmentVariable("XDG_DATA_HOME", Folder)
         ModData.Config.LibPath = ""
         Dim C As Client = Nothing
         OnUi(Sub()
                  Main.CaseList.Rows.Clear()
-                 Main.CaseList.Rows.Add("", "Gamma Trio", "Night Ride", "", "/k/Gamma Trio - Night Ride.mp3", "", "", "A", "", "")
+                 For Each Track As String() In Tracks
+                     Main.CaseList.Rows.Add("", Track(0), Track(1), "", Track(2), "", "", "A", "", "")
+                 Next
                  Main.SaveCase("Remote Songs", False)
                  Server.chkAutoAccept.Checked = True
                  C = New Client()
-                 C.Send("<RequestSong Singer=""Gus File"" Artist=""Gamma Trio"" Title=""Night Ride"" FileName=""Gamma Trio - Night Ride.mp3""/>")
+                 C.Send(Request)
              End Sub)
         ' The search worker reports through Mono's one WinForms context, made on whichever thread
         ' made the first control: this one too is pumped while waiting.
         Dim Added As Boolean = C.WaitFor("<Response RequestAdded=""OK""/>")
         C.Dispose()
         OnUi(Sub() Server.chkAutoAccept.Checked = False)
-        Assert.True(Added)
         Environment.SetEnvironmentVariable("XDG_DATA_HOME", Nothing)
         IO.Directory.Delete(Folder, True)
+        Return Added
+    End Function
+
+    ''' <summary>
+    ''' A fresh user's request by file name alone is found in a case the program saved and
+    ''' auto-accepted.
+    ''' </summary>
+    <Fact>
+    Public Sub RequestByFileNameIsFoundInASavedCase()
+        Assert.True(AddedFromASavedCase("<RequestSong Singer=""Gus File"" Artist=""Gamma Trio"" Title=""Night Ride"" FileName=""Gamma Trio - Night Ride.mp3""/>",
+                                        {"Gamma Trio", "Night Ride", "/k/Gamma Trio - Night Ride.mp3"}))
     End Sub
 
     ''' <summary>
@@ -351,9 +362,6 @@ Public Class ServerTests
     ''' </summary>
     <Fact>
     Public Sub RequestMatchingTwoTracksLetsTheHostChoose()
-        Dim Folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "CytevelServer_" & Guid.NewGuid.ToString("N"))
-        Environment.SetEnvironmentVariable("XDG_DATA_HOME", Folder)
-        ModData.Config.LibPath = ""
         Dim Listed As Integer = 0
         ' The chooser is modal on whichever thread the search worker reports to: picked from here.
         Dim Picker As New Thread(Sub()
@@ -378,24 +386,10 @@ Public Class ServerTests
                                  End Sub)
         Picker.IsBackground = True
         Picker.Start()
-        Dim C As Client = Nothing
-        OnUi(Sub()
-                 Main.CaseList.Rows.Clear()
-                 Main.CaseList.Rows.Add("", "Delta Duo", "Red Ride", "", "/k/Delta Duo - Red Ride.mp3", "", "", "A", "", "")
-                 Main.CaseList.Rows.Add("", "Delta Duo", "Blue Ride", "", "/k/Delta Duo - Blue Ride.mp3", "", "", "A", "", "")
-                 Main.SaveCase("Two Rides", False)
-                 Server.chkAutoAccept.Checked = True
-                 C = New Client()
-                 C.Send("<RequestSong Singer=""Jo Choose"" Artist=""Delta Duo"" Title=""Blue Ride"" FileName=""Delta Duo - ""/>")
-             End Sub)
-        Dim Added As Boolean = C.WaitFor("<Response RequestAdded=""OK""/>")
-        C.Dispose()
-        OnUi(Sub() Server.chkAutoAccept.Checked = False)
-        Assert.True(Added)
+        Assert.True(AddedFromASavedCase("<RequestSong Singer=""Jo Choose"" Artist=""Delta Duo"" Title=""Blue Ride"" FileName=""Delta Duo - ""/>",
+                                        {"Delta Duo", "Red Ride", "/k/Delta Duo - Red Ride.mp3"}, {"Delta Duo", "Blue Ride", "/k/Delta Duo - Blue Ride.mp3"}))
         Assert.Equal(2, Listed)
         Assert.Single(Rotation.Rotation_DT.Select("Singer = 'Jo Choose' AND File = '/k/Delta Duo - Blue Ride.mp3'"))
-        Environment.SetEnvironmentVariable("XDG_DATA_HOME", Nothing)
-        IO.Directory.Delete(Folder, True)
     End Sub
 
     ''' <summary>
