@@ -76,18 +76,6 @@ Public Class CloudTests
     End Function
 
     ''' <summary>
-    ''' Runs the window's messages until Done holds (at most 20 s).
-    ''' </summary>
-    Private Shared Sub Pump(ByVal Done As Func(Of Boolean))
-        Dim Limit As Date = Now.AddSeconds(20)
-        Do Until Done() Or Now > Limit
-            Application.DoEvents()
-            Threading.Thread.Sleep(10)
-        Loop
-        Application.DoEvents()
-    End Sub
-
-    ''' <summary>
     ''' Retrieves a cloud track as a paid new user into the Save To folder the cloud window reads
     ''' (not made yet); the .cbk the download wrote. The program runs the download off its window's
     ''' thread, so it is called before a window is started here.

@@ -39,18 +39,6 @@ Public Class LibraryTests
         End Try
     End Sub
 
-    ''' <summary>
-    ''' Runs the window's messages until Done holds (at most 20 s).
-    ''' </summary>
-    Private Shared Sub Pump(ByVal Done As Func(Of Boolean))
-        Dim Limit As Date = Now.AddSeconds(20)
-        Do Until Done() Or Now > Limit
-            Application.DoEvents()
-            Thread.Sleep(10)
-        Loop
-        Application.DoEvents()
-    End Sub
-
     Private Function MakeTrack(ByVal Name As String) As String
         Dim FileName As String = Path.Combine(Tracks, Name)
         File.WriteAllBytes(FileName, New Byte(127) {})
