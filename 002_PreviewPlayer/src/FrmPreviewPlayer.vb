@@ -76,10 +76,11 @@ Public Class FrmPreviewPlayer
 
     End Sub
     Public Function PathExists(ByVal path As String) As Boolean
-        Dim fileRequest As System.Net.HttpWebRequest = System.Net.WebRequest.Create(path)
+        Dim fileRequest As System.Net.HttpWebRequest = Nothing
         Dim fileResponse As System.Net.HttpWebResponse = Nothing
         PathExists = False
         Try
+            fileRequest = System.Net.WebRequest.Create(path)
             fileRequest.Timeout = 5000
             ' GetResponse throws on timeout and on error statuses, and the Catch turns either into
             ' False.
@@ -90,6 +91,10 @@ Public Class FrmPreviewPlayer
             End If
         Catch
             Exit Function
+        Finally
+            If fileResponse IsNot Nothing Then
+                fileResponse.Close()
+            End If
         End Try
 
     End Function
@@ -133,6 +138,7 @@ Public Class FrmPreviewPlayer
            As New LinearGradientBrush(rBackGround, Color.Black, _
                BackColor, LinearGradientMode.Vertical)
         e.Graphics.FillRectangle(myLinearGradientBrush, rBackGround)
+        myLinearGradientBrush.Dispose()
     End Sub
 
 
