@@ -366,7 +366,7 @@ Module XMLConfig
 					Kill(FileName)
 				End If
 				FileOpen(FileNum, FileName, OpenMode.Binary)
-				FilePut(FileNum, xx.ToString, , False)
+				FilePut(FileNum, Encoding.UTF8.GetBytes(xx.ToString), , False)
 				Dim fn() As Integer = {FileNum}
 				FileClose(fn)
 			End If
