@@ -92,9 +92,8 @@ Module CaseScanner
             Next
 
             For Each fil In dir.GetFiles
-                ' Any file whose full path contains .krc is scanned, including names like
-                ' x.krc.bak and files in folders whose name contains .krc.
-                If InStr(fil.FullName.ToLower, ".krc", CompareMethod.Text) Then
+                ' Only files whose extension is .krc are scanned.
+                If String.Compare(fil.Extension, ".krc", True) = 0 Then
                     ' ScanCase clears this flag before returning, so the wait only matters when
                     ' another thread is inside ScanCase on this instance.
                     Do While ScaningCase
@@ -114,7 +113,7 @@ Module CaseScanner
         Private Sub ScanCase(ByVal LoadFile As String)
             ScaningCase = True
             Dim TheFile As Single
-            Dim LoadFileStream As IO.FileStream
+            Dim LoadFileStream As IO.FileStream = Nothing
             Dim SileFileReader As IO.StreamReader
             Dim Reader As IO.BinaryReader
             Dim badtracky As String = ""
@@ -247,6 +246,7 @@ Module CaseScanner
                 LoadFileStream.Dispose()
                 ScaningCase = False
             Catch ex As Exception
+                If LoadFileStream IsNot Nothing Then LoadFileStream.Close()
                 ScaningCase = False
             End Try
 
