@@ -59,12 +59,12 @@ Partial Class Cloud_Log
                     Next
                 End Using
             Catch
-
+                Return False
             End Try
-            ' This is cleared even when the write throws, so nothing is saved again until the next
-            ' update marks the log dirty.
+            ' This is cleared only after a successful write, so a failed save is tried again.
             DataToSave = False
         End If
+        Return True
 
     End Function
 
@@ -78,13 +78,13 @@ Partial Class Cloud_Log
 
                 With New KaraokeCloudProAPI.DownloadTrack
                     Dim kcpfile As New System.IO.FileInfo(KCP_FileName)
-                    ' The name must split into at least three parts on " - ". For example, "Artist
+                    ' The name must split into at least two parts on " - ". For example, "Artist
                     ' - Title - ID.cbk" gives Artist, Title and ID. The genre prefixes become
                     ' "Gospel: " and similar, so they do not split.
                     Dim lines() As String = kcpfile.Name.Replace(".cbk", "").Replace(".CBK", "").Replace(vbTab, " ").Replace("Gospel - ", "Gospel: ").Replace("Irish - ", "Irish: ").Replace("Broadway - ", "Broadway: ").Split(New String() {" - "}, StringSplitOptions.None)
                     Dim artistname As String = lines(0).Trim
                     Dim trackname As String = lines(1).Trim
-                    Dim trackid As String = lines(2).Trim
+                    Dim trackid As String = If(lines.Length > 2, lines(2).Trim, "")
                     Dim serverid As String = .GetSongID(artistname).ToString
                     ' The lookup key is the artist with "-" before its last character, as in
                     ' "ABBA" to "ABB-A". An empty artist throws here.
