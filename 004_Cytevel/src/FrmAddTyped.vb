@@ -61,6 +61,7 @@ Public Class FrmAddTyped
             ' The length is the 1-based position of the CrLf, so the selection keeps the line's
             ' CR. For "Rock" + CrLf, InStr gives 5.
             txtParser.SelectionLength = InStr(1, txtParser.Text, vbCrLf, CompareMethod.Text)
+            If txtParser.SelectionLength = 0 Then txtParser.SelectionLength = Len(txtParser.Text)
             lstGenre.Items.Add(TextStuff.Strip((txtParser.SelectedText)))
             ' Deleting the selected text moves the next line to the front for the next pass.
             txtParser.SelectedText = ""
