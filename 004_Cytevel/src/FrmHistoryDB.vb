@@ -73,6 +73,7 @@ Public Class FrmHistoryDB
         ' Vertical gradient from black at the top to the form's BackColor at the bottom.
         BackgroundColor = New System.Drawing.Drawing2D.LinearGradientBrush(rBackFill, Color.Black, endColor, System.Drawing.Drawing2D.LinearGradientMode.Vertical)
         e.Graphics.FillRectangle(BackgroundColor, rBackFill)
+        BackgroundColor.Dispose()
     End Sub
     Public Sub SaveHistory(ByVal SRTCase As String)
         Dim FNum As Short, sTemp As Single
@@ -279,7 +280,7 @@ ErrorHandler:
         sFileName = SingerList.Item(2, SingerList.CurrentRow.Index).Value.ToString
         sSingerKey = SingerList.Item(3, SingerList.CurrentRow.Index).Value.ToString
         SSourceInCase = SingerList.Item(5, SingerList.CurrentRow.Index).Value.ToString
-        sStartSongTime = SingerList.Item(6, SingerList.CurrentRow.Index).Value.ToString
+        sStartSongTime = Convert.ToString(SingerList.Item(6, SingerList.CurrentRow.Index).Value)
         sMediaLen = ""
         sRecordingTime = ""
         sTag3 = ""

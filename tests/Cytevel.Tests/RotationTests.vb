@@ -206,6 +206,7 @@ Public Class RotationJobTests
         Assert.Equal("Eve", Singers())
         Assert.Equal("Abba - Waterloo", CStr(Main.SingerList.Item(1, 0).Value))
         Assert.Equal("1.00", CStr(Main.SingerList.Item(3, 0).Value))
+        Assert.Equal("Pop", CStr(Main.SingerList.Item(4, 0).Value))
     End Sub
 
     <Fact>
