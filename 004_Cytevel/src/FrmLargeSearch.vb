@@ -80,6 +80,7 @@ Public Class FrmLargeSearch
         ' The gradient runs from black at the top to BackColor at the bottom.
         LGB = New System.Drawing.Drawing2D.LinearGradientBrush(LGR, Color.Black, Me.BackColor, Drawing2D.LinearGradientMode.Vertical)
         e.Graphics.FillRectangle(LGB, LGR)
+        LGB.Dispose()
     End Sub
 
     Private Sub Panel1_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Panel1.Resize
@@ -108,6 +109,7 @@ Public Class FrmLargeSearch
         Dim LGR As New Rectangle(0, 0, Me.Width, Me.Height)
         LGB = New System.Drawing.Drawing2D.LinearGradientBrush(LGR, Color.Black, Me.BackColor, Drawing2D.LinearGradientMode.Vertical)
         e.Graphics.FillRectangle(LGB, LGR)
+        LGB.Dispose()
     End Sub
 
     Private Sub txtSearch_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSearch.Click
