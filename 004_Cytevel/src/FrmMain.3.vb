@@ -108,7 +108,9 @@ Partial Public Class FrmMain
         strApplicationPath = System.Windows.Forms.Application.StartupPath.ToString()
         ' vcstring starts with a slash, so plain concatenation forms the path. A missing file
         ' throws here.
-        image = New System.Drawing.Bitmap(System.Drawing.Image.FromFile(strApplicationPath + vcstring))
+        Using srcImage As System.Drawing.Image = System.Drawing.Image.FromFile(strApplicationPath + vcstring)
+            image = New System.Drawing.Bitmap(srcImage)
+        End Using
         Me.iltKnob.Images.Clear()
         ' AddStrip cuts the bitmap into frames of the list's ImageSize width. The strip's width
         ' must be a whole multiple of that width, or AddStrip throws.
