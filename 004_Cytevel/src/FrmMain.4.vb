@@ -1555,7 +1555,11 @@ Partial Public Class FrmMain
                     Min1.Image = imgMin_Max_Exit_Menu.Images(1)
                     Min1.Text = ""
                     ChkBackgroundMusic.BackgroundImage = ButtonImageList.Images(0)
-                    ChkBackgroundMusic.Image = imgMin_Max_Exit_Menu.Images(5)
+                    If ChkBackgroundMusic.Checked = True Then
+                        ChkBackgroundMusic.Image = imgMin_Max_Exit_Menu.Images(6)
+                    Else
+                        ChkBackgroundMusic.Image = imgMin_Max_Exit_Menu.Images(5)
+                    End If
                     ChkBackgroundMusic.Text = ""
                     cmdConfig.BackgroundImage = ButtonImageList.Images(0)
                     cmdConfig.Image = imgMin_Max_Exit_Menu.Images(0)
