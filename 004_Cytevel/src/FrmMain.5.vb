@@ -205,7 +205,7 @@ Partial Public Class FrmMain
                 ' background-music row, so a current row must exist.
                 If AudioDjStudio1.GetPlayerStatus(1) = CType(2, AudioDjStudio.enumPlayerStatus) Then
                     AudioDjStudio1.ResumeSound(1)
-                ElseIf (AudioDjStudio1.GetPlayerStatus(1) = CType(3, AudioDjStudio.enumPlayerStatus)) Or (AudioDjStudio1.GetPlayerStatus(1) = CType(0, AudioDjStudio.enumPlayerStatus)) Then
+                ElseIf ((AudioDjStudio1.GetPlayerStatus(1) = CType(3, AudioDjStudio.enumPlayerStatus)) Or (AudioDjStudio1.GetPlayerStatus(1) = CType(0, AudioDjStudio.enumPlayerStatus))) AndAlso BackgroundMusicList.CurrentRow IsNot Nothing Then
                     Background_VU.Value = 7
                     BM_Player.Lastfile = BackgroundMusicList.Item(4, BackgroundMusicList.CurrentRow.Index).Value.ToString
                     ' The playing file, speakers, volume and labels change only when LoadSound
@@ -271,6 +271,8 @@ Partial Public Class FrmMain
     ''' busy worker.
     ''' </summary>
     Public Sub Search()
+        ' A search still running keeps the query in the box, to be sent again when it is done.
+        If bgwSearch.IsBusy Then Exit Sub
         If Not ChkBackgroundMusic.Checked Then
             lblSearching.Visible = True
             If Len(txtSearch.Text) > 1 Then
