@@ -82,6 +82,11 @@ Skip:
             End If
         End If
         ' After the For loop, j is rc + 1, which is the last row.
+        If FrmMain.CaseList.Item ( 1 , j ).Value <> TxtArtist.Text Or FrmMain.CaseList.Item ( 2 , j ).Value <> TxtTitle.Text Then
+            If FrmMain.CaseList.Item ( 9 , j ).Value <> "New" And FrmMain.CaseList.Item ( 9 , j ).Value <> "Remove" Then
+                FrmMain.CaseList.Item ( 9 , j ).Value = "Edited"
+            End If
+        End If
         FrmMain.CaseList.Item ( 1 , j ).Value = TxtArtist.Text
         FrmMain.CaseList.Item ( 2 , j ).Value = TxtTitle.Text
         TxtTitle.Visible = True
