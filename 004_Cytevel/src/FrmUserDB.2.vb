@@ -20,6 +20,7 @@ Partial Public Class FrmUserDB
           Drawing2D.LinearGradientMode.Vertical)
 
         e.Graphics.FillRectangle(MyBrush, MyRect)
+        MyBrush.Dispose()
     End Sub
 #End Region
 
