@@ -97,6 +97,7 @@ Partial Public Class FrmUserDB
             e.Graphics.DrawString(SingerLst.Items(e.Index).ToString, e.Font, ForeColour, e.Bounds, StringFormat.GenericDefault)
         Catch
         End Try
+        If ForeColour IsNot Brushes.Black AndAlso ForeColour IsNot Brushes.Peru AndAlso ForeColour IsNot Brushes.White Then ForeColour.Dispose()
 
     End Sub
 
@@ -292,9 +293,10 @@ Partial Public Class FrmUserDB
                     End If
                 End If
             End If
-            ' Other handlers can run during the load. LoadingSingerData stays True until the end
-            ' of this method.
+            ' Other handlers can run during the load. A nested load that has finished clears
+            ' LoadingSingerData, and this load then stops.
             Application.DoEvents()
+            If Not LoadingSingerData Then Exit Sub
         Next
 
         ' A banned singer's songs are shown, but the grid and all edit controls are disabled.
@@ -702,7 +704,7 @@ Partial Public Class FrmUserDB
                 ' sat above it. Either way the dragged row lands directly above the drop target:
                 ' with S at 1 and T at 3, [0,S,2,T,4] becomes [0,2,S,T,4]. The dragged row must
                 ' belong to this grid for Insert to accept it.
-                If OtherRow.Index <> ObjSourceGrid.Index Then
+                If ObjSourceGrid IsNot Nothing AndAlso OtherRow.Index <> ObjSourceGrid.Index Then
                     Me.SongList.Rows.RemoveAt(ObjSourceGrid.Index)
                     Me.SongList.Rows.Insert(OtherRow.Index, ObjSourceGrid)
 
