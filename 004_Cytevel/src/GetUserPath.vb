@@ -136,7 +136,7 @@ Module GetUserPath
 					Case 90
 						Return "WinME"
 					Case Else
-						Return "Unknown Win32S"
+						Return "Unknown Win32Windows"
 				End Select
 			Case PlatformID.WinCE
 				Return "Win CE"
