@@ -100,7 +100,7 @@ Module KaraokeCloudProAPI
 
     Public Sub ReadCatalogue(ByVal FileName As String)
 
-        Dim Out As New StreamReader(FileName, System.Text.Encoding.UTF7)
+        Dim Out As New StreamReader(FileName, System.Text.Encoding.UTF8)
         Dim Data As String = Out.ReadToEnd.Replace("[{", "").Replace("},", vbTab).Replace("}]", "},")
         Dim fields As String() = Data.Split(vbTab)
         Dim Temp As String
@@ -137,9 +137,9 @@ Module KaraokeCloudProAPI
                 ElseIf Line.StartsWith("InternalID:") Then
                     InternalID = Line.Split(":")(1)
                 ElseIf Line.StartsWith("ArtistName:") Then
-                    Artist = Line.Split(":")(1).Trim(" ")
+                    Artist = Line.Substring(Line.IndexOf(":") + 1).Trim(" ")
                 ElseIf Line.StartsWith("Title:") Then
-                    Title = Line.Split(":")(1).Trim(" ")
+                    Title = Line.Substring(Line.IndexOf(":") + 1).Trim(" ")
                 ElseIf Line.StartsWith("GenreName:") Then
                     Try
                         Genre = Line.Split(":")(1)

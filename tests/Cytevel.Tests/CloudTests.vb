@@ -117,6 +117,8 @@ Public Class CloudTests
         ' Track 1004 has no files on the service, so it is left out.
         Assert.Equal(New String() {"SC100101 [SC]", "SC100201 [SC]", "PRI100302 [EK]"}, Rows.Select(Function(r) r(7)).ToArray)
         Assert.Equal(New String() {"The Test Tones", "Middle A", "Pop", Folder & "\SC100101 - The Test Tones - Middle A.cbk", "KCP"}, {Rows(0)(1), Rows(0)(2), Rows(0)(3), Rows(0)(4), Rows(0)(6)})
+        ' A plus sign and a colon are kept in the names.
+        Assert.Equal(New String() {"Sample + Singers", "Low E: Blues"}, {Rows(2)(1), Rows(2)(2)})
         Main.LoadCasesTree()
         Assert.Contains("Karaoke Cloud Pro", Main.LibraryTreeView.Nodes.Cast(Of TreeNode).Select(Function(N) N.Text))
     End Sub
