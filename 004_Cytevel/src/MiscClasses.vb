@@ -49,10 +49,11 @@ Module MasterSongbookTSV
                             ' Skipped, but progress is still raised at Nxt.
                             If DBTitle.ToLower = "karaoke cloud store" Then GoTo Nxt
 
+                            Dim indb As FileStream = Nothing
                             Try
 
                                 Dim fileName As Single = FreeFile()
-                                Dim indb As New FileStream(dbFullPath, IO.FileMode.Open, FileAccess.Read)
+                                indb = New FileStream(dbFullPath, IO.FileMode.Open, FileAccess.Read)
                                 Dim br As New BinaryReader(indb)
                                 br.BaseStream.Seek(0, SeekOrigin.Begin)
                                 Dim len As Long = indb.Length
@@ -102,6 +103,8 @@ NxtRecord:
 
                             Catch
 
+                            Finally
+                                If indb IsNot Nothing Then indb.Close()
                             End Try
 
                         End If
