@@ -73,10 +73,10 @@ Module Rotation
         '--------------------------------------------------------------------
         Public Sub DoSaveDb()
             Try
-                SaveDb(CaseName, "")
+                Dim Saved As Boolean = SaveDb(CaseName, "")
                 ' SaveRorationDbDoneEvent is the delegate VB generates behind the event. It is
                 ' Nothing while no handler is attached, and RaiseEventSafe allows for that.
-                RaiseEventSafe(SaveRorationDbDoneEvent, New Object() {True})
+                RaiseEventSafe(SaveRorationDbDoneEvent, New Object() {Saved})
             Catch
                 RaiseEventSafe(SaveRorationDbDoneEvent, New Object() {False})
             End Try
@@ -389,8 +389,9 @@ Module Rotation
                         Next
                     End With
                 End Using
+                SaveDb = True
             Catch ex As Exception
-                ' Write errors are logged here and not passed on to the caller.
+                ' Write errors are logged here and reported to the caller as a False result.
                 FrmMain.LogFile(ex.ToString)
                 FrmMain.LogConsole(ex.ToString)
             End Try
