@@ -7,12 +7,12 @@ Public Class UserCollection
         MyBase.Add(gid, usr)
     End Sub
     ''' <summary>
-    ''' Tries numbers 1 to Count before the new entry is added; with "Terminal 1" and "Terminal 3"
+    ''' Tries numbers 1 to Count + 1 before the new entry is added; with "Terminal 1" and "Terminal 3"
     ''' present, yields "Terminal 2".
     ''' </summary>
     Private Function GenerateName() As String
         Dim baseName As String = "Terminal "
-        For n As Integer = 1 To Me.Count
+        For n As Integer = 1 To Me.Count + 1
             If Not HasName(baseName & n) Then
                 Return baseName & n
             End If
