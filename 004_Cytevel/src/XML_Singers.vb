@@ -15,6 +15,9 @@ Module XML_Singers
         Dim SingerFile As String = ""
         oRotation = New Rotation._Rotation 'Global rotation,_Rotation
         TmpList = oRotation.GetAllTrack(SingerName)
+        Singer_Data.Venue = ""
+        SingerFile = "<?xml version=""1.0"" encoding=""utf-8"" ?>" + vbCrLf + "<!--Singer Database-->" + vbCrLf + "<Singer>" + vbCrLf + _
+        vbTab + "<Singer_Alias>" & XMLConfig.XML_Format(SingerName) & "</Singer_Alias>"
         ' The first pass only looks for the "Singer Name Tag" row, which holds the singer's
         ' details in fixed tab columns: 2 venue, 4 times up, 6 first, 7 last, 8 phone, 9 email, 10
         ' comment.
@@ -119,7 +122,7 @@ Module XML_Singers
                     Kill(FileName)
                 End If
                 FileOpen(hold, FileName, OpenMode.Binary)
-                FilePut(hold, SingerFile)
+                FilePut(hold, System.Text.Encoding.UTF8.GetBytes(SingerFile))
                 FileClose(CInt(hold))
             End If
         Catch
