@@ -223,8 +223,8 @@ Module _SearchDB
             ' "57" makes the first blank ID "58".
             LastTrack_ID = GetMax_Track_ID()
 
-            ' Any failure stops the load quietly and keeps the rows read so far. This includes a
-            ' missing file or a line with too few fields.
+            ' Any other failure, such as a missing file, stops the load quietly and keeps the rows
+            ' read so far. A line with too few fields is skipped.
             Try
                 SearchTable.Rows.Clear()
                 Using fs As New StreamReader(_dbFileName)
@@ -252,16 +252,20 @@ Module _SearchDB
                             ' table's column order. FileName is not in the file and is derived
                             ' from FilePath. A line before any header is read as if Track_ID were
                             ' present.
-                            If Do_MakeTrack_ID = True Then
-                                TrackIndex += 1
-                                SearchTable.Rows.Add(Data(1), Data(2), Data(3), Data(5), Data(0), GetFileName(Data(5)), Data(6), Data(4), TrackIndex.ToString)
-                            Else
-                                If Data(7) = "" Then
-                                    LastTrack_ID += 1
-                                    Data(7) = LastTrack_ID
+                            Try
+                                If Do_MakeTrack_ID = True Then
+                                    TrackIndex += 1
+                                    SearchTable.Rows.Add(Data(1), Data(2), Data(3), Data(5), Data(0), GetFileName(Data(5)), Data(6), Data(4), TrackIndex.ToString)
+                                Else
+                                    If Data(7) = "" Then
+                                        LastTrack_ID += 1
+                                        Data(7) = LastTrack_ID
+                                    End If
+                                    SearchTable.Rows.Add(Data(1), Data(2), Data(3), Data(5), Data(0), GetFileName(Data(5)), Data(6), Data(4), Data(7))
                                 End If
-                                SearchTable.Rows.Add(Data(1), Data(2), Data(3), Data(5), Data(0), GetFileName(Data(5)), Data(6), Data(4), Data(7))
-                            End If
+                            Catch
+
+                            End Try
                         End If
                         LastLine = Str
                         Str = fs.ReadLine
@@ -588,7 +592,7 @@ Module _SearchDB
                                         ' a position And True (-1) stays non-zero. A field
                                         ' therefore counts only when the word is in it and its
                                         ' option holds the string "True".
-                                        If InStr(Trim(LCase(Record.Artist)), SearchWord, CompareMethod.Text) And (SearchOptions.Search_Options.Artist = "True") _
+                                        If InStr(Trim(GetAlphanumerics(Record.Artist)), SearchWord, CompareMethod.Text) And (SearchOptions.Search_Options.Artist = "True") _
                                            Or InStr(Trim(GetAlphanumerics(Record.Track)), SearchWord, CompareMethod.Text) And (SearchOptions.Search_Options.Title = "True") _
                                            Or InStr(Trim(GetAlphanumerics(Record.Genre)), SearchWord, CompareMethod.Text) And (SearchOptions.Search_Options.Genre = "True") _
                                            Or InStr(Trim(GetAlphanumerics(Record.FileName)), SearchWord, CompareMethod.Text) And (SearchOptions.Search_Options.File_Name = "True") _
@@ -598,7 +602,7 @@ Module _SearchDB
                                             Do_filter = False
                                         End If
                                     Else
-                                        If InStr(Trim(LCase(Record.Artist)), SearchWord, CompareMethod.Text) And (SearchOptions.Search_Options.Artist = "True") _
+                                        If InStr(Trim(LCase(Record.Artist.Replace("'", ""))), SearchWord, CompareMethod.Text) And (SearchOptions.Search_Options.Artist = "True") _
                                            Or InStr(Trim(LCase(Record.Track.Replace("'", ""))), SearchWord, CompareMethod.Text) And (SearchOptions.Search_Options.Title = "True") _
                                            Or InStr(Trim(LCase(Record.Genre.Replace("'", ""))), SearchWord, CompareMethod.Text) And (SearchOptions.Search_Options.Genre = "True") _
                                            Or InStr(Trim(LCase(Record.FileName.Replace("'", ""))), SearchWord, CompareMethod.Text) And (SearchOptions.Search_Options.File_Name = "True") _
@@ -734,11 +738,11 @@ Module _SearchDB
 
                             ' The whole search string must appear in one enabled field, with the
                             ' same And/Or pairing as the word search.
-                            If (InStr(Trim(LCase(Record.Artist)), LCase(TrimmedSearchString), CompareMethod.Text) And (SearchOptions.Search_Options.Artist = "True") _
-                                Or InStr(Trim(LCase(Record.Track)), LCase(TrimmedSearchString), CompareMethod.Text) And (SearchOptions.Search_Options.Title = "True") _
-                                Or InStr(Trim(LCase(Record.Genre)), LCase(TrimmedSearchString), CompareMethod.Text) And (SearchOptions.Search_Options.Genre = "True") _
-                                Or InStr(Trim(LCase(Record.FileName)), LCase(TrimmedSearchString), CompareMethod.Text) And (SearchOptions.Search_Options.File_Name = "True") _
-                                Or InStr(Trim(LCase(Record.DiscID)), LCase(TrimmedSearchString), CompareMethod.Text) And (SearchOptions.Search_Options.DiskID = "True")) Then
+                            If (InStr(Trim(GetAlphanumerics(Record.Artist)), LCase(TrimmedSearchString), CompareMethod.Text) And (SearchOptions.Search_Options.Artist = "True") _
+                                Or InStr(Trim(GetAlphanumerics(Record.Track)), LCase(TrimmedSearchString), CompareMethod.Text) And (SearchOptions.Search_Options.Title = "True") _
+                                Or InStr(Trim(GetAlphanumerics(Record.Genre)), LCase(TrimmedSearchString), CompareMethod.Text) And (SearchOptions.Search_Options.Genre = "True") _
+                                Or InStr(Trim(GetAlphanumerics(Record.FileName)), LCase(TrimmedSearchString), CompareMethod.Text) And (SearchOptions.Search_Options.File_Name = "True") _
+                                Or InStr(Trim(GetAlphanumerics(Record.DiscID)), LCase(TrimmedSearchString), CompareMethod.Text) And (SearchOptions.Search_Options.DiskID = "True")) Then
 
                                 If ModData.Config.Select_A_TrackSearchStore = True Or (LoggedIn = True And SubscriptionOK = True) Then
 
@@ -831,8 +835,8 @@ Module _SearchDB
             Dim FileToOpen As String
 
             Dim V1 As Single
-            Dim f As FileStream
-            Dim r As BinaryReader
+            Dim f As FileStream = Nothing
+            Dim r As BinaryReader = Nothing
             Dim SS As Long
 
             Dim RecrodCount As Integer = 0
@@ -884,14 +888,15 @@ Module _SearchDB
 
                 End If
 
-                CaseName = TestCommon
+                CaseName = TestCommon.Replace("''", "'")
+                FileName = CaseName
 
                 If InStr(CaseName, Chr(187), CompareMethod.Text) Then
-                    CaseName.Replace(Chr(187), "Select-A-Track\")
+                    FileName = CaseName.Replace(Chr(187) & " ", "Select-A-Track\")
                 End If
 
 
-                FileName = CaseName & ".krc"
+                FileName = FileName & ".krc"
                 FileName = SortString & FileName
                 FileToOpen = FileName
 
@@ -986,6 +991,9 @@ Module _SearchDB
 
                 RaiseEventSafe(DoUpdateSearchDB_DoneEvent, New Object() {False, ex.Message})
 
+            Finally
+                If r IsNot Nothing Then r.Close()
+                If f IsNot Nothing Then f.Close()
             End Try
 
             IsBusy = False
@@ -1071,8 +1079,8 @@ Module _SearchDB
             Dim FileToOpen As String
             Dim SqlSrringCaseName As String
             Dim V1 As Single
-            Dim f As FileStream
-            Dim r As BinaryReader
+            Dim f As FileStream = Nothing
+            Dim r As BinaryReader = Nothing
             Dim SS As Long
 
             Dim RecrodCount As Integer = 0
@@ -1199,6 +1207,9 @@ Module _SearchDB
 
                         Catch ex As Exception
 
+                        Finally
+                            If r IsNot Nothing Then r.Close()
+                            If f IsNot Nothing Then f.Close()
                         End Try
 
                     End If
@@ -1766,9 +1777,9 @@ Module _SearchDB
         End Sub
 
         ''' <summary>
-        ''' Applies queued edits newest first. Walking backwards lets each handled entry be removed
-        ''' without moving the ones still to come. Lines added while this runs land past
-        ''' LastUpdateIndex and wait for the next tick.
+        ''' Applies queued edits oldest first. Each handled entry is taken from the front of the
+        ''' queue and removed, so the ones still to come move up. Lines added while this runs land
+        ''' past LastUpdateIndex and wait for the next tick.
         ''' </summary>
         Public Sub UpdateDatabase()
 
@@ -1783,12 +1794,12 @@ Module _SearchDB
 
             TrackUpdateBusy = True
 
-            For Index As Integer = LastUpdateIndex To 0 Step -1
+            For Index As Integer = 0 To LastUpdateIndex
 
                 Dim Data() As String = New String() {}
                 Dim CaseName As String
 
-                Data = TrackUpdateData(Index).Split(CChar(vbTab))
+                Data = TrackUpdateData(0).Split(CChar(vbTab))
 
                 CaseName = Data(0)
                 TrackData.Artist = Data(1)
@@ -1814,7 +1825,7 @@ Module _SearchDB
 
                     ' Matching is by FilePath alone across every case. An "Edited" entry therefore
                     ' rewrites that track in every case that lists the same file.
-                    For Each Drow As DataRow In SearchTable.Rows
+                    For Each Drow As DataRow In SearchTable.Select()
 
                         If Drow("FilePath") = TrackData.FilePath Then
 
@@ -1906,7 +1917,7 @@ Module _SearchDB
 
                     ' The entry is dropped even when applying it threw, so a failing edit is not
                     ' retried.
-                    TrackUpdateData.Remove(TrackUpdateData(Index))
+                    TrackUpdateData.RemoveAt(0)
 
                 Catch ex As Exception
 

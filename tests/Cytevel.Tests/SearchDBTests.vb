@@ -14,11 +14,13 @@ Public Class SearchDBTests
         File.WriteAllLines(Db, {
             String.Join(vbTab, "Case", "Artist", "Title", "Genre", "DiscID", "FilePath", "MediaType", "Track_ID", "DB_ID=5"),
             String.Join(vbTab, "Pop Hits", "Abba", "Waterloo", "Pop", "SF001", "C:\Songs\Waterloo.cdg", "K", "11"),
+            String.Join(vbTab, "Pop Hits", "Abba", "Mamma Mia"),
             String.Join(vbTab, "Rock", "Queen", "Bohemian Rhapsody", "Rock", "SF002", "C:\Songs\Rhapsody.cdg", "K", "12")})
         Dim Search As New _SearchDB.SearchDB
         Search.dbFileName = Db
         Search.Load_SearchDatatable()
 
+        ' The line cut short is skipped, and the track after it still loads.
         Dim Found As _SearchDB.SearchRecord = _SearchDB.Get_TrackData_From_Track_ID("12")
 
         Assert.Equal("Queen", Found.Artist)
