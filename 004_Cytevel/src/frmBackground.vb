@@ -102,9 +102,16 @@ Public Class frmBackground
         With CommonDialog1Open
             .Filter = "Image Files (*.bmp; *.jpg; *.gif; *.tiff; *.png) | *.bmp;*.jpg;*.gif;*.tiff;*.png"
             If .ShowDialog() = Windows.Forms.DialogResult.OK Then
+                Dim NewImage As Image
+                Try
+                    NewImage = Image.FromFile(.FileName)
+                Catch
+                    MsgBox("The selected file cannot be loaded as an image.", vbOKOnly + vbInformation, "Error Loading Image")
+                    Exit Sub
+                End Try
                 ImageFile = .FileName
                 pbxBackgroundThum.BackgroundImageLayout = ImageLayout.Zoom
-                pbxBackgroundThum.BackgroundImage = Image.FromFile(ImageFile) 'Put the background picture thumnail in
+                ReplaceThumbnail(NewImage) 'Put the background picture thumnail in
                 ToolTip1.SetToolTip(pbxBackgroundThum, ImageFile)
             End If
         End With
@@ -116,13 +123,25 @@ Public Class frmBackground
         Dim ImageFile As String = My.Application.Info.DirectoryPath & "/Grafix/DefaultBackground.png"
         If File_Exists(ImageFile, False) Then
             pbxBackgroundThum.BackgroundImageLayout = ImageLayout.Zoom
-            pbxBackgroundThum.BackgroundImage = Image.FromFile(ImageFile) 'Put the background picture thumnail in
+            ReplaceThumbnail(Image.FromFile(ImageFile)) 'Put the background picture thumnail in
             ToolTip1.SetToolTip(pbxBackgroundThum, ImageFile)
             Me.ImageFile = ImageFile
         Else
             MsgBox("The default Image cannot be found.", vbOKOnly + vbInformation, "Error Loading Image")
             Me.ImageFile = ""
+            ReplaceThumbnail(Nothing)
+            ToolTip1.SetToolTip(pbxBackgroundThum, "")
         End If
+    End Sub
+
+    Private Sub ReplaceThumbnail(NewImage As Image)
+        Dim OldImage As Image = pbxBackgroundThum.BackgroundImage
+        pbxBackgroundThum.BackgroundImage = NewImage
+        If OldImage IsNot Nothing Then OldImage.Dispose()
+    End Sub
+
+    Private Sub frmBackground_Disposed(sender As Object, e As EventArgs) Handles MyBase.Disposed
+        If pbxBackgroundThum.BackgroundImage IsNot Nothing Then pbxBackgroundThum.BackgroundImage.Dispose()
     End Sub
     Private Sub btnSingersListColourSet_Click(sender As Object, e As EventArgs) Handles btnSingersListColourSet.Click
         ColorDialog1.Color = StringToColor(Singer_MessageList_Color)
