@@ -30,6 +30,7 @@ Partial Public Class frmBackgroundImageAndTicker
         Dim gradient_rectangle = New Rectangle(0, 0, Width, Height)
         Dim mBrush As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(gradient_rectangle, Color.Black, Me.BackColor, System.Drawing.Drawing2D.LinearGradientMode.Vertical)
         e.Graphics.FillRectangle(mBrush, gradient_rectangle)
+        mBrush.Dispose()
     End Sub
 
     Private Sub mnuClearList_Click(sender As Object, e As EventArgs) Handles mnuClearList.Click
@@ -73,7 +74,9 @@ Partial Public Class frmBackgroundImageAndTicker
             If Basicfunctions.File_Exists(ImagePath, False) = True Then
                 Dim TempImage As System.Drawing.Image
                 ' The 25x25 thumbnail matches the width of the Image column.
-                TempImage = ResizeImage(System.Drawing.Image.FromFile(ImagePath), 25, 25)
+                Using SourceImage As System.Drawing.Image = System.Drawing.Image.FromFile(ImagePath)
+                    TempImage = ResizeImage(SourceImage, 25, 25)
+                End Using
                 dgvBackgrounds.Rows(dgvBackgrounds.RowCount - 1).Cells(1).Value = TempImage
             Else
                 dgvBackgrounds.Rows(dgvBackgrounds.RowCount - 1).Cells(1).Value = Nothing
@@ -180,13 +183,12 @@ Partial Public Class frmBackgroundImageAndTicker
                 row.Cells(0).Selected = True
                 Try
                     If dgvBackgrounds.SelectedRows.Count >= 0 Then
-                        Dim ImagePath As String = CStr(dgvBackgrounds.CurrentRow.Cells(3).Value)
+                        Dim ImagePath As String = CStr(row.Cells(3).Value)
                         If Basicfunctions.File_Exists(ImagePath, False) = True Then
-                            Dim TickerImage As System.Drawing.Image = System.Drawing.Image.FromFile(CStr(dgvBackgrounds.CurrentRow.Cells(3).Value))
-                            pbxImageViewer.BackgroundImage = TickerImage
+                            ShowPreviewImage(ImagePath)
                             ' SelectedSlide is the row CellMouseLeave restores the preview to. It
                             ' changes here only when the default's image file exists.
-                            SelectedSlide = dgvBackgrounds.CurrentRow.Index
+                            SelectedSlide = row.Index
                             lblTicker.BackColor = StringToColor(TickerBack)
                             lblTicker.ForeColor = StringToColor(TxtColor)
                             lblList.ForeColor = StringToColor(LCColour)
@@ -260,7 +262,7 @@ Partial Public Class frmBackgroundImageAndTicker
                 End If
                 IO.Directory.CreateDirectory(Slidepath) ' Nothing else makes the folder for a new user.
                 FileOpen(fn, FilePath, OpenMode.Binary) ' Create or open file.
-                FilePut(fn, DataToWrite.ToString)
+                FilePut(fn, System.Text.Encoding.UTF8.GetBytes(DataToWrite.ToString))
                 FileClose(fn)
             End If
         Catch
@@ -345,7 +347,9 @@ Partial Public Class frmBackgroundImageAndTicker
                             Dim ImagePath As String = Background
                             If Basicfunctions.File_Exists(ImagePath, False) = True Then
                                 Dim TempImage As System.Drawing.Image
-                                TempImage = ResizeImage(System.Drawing.Image.FromFile(ImagePath), 25, 25)
+                                Using SourceImage As System.Drawing.Image = System.Drawing.Image.FromFile(ImagePath)
+                                    TempImage = ResizeImage(SourceImage, 25, 25)
+                                End Using
                                 dgvBackgrounds.Rows(dgvBackgrounds.RowCount - 1).Cells(1).Value = TempImage
                             Else
                                 dgvBackgrounds.Rows(dgvBackgrounds.RowCount - 1).Cells(1).Value = Nothing
@@ -616,7 +620,9 @@ Partial Public Class frmBackgroundImageAndTicker
             Dim ImagePath As String = frmBackground.ImageFile
             If Basicfunctions.File_Exists(ImagePath, False) = True Then
                 Dim TempImage As System.Drawing.Image
-                TempImage = ResizeImage(System.Drawing.Image.FromFile(ImagePath), 25, 25)
+                Using SourceImage As System.Drawing.Image = System.Drawing.Image.FromFile(ImagePath)
+                    TempImage = ResizeImage(SourceImage, 25, 25)
+                End Using
                 dgvBackgrounds.CurrentRow.Cells(1).Value = TempImage
             Else
                 dgvBackgrounds.CurrentRow.Cells(1).Value = Nothing
@@ -733,8 +739,13 @@ Partial Public Class frmBackgroundImageAndTicker
         If e.RowIndex >= 0 Then
             Dim ImagePath As String = CStr(dgvBackgrounds.Rows(e.RowIndex).Cells(3).Value)
             If Basicfunctions.File_Exists(ImagePath, False) = True Then
-                Form3.BackgroundImage = System.Drawing.Image.FromFile(ImagePath)
-                Form3.pbxBackground.Image = System.Drawing.Image.FromFile(ImagePath)
+                Dim OldBackground As System.Drawing.Image = Form3.BackgroundImage
+                Dim OldPicture As System.Drawing.Image = Form3.pbxBackground.Image
+                Dim NewImage As System.Drawing.Image = System.Drawing.Image.FromFile(ImagePath)
+                Form3.BackgroundImage = NewImage
+                Form3.pbxBackground.Image = NewImage
+                If OldPicture IsNot Nothing AndAlso OldPicture IsNot OldBackground Then OldPicture.Dispose()
+                If OldBackground IsNot Nothing Then OldBackground.Dispose()
             End If
             ' This is set even when the image file is missing, so later mouse-leaves restore this
             ' row.
@@ -753,8 +764,7 @@ Partial Public Class frmBackgroundImageAndTicker
             If e.RowIndex >= 0 Then
                 Dim ImagePath As String = CStr(dgvBackgrounds.Rows(e.RowIndex).Cells(3).Value)
                 If Basicfunctions.File_Exists(ImagePath, False) = True Then
-                    Dim TickerImage As System.Drawing.Image = System.Drawing.Image.FromFile(CStr(dgvBackgrounds.Rows(e.RowIndex).Cells(3).Value))
-                    pbxImageViewer.BackgroundImage = TickerImage
+                    ShowPreviewImage(ImagePath)
                     lblTicker.ForeColor = StringToColor(CStr(dgvBackgrounds.Rows(e.RowIndex).Cells(2).Tag))
                     lblTicker.BackColor = StringToColor(CStr(dgvBackgrounds.Rows(e.RowIndex).Cells(4).Tag))
                     lblList.ForeColor = StringToColor(CStr(dgvBackgrounds.Rows(e.RowIndex).Cells(5).Tag))
@@ -769,13 +779,21 @@ Partial Public Class frmBackgroundImageAndTicker
     ''' is left unchanged.
     ''' </summary>
     Dim SelectedSlide As Integer
+    Dim PreviewPath As String
+
+    Private Sub ShowPreviewImage(ImagePath As String)
+        If ImagePath = PreviewPath AndAlso pbxImageViewer.BackgroundImage IsNot Nothing Then Exit Sub
+        Dim OldImage As System.Drawing.Image = pbxImageViewer.BackgroundImage
+        pbxImageViewer.BackgroundImage = System.Drawing.Image.FromFile(ImagePath)
+        PreviewPath = ImagePath
+        If OldImage IsNot Nothing Then OldImage.Dispose()
+    End Sub
     Private Sub dgvBackgrounds_CellMouseLeave(sender As Object, e As DataGridViewCellEventArgs) Handles dgvBackgrounds.CellMouseLeave
         Try
             If SelectedSlide >= 0 Then
                 Dim ImagePath As String = CStr(dgvBackgrounds.Rows(SelectedSlide).Cells(3).Value)
                 If Basicfunctions.File_Exists(ImagePath, False) = True Then
-                    Dim TickerImage As System.Drawing.Image = System.Drawing.Image.FromFile(CStr(dgvBackgrounds.Rows(SelectedSlide).Cells(3).Value))
-                    pbxImageViewer.BackgroundImage = TickerImage
+                    ShowPreviewImage(ImagePath)
                     lblTicker.ForeColor = StringToColor(CStr(dgvBackgrounds.Rows(SelectedSlide).Cells(2).Tag))
                     lblTicker.BackColor = StringToColor(CStr(dgvBackgrounds.Rows(SelectedSlide).Cells(4).Tag))
                     lblList.ForeColor = StringToColor(CStr(dgvBackgrounds.Rows(SelectedSlide).Cells(5).Tag))
