@@ -20,7 +20,7 @@ Public Class frmCDG_Options
         Me.Icon = FrmMain.Icon
 
         If ModData.Config.FontBold = True Then
-            Dim MyFont As New Font("Ariel", ModData.Config.FontSize * ModData.FontCorrection, FontStyle.Bold)
+            Dim MyFont As New Font("Arial", ModData.Config.FontSize * ModData.FontCorrection, FontStyle.Bold)
             BackgroundBMP_List.Font = MyFont
         Else
             Dim Myfont As New Font("Arial", ModData.Config.FontSize * ModData.FontCorrection, FontStyle.Regular)
@@ -118,6 +118,7 @@ Public Class frmCDG_Options
 
         ' Fill the form with the LinearGradientBrush.
         e.Graphics.FillRectangle(linear_brush, bounds)
+        linear_brush.Dispose()
 
     End Sub
 
@@ -164,8 +165,14 @@ Public Class frmCDG_Options
 
     Private Sub BackgroundBMP_List_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles BackgroundBMP_List.MouseLeave
 
-        If File_Exists(FrmMain.CDG_Settings.TransparencyLoadBackground, False) Then Me.PictureBox1.BackgroundImage = System.Drawing.Image.FromFile(FrmMain.CDG_Settings.TransparencyLoadBackground)
+        If File_Exists(FrmMain.CDG_Settings.TransparencyLoadBackground, False) Then SetPreviewImage(FrmMain.CDG_Settings.TransparencyLoadBackground)
 
+    End Sub
+
+    Private Sub SetPreviewImage(ByVal ImagePath As String)
+        Dim OldImage As System.Drawing.Image = Me.PictureBox1.BackgroundImage
+        Me.PictureBox1.BackgroundImage = System.Drawing.Image.FromFile(ImagePath)
+        If OldImage IsNot Nothing Then OldImage.Dispose()
     End Sub
 
     Private m_old_Row As Integer
@@ -191,11 +198,11 @@ Public Class frmCDG_Options
             ' background.
             If m_old_Row = -1 Then
 
-                If File_Exists(FrmMain.CDG_Settings.TransparencyLoadBackground, False) Then Me.PictureBox1.BackgroundImage = System.Drawing.Image.FromFile(FrmMain.CDG_Settings.TransparencyLoadBackground)
+                If File_Exists(FrmMain.CDG_Settings.TransparencyLoadBackground, False) Then SetPreviewImage(FrmMain.CDG_Settings.TransparencyLoadBackground)
 
             Else
 
-                If File_Exists(Me.BackgroundBMP_List.Rows(m_old_Row).Cells(1).Value.ToString, False) Then Me.PictureBox1.BackgroundImage = System.Drawing.Image.FromFile(Me.BackgroundBMP_List.Rows(m_old_Row).Cells(1).Value.ToString)
+                If File_Exists(Me.BackgroundBMP_List.Rows(m_old_Row).Cells(1).Value.ToString, False) Then SetPreviewImage(Me.BackgroundBMP_List.Rows(m_old_Row).Cells(1).Value.ToString)
 
             End If
 
