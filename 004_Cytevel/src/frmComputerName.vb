@@ -39,6 +39,7 @@ Public Class frmComputerName
         ' form.
         Painter = New Drawing2D.LinearGradientBrush(BackRect, Color.Black, Me.BackColor, Drawing2D.LinearGradientMode.Vertical)
         e.Graphics.FillRectangle(Painter, BackRect)
+        Painter.Dispose()
     End Sub
 #End Region
 End Class
