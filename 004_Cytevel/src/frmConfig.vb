@@ -121,7 +121,7 @@ Public Class frmConfig
                 Color8.Checked = True
             Case Else
                 Color0.Checked = True
-                ModData.Config.MenuColour = 0
+                ModData.Config.MenuColour = 4
         End Select
 
         ChkHighPrioty.Checked = ModData.Config.RunHighPrioty
@@ -187,8 +187,14 @@ Public Class frmConfig
             If cmbDevice_B.Items.Contains(ModData.Config.AudioDevice_B) = True Then
                 cmbDevice_B.SelectedItem = ModData.Config.AudioDevice_B
             Else
-                cmbDevice_B.SelectedIndex = 0
-                MsgBox("Background Audio Devices) not found, Using Default.", vbOKOnly, "Error")
+                Try
+                    cmbDevice_B.SelectedIndex = 0
+                    MsgBox("Background Audio Devices) not found, Using Default.", vbOKOnly, "Error")
+                Catch
+                    If errSC = False Then
+                        MsgBox("No Audio Playback Device(s) (Sound Card) found, Please check your Windows / Sound Card settings.", vbExclamation + vbOKOnly, "Error")
+                    End If
+                End Try
             End If
         Else
             Try
@@ -280,6 +286,7 @@ Public Class frmConfig
         Dim rect1 As New Rectangle(0, 0, Me.Width, Me.Height)
         G1 = New System.Drawing.Drawing2D.LinearGradientBrush(rect1, Me.BackColor, Color.Black, System.Drawing.Drawing2D.LinearGradientMode.Vertical)
         e.Graphics.FillRectangle(G1, rect1)
+        G1.Dispose()
         ' The separator lines are drawn onto gboxAudio at y = 74, 198 and 320, between its
         ' Karaoke, Background Music and note sections. They must move if those labels move.
         G = gboxAudio.CreateGraphics
@@ -288,6 +295,8 @@ Public Class frmConfig
         G.DrawLine(P, 3, 74, gboxAudio.Width - 5, 74)
         G.DrawLine(P, 3, 198, gboxAudio.Width - 5, 198)
         G.DrawLine(P, 3, 320, gboxAudio.Width - 5, 320)
+        P.Dispose()
+        G.Dispose()
     End Sub
 
     ''' <summary>
@@ -465,7 +474,10 @@ Public Class frmConfig
                 ' image as it was.
                 FileName = GetBackground()
                 If FileName <> "" Then
+                    Dim OldImage As System.Drawing.Image = Form3.BackgroundImage
                     Form3.BackgroundImage = System.Drawing.Image.FromFile(FileName)
+                    Form3.pbxBackground.Image = Form3.BackgroundImage
+                    If OldImage IsNot Nothing Then OldImage.Dispose()
                 End If
             End If
         Catch
