@@ -23,6 +23,7 @@ Public Class frmDuplicates
         ' Paints a vertical fade from the back colour down to black.
         sbrush = New Drawing2D.LinearGradientBrush(rectArea, Me.BackColor, Color.Black, Drawing2D.LinearGradientMode.Vertical)
         e.Graphics.FillRectangle(sbrush, rectArea)
+        sbrush.Dispose()
     End Sub
 
     Private Sub CmdOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdOK.Click
@@ -62,7 +63,7 @@ Public Class frmDuplicates
 
     ''' <summary>
     ''' After a title sort of this grid, ticks each later row whose title and artist match an
-    ''' earlier one and unticks the rest.
+    ''' earlier one and leaves the other ticks as they are.
     ''' </summary>
     Private Sub SelectRepeteRows()
         Dim intIndex1 As Integer
@@ -72,12 +73,10 @@ Public Class frmDuplicates
         For intIndex1 = 0 To CaseList.RowCount - 2
             ' Guards the inner loop when the grid holds a single row.
             If CaseList.RowCount > 1 Then
-                For intIndex2 = intIndex1 + 1 To CaseList.RowCount - 2
+                For intIndex2 = intIndex1 + 1 To CaseList.RowCount - 1
                     If CaseList.Item(2, intIndex1).Value.ToString.ToUpper = CaseList.Item(2, intIndex2).Value.ToString.ToUpper And _
                         CaseList.Item(1, intIndex1).Value.ToString.ToUpper = CaseList.Item(1, intIndex2).Value.ToString.ToUpper Then
                         CaseList.Item(7, intIndex2).Value = True
-                    Else
-                        CaseList.Item(7, intIndex2).Value = False
                     End If
                 Next
             End If
@@ -112,7 +111,7 @@ Public Class frmDuplicates
             If intIndex Mod 100 = 0 Then
                 ' Progress updates every 100 rows; with 1001 rows, row 500 shows 500 / 1000 * 100
                 ' = 50 %.
-                ProgressBar1.Value = CInt(intIndex / (FrmMain.CaseList.RowCount - 1) * 100)
+                ProgressBar1.Value = CInt(intIndex / Math.Max(FrmMain.CaseList.RowCount - 1, 1) * 100)
                 Application.DoEvents()
                 ProgressBar1.TextFormat = "Indexing Case {0} % Done"
             End If
@@ -131,23 +130,23 @@ Public Class frmDuplicates
         ProgressBar1.TextFormat = "Duplicate File Check"
         For intIndex1 = 0 To FrmMain.CaseList.RowCount - 2
             If intIndex1 Mod 100 = 0 Then
-                ProgressBar1.Value = CInt(intIndex1 / (FrmMain.CaseList.RowCount - 2) * 100)
+                ProgressBar1.Value = CInt(intIndex1 / Math.Max(FrmMain.CaseList.RowCount - 2, 1) * 100)
                 Application.DoEvents()
                 ProgressBar1.TextFormat = "Duplicate File Check {0} % Done"
             End If
             If FrmMain.CaseList.Item(4, intIndex1).Value.ToString.ToUpper = FrmMain.CaseList.Item(4, intIndex1 + 1).Value.ToString.ToUpper Then
                 blnAdded = False
                 For intIndex2 = 0 To CaseList.RowCount - 1
-                    If CaseList.Item(0, intIndex2).Value.ToString = intIndex1.ToString Then
+                    If CaseList.Item(0, intIndex2).Value.ToString = FrmMain.CaseList.Item(0, intIndex1).Value.ToString Then
                         blnAdded = True
                     End If
                 Next
                 If blnAdded = False Then
                     CaseList.Rows.Add(FrmMain.CaseList.Item(0, intIndex1).Value.ToString, FrmMain.CaseList.Item(1, intIndex1).Value.ToString, FrmMain.CaseList.Item(2, intIndex1).Value.ToString, FrmMain.CaseList.Item(3, intIndex1).Value.ToString, FrmMain.CaseList.Item(4, intIndex1).Value.ToString, FrmMain.CaseList.Item(5, intIndex1).Value.ToString, FrmMain.CaseList.Item(6, intIndex1).Value.ToString, False, FrmMain.CaseList.Item(8, intIndex1).Value.ToString)
-                    ' The second copy of a matching pair is ticked for removal, and the first is
-                    ' kept.
-                    CaseList.Rows.Add(FrmMain.CaseList.Item(0, intIndex1 + 1).Value.ToString, FrmMain.CaseList.Item(1, intIndex1 + 1).Value.ToString, FrmMain.CaseList.Item(2, intIndex1 + 1).Value.ToString, FrmMain.CaseList.Item(3, intIndex1 + 1).Value.ToString, FrmMain.CaseList.Item(4, intIndex1 + 1).Value.ToString, FrmMain.CaseList.Item(5, intIndex1 + 1).Value.ToString, FrmMain.CaseList.Item(6, intIndex1 + 1).Value.ToString, True, FrmMain.CaseList.Item(8, intIndex1 + 1).Value.ToString)
                 End If
+                ' The second copy of a matching pair is ticked for removal, and the first is
+                ' kept.
+                CaseList.Rows.Add(FrmMain.CaseList.Item(0, intIndex1 + 1).Value.ToString, FrmMain.CaseList.Item(1, intIndex1 + 1).Value.ToString, FrmMain.CaseList.Item(2, intIndex1 + 1).Value.ToString, FrmMain.CaseList.Item(3, intIndex1 + 1).Value.ToString, FrmMain.CaseList.Item(4, intIndex1 + 1).Value.ToString, FrmMain.CaseList.Item(5, intIndex1 + 1).Value.ToString, FrmMain.CaseList.Item(6, intIndex1 + 1).Value.ToString, True, FrmMain.CaseList.Item(8, intIndex1 + 1).Value.ToString)
             End If
         Next
     End Sub
@@ -167,11 +166,11 @@ Public Class frmDuplicates
         Application.DoEvents()
         For intIndex1 = 0 To FrmMain.CaseList.RowCount - 2
             If intIndex1 Mod 100 = 0 Then
-                ProgressBar1.Value = CInt(intIndex1 / (FrmMain.CaseList.RowCount - 2) * 100)
+                ProgressBar1.Value = CInt(intIndex1 / Math.Max(FrmMain.CaseList.RowCount - 2, 1) * 100)
                 ProgressBar1.TextFormat = "Duplicate Song Check {0} % Done"
                 Application.DoEvents()
             End If
-            For intIndex2 = intIndex1 + 1 To FrmMain.CaseList.RowCount - 2
+            For intIndex2 = intIndex1 + 1 To FrmMain.CaseList.RowCount - 1
                 If FrmMain.CaseList.Item(2, intIndex1).Value.ToString.ToUpper = FrmMain.CaseList.Item(2, intIndex2).Value.ToString.ToUpper And _
                     FrmMain.CaseList.Item(1, intIndex1).Value.ToString.ToUpper = FrmMain.CaseList.Item(1, intIndex2).Value.ToString.ToUpper Then
                     blnAdded = False
@@ -183,6 +182,14 @@ Public Class frmDuplicates
                     Next
                     If blnAdded = False Then
                         CaseList.Rows.Add(FrmMain.CaseList.Item(0, intIndex1).Value.ToString, FrmMain.CaseList.Item(1, intIndex1).Value.ToString, FrmMain.CaseList.Item(2, intIndex1).Value.ToString, FrmMain.CaseList.Item(3, intIndex1).Value.ToString, FrmMain.CaseList.Item(4, intIndex1).Value.ToString, FrmMain.CaseList.Item(5, intIndex1).Value.ToString, FrmMain.CaseList.Item(6, intIndex1).Value.ToString, False, FrmMain.CaseList.Item(8, intIndex1).Value.ToString)
+                    End If
+                    blnAdded = False
+                    For intIndex3 = 0 To CaseList.RowCount - 1
+                        If CaseList.Item(0, intIndex3).Value.ToString.ToUpper = FrmMain.CaseList.Item(0, intIndex2).Value.ToString.ToUpper Then
+                            blnAdded = True
+                        End If
+                    Next
+                    If blnAdded = False Then
                         CaseList.Rows.Add(FrmMain.CaseList.Item(0, intIndex2).Value.ToString, FrmMain.CaseList.Item(1, intIndex2).Value.ToString, FrmMain.CaseList.Item(2, intIndex2).Value.ToString, FrmMain.CaseList.Item(3, intIndex2).Value.ToString, FrmMain.CaseList.Item(4, intIndex2).Value.ToString, FrmMain.CaseList.Item(5, intIndex2).Value.ToString, FrmMain.CaseList.Item(6, intIndex2).Value.ToString, False, FrmMain.CaseList.Item(8, intIndex2).Value.ToString)
                     End If
                 End If
