@@ -429,8 +429,9 @@ Public Class frmSearchOptions
         ' The gradient covers the whole form area, from black at the top to the form's back colour
         ' at the bottom.
         Dim r As New Rectangle(0, 0, Me.Width, Me.Height)
-        Dim b As Brush = New Drawing2D.LinearGradientBrush(r, Color.Black, Me.BackColor, Drawing2D.LinearGradientMode.Vertical)
-        e.Graphics.FillRectangle(b, r)
+        Using b As Brush = New Drawing2D.LinearGradientBrush(r, Color.Black, Me.BackColor, Drawing2D.LinearGradientMode.Vertical)
+            e.Graphics.FillRectangle(b, r)
+        End Using
     End Sub
 
     Private Sub btnRebuildSearch_db_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRebuildSearch_db.Click
