@@ -167,6 +167,7 @@ Partial Public Class frmServer
                 chkEnable.Checked = False
             End If
         Catch ex As Exception
+            If serverSocket IsNot Nothing Then serverSocket.Close()
             MsgBox("Unable to open Communications port, Error Message = " & ex.Message, MsgBoxStyle.Critical, "Port Error")
             FrmMain.LogFile(">Port Opening Error, Error Message = " & ex.Message)
         End Try
@@ -180,7 +181,14 @@ Partial Public Class frmServer
             ' This runs on a thread-pool thread, not the UI thread. Once serverSocket is closed,
             ' EndAccept throws, the catch swallows it and no new BeginAccept is issued, which ends
             ' the accept loop.
-            client = serverSocket.EndAccept(ar)
+            Try
+                client = serverSocket.EndAccept(ar)
+            Catch ex As ObjectDisposedException
+                Exit Sub
+            Catch ex As SocketException
+                serverSocket.BeginAccept(New AsyncCallback(AddressOf OnAccept), Nothing)
+                Exit Sub
+            End Try
             client.NoDelay = True
             ' The next accept is started before this client is set up, so another device can
             ' connect while this one is handled.
