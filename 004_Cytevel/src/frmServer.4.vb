@@ -101,7 +101,7 @@ Partial Public Class frmServer
 
                         Case "GetCaseFolderLocation"
 
-                            Send("<Msg CaseFolderLocation=""" & CasePath & """/>", LastClientReceived, False)
+                            Send("<Msg CaseFolderLocation=""" & XML_Format(CasePath) & """/>", LastClientReceived, False)
 
                         Case "ExtortToTSV"
 
@@ -213,7 +213,7 @@ Partial Public Class frmServer
             Dim Position As String = ""
             Dim FileName As String = ""
             Try
-                For Each node As XmlElement In nodes
+                For Each node As XmlElement In New XmlElement() {CType(entry, XmlElement)}
 
                     If node.HasAttribute("Singer") Then
                         Singer = Trim(AutoCapitalize(node.Attributes("Singer").Value))
@@ -253,7 +253,7 @@ Partial Public Class frmServer
             Dim Pos As String = ""
             Dim TrackID As String = ""
             Try
-                For Each node As XmlElement In nodes
+                For Each node As XmlElement In New XmlElement() {CType(entry, XmlElement)}
 
                     If node.HasAttribute("Singer") Then
                         Singer = Trim(AutoCapitalize(node.Attributes("Singer").Value))
@@ -308,7 +308,7 @@ Partial Public Class frmServer
             SongAdd(8) = "" 'TrackID
             SongAdd(9) = "" 'InCase
 
-            For Each node As XmlElement In nodes
+            For Each node As XmlElement In New XmlElement() {CType(entry, XmlElement)}
 
                 If node.HasAttribute("Singer") Then
                     SongAdd(0) = Trim(AutoCapitalize(node.Attributes("Singer").Value))
@@ -354,6 +354,10 @@ Partial Public Class frmServer
                         End If
 
                         If Not IsSingerBanned(TrackRequest.Singer) Then
+                            Do While bgwSearch.IsBusy
+                                System.Windows.Forms.Application.DoEvents()
+                                System.Threading.Thread.Sleep(10)
+                            Loop
                             bgwSearch.WorkerReportsProgress = True
                             bgwSearch.WorkerSupportsCancellation = True
                             bgwSearch.RunWorkerAsync(New Object() {TrackRequest, LastClientReceived})
@@ -432,6 +436,10 @@ Partial Public Class frmServer
                                     rtbComms.Text &= vbCrLf & "[" & Handle & "] (Starting File Search)" & vbCrLf
                                 End If
 
+                                Do While bgwSearch.IsBusy
+                                    System.Windows.Forms.Application.DoEvents()
+                                    System.Threading.Thread.Sleep(10)
+                                Loop
                                 bgwSearch.WorkerReportsProgress = True
                                 bgwSearch.WorkerSupportsCancellation = True
                                 bgwSearch.RunWorkerAsync(New Object() {TrackRequest, LastClientReceived})
