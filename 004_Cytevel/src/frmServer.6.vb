@@ -121,7 +121,7 @@ Partial Public Class frmServer
             If IsLegacy(workSocket.Handle.ToString()) = True Then
                 Send(Chr(6) & tbxUserMessage.Text, workSocket, True)
             Else
-                Send("<Msg MessageClientUser=" & Chr(34) & tbxUserMessage.Text & Chr(34) & "/>", workSocket, False)
+                Send("<Msg MessageClientUser=" & Chr(34) & XML_Format(tbxUserMessage.Text) & Chr(34) & "/>", workSocket, False)
             End If
         Next index
     End Sub
@@ -335,7 +335,7 @@ Partial Public Class frmServer
                         Dim LogReader As BinaryReader
                         Dim LogLen As Integer
                         Dim FN As Single = FreeFile()
-                        Dim FS As New FileStream(Case_File, FileMode.Open, FileAccess.Read)
+                        Using FS As New FileStream(Case_File, FileMode.Open, FileAccess.Read)
                         LogReader = New BinaryReader(FS)
                         'Open file for reading
                         LogReader.BaseStream.Seek(0, SeekOrigin.Begin)
@@ -383,7 +383,7 @@ Partial Public Class frmServer
                         End While
                         LogReader.Close()
                         FS.Close()
-                        FS.Dispose()
+                        End Using
                     End If
                 Catch Ex As Exception
                 End Try
@@ -517,8 +517,9 @@ Partial Public Class frmServer
     ''' </summary>
     Private Sub frmServer_Paint(sender As Object, e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         Dim rect = New Rectangle(0, 0, Me.Width, Me.Height)
-        Dim br = New System.Drawing.Drawing2D.LinearGradientBrush(rect, Color.Black, Me.BackColor, System.Drawing.Drawing2D.LinearGradientMode.Vertical)
-        e.Graphics.FillRectangle(br, rect)
+        Using br = New System.Drawing.Drawing2D.LinearGradientBrush(rect, Color.Black, Me.BackColor, System.Drawing.Drawing2D.LinearGradientMode.Vertical)
+            e.Graphics.FillRectangle(br, rect)
+        End Using
     End Sub
 
     Private Sub btnSongbookSignup_Click(sender As Object, e As EventArgs) Handles btnSongbookSignup.Click
@@ -558,6 +559,8 @@ Partial Public Class frmServer
 
     End Sub
 
+    Private PluginsMenuFont As Font
+
     Private Sub cmsPlugins_Opening(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles cmsPlugins.Opening
         ' The menu font follows the configured size and FontCorrection. It is rebuilt each time
         ' the menu opens.
@@ -572,6 +575,8 @@ Partial Public Class frmServer
         mnuDisableRequestAlerts.Font = fnt
         mnuDisplayIncommingComms.Font = fnt
         mnuShutdownClientApplications.Font = fnt
+        If PluginsMenuFont IsNot Nothing Then PluginsMenuFont.Dispose()
+        PluginsMenuFont = fnt
 
 
         ' Menu checks are reloaded from Config on every opening, so Config holds the state and the
