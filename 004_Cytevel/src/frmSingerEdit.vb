@@ -30,6 +30,7 @@ Public Class frmSingerEdit
         Dim bground As Brush
         bground = New Drawing2D.LinearGradientBrush(rect, Drawing.Color.Black, Me.BackColor, Drawing2D.LinearGradientMode.Vertical)
         e.Graphics.FillRectangle(bground, rect)
+        bground.Dispose()
     End Sub
 
     Private Sub frmSingerEdit_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
@@ -49,5 +50,6 @@ Public Class frmSingerEdit
         Dim bground As Brush
         bground = New Drawing2D.LinearGradientBrush(rect, Drawing.Color.Black, Me.BackColor, Drawing2D.LinearGradientMode.Vertical)
         e.Graphics.FillRectangle(bground, rect)
+        bground.Dispose()
     End Sub
 End Class
