@@ -71,5 +71,6 @@ Public Class frmSingerImportOptions
         Dim bground As Brush
         bground = New Drawing2D.LinearGradientBrush(rect, Drawing.Color.Black, Me.BackColor, Drawing2D.LinearGradientMode.Vertical)
         e.Graphics.FillRectangle(bground, rect)
+        bground.Dispose()
     End Sub
 End Class
