@@ -12,6 +12,7 @@ Public Class frmTagInfo
         ' The gradient runs from black at the top to BackColor at the bottom.
         drawBrush = New Drawing2D.LinearGradientBrush(rect, Color.Black, Me.BackColor, Drawing2D.LinearGradientMode.Vertical)
         e.Graphics.FillRectangle(drawBrush, rect)
+        drawBrush.Dispose()
     End Sub
 
     Private Sub frmTagInfo_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
