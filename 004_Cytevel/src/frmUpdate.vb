@@ -38,6 +38,10 @@ Public Class frmUpdate
 
     Private Sub bgwDownloadUpdate_RunWorkerCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bgwDownloadUpdate.RunWorkerCompleted
         BtnOK.Enabled = True
+        If e.Error IsNot Nothing Then
+            MsgBox("The download could not be completed." & vbCrLf & vbCrLf & e.Error.Message, MsgBoxStyle.Exclamation, "Download Failed")
+            Exit Sub
+        End If
         Dim Msg As MsgBoxResult = MsgBox("Install Downloaded File Now?" & vbCrLf & vbCrLf & "If you choose 'Yes' Cytevel will be automatically closed.", MsgBoxStyle.YesNo, "Download Complete")
         If Msg = MsgBoxResult.Yes Then
             FrmMain.InstallNow(Install)
