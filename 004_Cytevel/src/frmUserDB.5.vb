@@ -158,7 +158,7 @@ Partial Public Class FrmUserDB
             Case 8
                 mnuCheckAll.ForeColor = Color.FromArgb(3, 110, 194) 'Blue-ish
             Case Else
-                mnuPrintSingerData.ForeColor = Color.DarkOrange
+                mnuCheckAll.ForeColor = Color.DarkOrange
         End Select
 
         ' The other menu items copy mnuCheckAll's colour, so it must be set before these lines.
