@@ -198,8 +198,9 @@ Public Class frmUserDetails
     Private Sub frmPurchaseSong_Paint(sender As Object, e As PaintEventArgs) Handles MyBase.Paint
         ' The gradient runs from black at the top to BackColor. It shows through the transparent
         ' GroupBox1.
-        Dim lgb As New Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Width, Height), Color.Black, BackColor, Drawing2D.LinearGradientMode.Vertical)
-        e.Graphics.FillRectangle(lgb, New Rectangle(0, 0, Width, Height))
+        Using lgb As New Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Width, Height), Color.Black, BackColor, Drawing2D.LinearGradientMode.Vertical)
+            e.Graphics.FillRectangle(lgb, New Rectangle(0, 0, Width, Height))
+        End Using
     End Sub
 
     Private Sub frmPurchaseSong_Shown(sender As Object, e As EventArgs) Handles MyBase.Shown
@@ -292,6 +293,7 @@ Public Class frmUserDetails
         Dim tstr As String
         Dim storeStream As New System.IO.FileStream(Card_File, IO.FileMode.Open, IO.FileAccess.Read)
         Dim BR As New System.IO.BinaryReader(storeStream)
+        Try
         With CardData
             .First = Decrypt(BR.ReadString)
             .Last = Decrypt(BR.ReadString)
@@ -344,9 +346,11 @@ Public Class frmUserDetails
                 .CardNum = ""
             End Try
         End With
-        BR.Close()
-        storeStream.Close()
-        storeStream.Dispose()
+        Finally
+            BR.Close()
+            storeStream.Close()
+            storeStream.Dispose()
+        End Try
     End Sub
 
     Private Sub cbxUS_State_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cbxUS_State.SelectedIndexChanged
