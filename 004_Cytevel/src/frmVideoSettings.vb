@@ -79,6 +79,7 @@ Public Class frmVideoSettings
         Dim r As Rectangle = New Rectangle(0, 0, Me.Width, Me.Height)
         backBrush = New System.Drawing.Drawing2D.LinearGradientBrush(r, Color.Black, Me.BackColor, System.Drawing.Drawing2D.LinearGradientMode.Vertical)
         e.Graphics.FillRectangle(backBrush, r)
+        backBrush.Dispose()
     End Sub
     Private Sub trkSync_Scroll(ByVal sender As Object, ByVal e As System.EventArgs) Handles trkSync.Scroll
         ' Applied live on every scroll, and stored so Default can restore it.
