@@ -246,8 +246,8 @@ Public Class id3v1
         Set(ByVal Value As Integer)
             ' Zero, negative or five-digit years become the current year. Str puts a leading space
             ' before positive numbers, e.g. Str(2003) is " 2003", so Trim is needed to fit the
-            ' 4-byte field. A year below 1000 writes fewer than 4 bytes and leaves the rest of the
-            ' field as it was.
+            ' 4-byte field. A year below 1000 is padded with leading zeros so all 4 bytes are
+            ' written.
             If Value > 9999 Or Value < 0 Or Value = 0 Then
                 m_intTag1Year = Year(Now)
             Else
@@ -256,7 +256,7 @@ Public Class id3v1
             'Send the value to the string set property
             'Add the property value to the byte array in id3v11
             '+93 start, length 4
-            blnAddToByteArray(93, 4, Trim(Str(m_intTag1Year)))
+            blnAddToByteArray(93, 4, Trim(Str(m_intTag1Year)).PadLeft(4, "0"c))
         End Set
     End Property
     'Comment property
@@ -384,7 +384,7 @@ Public Class id3v1
         End If
         ' The last 128 bytes are only cut off when a tag was found there.
         If m_blnTag1Present = True Then
-            blnZeroTag11()
+            blnRemoveTag = blnZeroTag11()
         End If
         ' This also clears the file name and the validity flags, so blnWrite fails until blnRead
         ' is called again.
@@ -437,8 +437,8 @@ Public Class id3v1
                 m_intTag1Track = m_id3v11(126)
             End If
             'Parse out tag1 Genre
-            If Val(m_id3v11(127)) < 0 Or Val(m_id3v11(127)) > 127 Then
-                ' Genre bytes above 127 map to genre 0.
+            If Val(m_id3v11(127)) < 0 Or Val(m_id3v11(127)) > 126 Then
+                ' Genre bytes above 126 map to genre 0.
                 m_intTag1Genre = 0
             Else
                 m_intTag1Genre = m_id3v11(127)
@@ -459,8 +459,9 @@ Public Class id3v1
         Dim v11head As String = ""
         'read end of file,128 bytes of bytarray
         ReDim tagStream(128)
+        Dim fsTagStream As FileStream = Nothing
         Try
-            Dim fsTagStream As New FileStream(m_strFullFileName, FileMode.Open, FileAccess.Read)
+            fsTagStream = New FileStream(m_strFullFileName, FileMode.Open, FileAccess.Read)
             ' A file shorter than 128 bytes makes Seek throw, which ends as no tag present.
             fsTagStream.Lock(0, fsTagStream.Length)
             'Try to set stream pointer
@@ -476,6 +477,10 @@ Public Class id3v1
         Catch ex As Exception
             m_strLastError = "blnReadv11Tag: " + ex.Message
             blnRead = False
+        Finally
+            If fsTagStream IsNot Nothing Then
+                fsTagStream.Close()
+            End If
         End Try
 
         If blnRead = True Then
@@ -484,7 +489,9 @@ Public Class id3v1
                 ' From here on the setters write into the array just read from the file, so any
                 ' field that is not set again keeps the bytes found in the file.
                 m_id3v11 = tagStream
-                retVal = blnParsev11Tag()
+                ' The tag counts as present even if a field fails to parse.
+                blnParsev11Tag()
+                retVal = True
             Else
                 ' Without a TAG header the default buffer stays in place, so a later write appends
                 ' a new tag.
@@ -499,9 +506,10 @@ Public Class id3v1
     ''' </summary>
     Private Function blnWritev11tag() As Boolean
         Dim retVal As Boolean = False
+        Dim fsTagStream As FileStream = Nothing
         Try
             'Open File 
-            Dim fsTagStream As New FileStream(m_strFullFileName, FileMode.Open, FileAccess.ReadWrite)
+            fsTagStream = New FileStream(m_strFullFileName, FileMode.Open, FileAccess.ReadWrite)
             'Deturmine where to write the tag1 data
             If m_blnTag1Present = True Then
                 'Over Write tag 1
@@ -521,6 +529,10 @@ Public Class id3v1
         Catch ex As Exception
             m_strLastError = "blnWritev11Tag: " + ex.Message
             retVal = False
+        Finally
+            If fsTagStream IsNot Nothing Then
+                fsTagStream.Close()
+            End If
         End Try
         blnWritev11tag = retVal
 
@@ -560,7 +572,7 @@ Public Class id3v1
 
         End If
         'make sure we don't have whitespace
-        strFileName.Trim()
+        strFileName = strFileName.Trim()
         'Does it exist?
         If blnDoesFileExist(strFileName) = False Then
             blnFileValid = False
@@ -607,7 +619,7 @@ Public Class id3v1
             'it's passed all the checks, so set to true
             blnfileOK = True
             ' The file name is stored only after all checks pass; on failure it stays empty.
-            m_strFullFileName = strFileName
+            m_strFullFileName = strFileName.Trim()
             'Parse out the File Parts
             ParseFileParts(m_strFullFileName)
         End If
