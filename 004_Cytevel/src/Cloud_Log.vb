@@ -78,26 +78,26 @@ Partial Class Cloud_Log
 
                 With New KaraokeCloudProAPI.DownloadTrack
                     Dim kcpfile As New System.IO.FileInfo(KCP_FileName)
-                    ' The name must split into at least two parts on " - ". For example, "Artist
-                    ' - Title - ID.cbk" gives Artist, Title and ID. The genre prefixes become
+                    ' The name must split into at least two parts on " - ". For example, "ID -
+                    ' Artist - Title.cbk" gives ID, Artist and Title. The genre prefixes become
                     ' "Gospel: " and similar, so they do not split.
                     Dim lines() As String = kcpfile.Name.Replace(".cbk", "").Replace(".CBK", "").Replace(vbTab, " ").Replace("Gospel - ", "Gospel: ").Replace("Irish - ", "Irish: ").Replace("Broadway - ", "Broadway: ").Split(New String() {" - "}, StringSplitOptions.None)
-                    Dim artistname As String = lines(0).Trim
-                    Dim trackname As String = lines(1).Trim
-                    Dim trackid As String = If(lines.Length > 2, lines(2).Trim, "")
-                    Dim serverid As String = .GetSongID(artistname).ToString
-                    ' The lookup key is the artist with "-" before its last character, as in
-                    ' "ABBA" to "ABB-A". An empty artist throws here.
-                    artistname = artistname.Insert(artistname.Length - 1, "-")
+                    Dim trackid As String = lines(0).Trim
+                    Dim artistname As String = lines(1).Trim
+                    Dim title As String = If(lines.Length > 2, lines(2).Trim, "")
+                    Dim serverid As String = .GetSongID(trackid).ToString
+                    ' The lookup key is the ID with "-" before its last character, as in
+                    ' "SC100201" to "SC10020-1". An empty ID throws here.
+                    trackid = trackid.Insert(trackid.Length - 1, "-")
                     ' A server ID of -1 is stored as an empty ID.
                     If serverid = "-1" Then serverid = ""
                     If Not CloudTableExists Then
                         GetCloudLogDb()
                     End If
-                    If TrackExists(artistname) Then
-                        IncrementingPlayCounter(artistname)
+                    If TrackExists(trackid) Then
+                        IncrementingPlayCounter(trackid)
                     Else
-                        DT_Cloud_Log.Rows.Add(serverid, artistname, trackid, trackname, 1, "", "")
+                        DT_Cloud_Log.Rows.Add(serverid, trackid, title, artistname, 1, "", "")
 
                     End If
                 End With
