@@ -274,30 +274,30 @@ ErrorHandler:
         End If
     End Sub
     Private Sub cmdRotation_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRotation.Click
-        Dim sSingerName, sSong, sFileName, sSingerKey, sStartSongTime, sMediaLen, sRecordingTime, sOrderNum, sRotationSingers, sTag3, sSingerInRotation, SSourceInCase As String
+        Dim sSingerName, sSong, sFileName, sSingerKey, sCase, sMedia, sDiskID, sOrderNum, sUniqueID, sIndex, sSingerInRotation, sLastSung As String
         sSingerName = SingerList.Item(0, SingerList.CurrentRow.Index).Value.ToString
         sSong = SingerList.Item(1, SingerList.CurrentRow.Index).Value.ToString
         sFileName = SingerList.Item(2, SingerList.CurrentRow.Index).Value.ToString
         sSingerKey = SingerList.Item(3, SingerList.CurrentRow.Index).Value.ToString
-        SSourceInCase = SingerList.Item(5, SingerList.CurrentRow.Index).Value.ToString
-        sStartSongTime = Convert.ToString(SingerList.Item(6, SingerList.CurrentRow.Index).Value)
-        sMediaLen = ""
-        sRecordingTime = ""
-        sTag3 = ""
+        sLastSung = SingerList.Item(5, SingerList.CurrentRow.Index).Value.ToString
+        sCase = Convert.ToString(SingerList.Item(6, SingerList.CurrentRow.Index).Value)
+        sMedia = ""
+        sDiskID = ""
+        sIndex = ""
         sOrderNum = ""
-        sRotationSingers = ""
+        sUniqueID = ""
         sSingerInRotation = "True"
         ' In fixed rotation mode, a row with an empty singer name does nothing except the refresh
         ' below.
         If Config.FixedRotationMode Then
             If sSingerName <> "" Then
                 sOrderNum = oRotation.GetSingersNextOrderNumber(sSingerName)
-                oRotation.AddRecord(sSingerName, sSong, sFileName, sSingerKey, sStartSongTime, sMediaLen, sRecordingTime, sTag3, sOrderNum, sRotationSingers, SSourceInCase, sSingerInRotation)
+                oRotation.AddRecord(sSingerName, sSong, sFileName, sSingerKey, sCase, sMedia, sDiskID, sIndex, sOrderNum, sUniqueID, sLastSung, sSingerInRotation)
                 Dim idat As Integer
                 idat = FrmMain.FindSingerInRotation(Trim(sSingerName))
                 If idat = -1 Then
                     If SingerList.RowCount > 0 Then
-                        FrmMain.SingerList.Rows.Add(sSingerName, sSong, sFileName, sSingerKey, sStartSongTime, "", "1")
+                        FrmMain.SingerList.Rows.Add(sSingerName, sSong, sFileName, sSingerKey, sCase, "", "1")
                     End If
                 Else
                     ' An existing singer gets this song only when not on break and with no file
@@ -307,7 +307,7 @@ ErrorHandler:
                             FrmMain.SingerList.Item(1, idat).Value = sSong
                             FrmMain.SingerList.Item(2, idat).Value = sFileName
                             FrmMain.SingerList.Item(3, idat).Value = sSingerKey
-                            FrmMain.SingerList.Item(4, idat).Value = sStartSongTime
+                            FrmMain.SingerList.Item(4, idat).Value = sCase
                             FrmMain.SingerList.Item(5, idat).Value = ""
                             FrmMain.UpdateSingerMedia(idat)
                         End If
@@ -318,9 +318,9 @@ ErrorHandler:
             End If
         Else
             If SingerList.RowCount > 0 Then
-                FrmMain.SingerList.Rows.Add(sSingerName, sSong, sFileName, sSingerKey, sStartSongTime, "", "1")
+                FrmMain.SingerList.Rows.Add(sSingerName, sSong, sFileName, sSingerKey, sCase, "", "1")
                 sOrderNum = oRotation.GetSingersNextOrderNumber(sSingerName)
-                oRotation.AddRecord(sSingerName, sSong, sFileName, sSingerKey, sStartSongTime, sMediaLen, sRecordingTime, sTag3, sOrderNum, sRotationSingers, SSourceInCase, sSingerInRotation)
+                oRotation.AddRecord(sSingerName, sSong, sFileName, sSingerKey, sCase, sMedia, sDiskID, sIndex, sOrderNum, sUniqueID, sLastSung, sSingerInRotation)
             End If
         End If
         FrmMain.UpdateSingers()
