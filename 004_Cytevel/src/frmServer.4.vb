@@ -213,7 +213,7 @@ Partial Public Class frmServer
             Dim Position As String = ""
             Dim FileName As String = ""
             Try
-                For Each node As XmlElement In New XmlElement() {CType(entry, XmlElement)}
+                For Each node As XmlElement In {entry}
 
                     If node.HasAttribute("Singer") Then
                         Singer = Trim(AutoCapitalize(node.Attributes("Singer").Value))
@@ -253,7 +253,7 @@ Partial Public Class frmServer
             Dim Pos As String = ""
             Dim TrackID As String = ""
             Try
-                For Each node As XmlElement In New XmlElement() {CType(entry, XmlElement)}
+                For Each node As XmlElement In {entry}
 
                     If node.HasAttribute("Singer") Then
                         Singer = Trim(AutoCapitalize(node.Attributes("Singer").Value))
@@ -308,7 +308,7 @@ Partial Public Class frmServer
             SongAdd(8) = "" 'TrackID
             SongAdd(9) = "" 'InCase
 
-            For Each node As XmlElement In New XmlElement() {CType(entry, XmlElement)}
+            For Each node As XmlElement In {entry}
 
                 If node.HasAttribute("Singer") Then
                     SongAdd(0) = Trim(AutoCapitalize(node.Attributes("Singer").Value))
