@@ -1,4 +1,4 @@
-// Stand-in for the cloud catalogue service behind 001_CloudPro (the IAccount and ILibrary contracts over
+// Stand-in for the cloud catalogue service behind CloudPro (the IAccount and ILibrary contracts over
 // basicHttpBinding): signs users in from data/users.txt, hands out the catalogue zip built from data/tracks.txt,
 // and answers a track's file details (files served by WebServer.cs) for a live session of a subscribed user.
 using System;

@@ -5,7 +5,7 @@
 //
 // Usage: mono CloudServices.exe [--http PORT] [--wcf PORT] [--paid DIR]
 //   --http  port of the web answers and files (default 18760); Cytevel: CYTEVEL_HOST_URL=http://127.0.0.1:PORT
-//   --wcf   port of Account.svc and Library.svc (default 18761, as in 004_Cytevel/src/App.config)
+//   --wcf   port of Account.svc and Library.svc (default 18761, as in Cytevel/src/App.config)
 //   --paid  a folder in which a file named after a user makes that user subscribed; only a test writes it,
 //           nothing the program calls can. Without it nobody is subscribed.
 using System;

@@ -1,5 +1,5 @@
 #!/usr/bin/env python3
-"""Stand-in for the MelvaTro song shop's web API (the server behind 005_MelvaTro's API class).
+"""Stand-in for the MelvaTro song shop's web API (the server behind MelvaTro's API class).
 
 Answers the five calls the library makes, from the files in data/:
   GET /songshop/xml/karaokenet_songs.zip             zip of data/songs/*.xml

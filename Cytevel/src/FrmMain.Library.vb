@@ -589,7 +589,7 @@ Partial Public Class FrmMain
     End Sub
 
     ''' <summary>
-    ''' PreviewPlayer.exe in the program's folder, or in 002_PreviewPlayer's build output beside
+    ''' PreviewPlayer.exe in the program's folder, or in PreviewPlayer's build output beside
     ''' this program's (same configuration and framework); "" when neither is there.
     ''' </summary>
     Private Function PreviewPlayerPath() As String
@@ -597,7 +597,7 @@ Partial Public Class FrmMain
         Dim Player As String = IO.Path.Combine(Folder.FullName, "PreviewPlayer.exe")
         If File.Exists(Player) Then Return Player
         Dim Root As String = IO.Path.GetFullPath(IO.Path.Combine(Folder.FullName, "..", "..", "..", "..", ".."))
-        Player = IO.Path.Combine(Root, "002_PreviewPlayer", "src", "bin", Folder.Parent.Name, Folder.Name, "PreviewPlayer.exe")
+        Player = IO.Path.Combine(Root, "PreviewPlayer", "src", "bin", Folder.Parent.Name, Folder.Name, "PreviewPlayer.exe")
         If File.Exists(Player) Then Return Player
         Return ""
     End Function
