@@ -440,6 +440,7 @@ Public Class frmPurchaseSong
         Dim brush As System.Drawing.Brush
         brush = New System.Drawing.Drawing2D.LinearGradientBrush(rc, Color.Black, Me.BackColor, System.Drawing.Drawing2D.LinearGradientMode.Vertical)
         e.Graphics.FillRectangle(brush, rc)
+        brush.Dispose()
     End Sub
 
     Private Sub frmPurchaseSong_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
