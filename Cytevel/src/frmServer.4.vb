@@ -7,6 +7,17 @@ Partial Public Class frmServer
 
 #Region "Parse and act on incoming commands & responses sent by the remote device"
 
+    ''' <summary>
+    ''' Lets a file search still running end, as its completion runs on this thread, before the
+    ''' next one starts.
+    ''' </summary>
+    Private Sub WaitForSearch()
+        Do While bgwSearch.IsBusy
+            System.Windows.Forms.Application.DoEvents()
+            System.Threading.Thread.Sleep(10)
+        Loop
+    End Sub
+
     Private Sub Parser(ByVal msg As String, ByVal Handle As String)
 
         msg = msg.Replace("&", "&amp;").Replace("'", "&apos;")
@@ -354,10 +365,7 @@ Partial Public Class frmServer
                         End If
 
                         If Not IsSingerBanned(TrackRequest.Singer) Then
-                            Do While bgwSearch.IsBusy
-                                System.Windows.Forms.Application.DoEvents()
-                                System.Threading.Thread.Sleep(10)
-                            Loop
+                            WaitForSearch()
                             bgwSearch.WorkerReportsProgress = True
                             bgwSearch.WorkerSupportsCancellation = True
                             bgwSearch.RunWorkerAsync(New Object() {TrackRequest, LastClientReceived})
@@ -436,10 +444,7 @@ Partial Public Class frmServer
                                     rtbComms.Text &= vbCrLf & "[" & Handle & "] (Starting File Search)" & vbCrLf
                                 End If
 
-                                Do While bgwSearch.IsBusy
-                                    System.Windows.Forms.Application.DoEvents()
-                                    System.Threading.Thread.Sleep(10)
-                                Loop
+                                WaitForSearch()
                                 bgwSearch.WorkerReportsProgress = True
                                 bgwSearch.WorkerSupportsCancellation = True
                                 bgwSearch.RunWorkerAsync(New Object() {TrackRequest, LastClientReceived})
