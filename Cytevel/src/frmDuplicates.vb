@@ -121,8 +121,6 @@ Public Class frmDuplicates
 
     Private Sub CheckForDuplicateFiles()
         Dim intIndex1 As Integer
-        Dim intIndex2 As Integer
-        Dim blnAdded As Boolean
         ' Sorting by path puts equal paths next to each other, so each row is compared only with
         ' the one after it, ignoring case.
         FrmMain.CaseList.Sort(FrmMain.CaseList.Columns(4), System.ComponentModel.ListSortDirection.Ascending)
@@ -135,20 +133,23 @@ Public Class frmDuplicates
                 ProgressBar1.TextFormat = "Duplicate File Check {0} % Done"
             End If
             If FrmMain.CaseList.Item(4, intIndex1).Value.ToString.ToUpper = FrmMain.CaseList.Item(4, intIndex1 + 1).Value.ToString.ToUpper Then
-                blnAdded = False
-                For intIndex2 = 0 To CaseList.RowCount - 1
-                    If CaseList.Item(0, intIndex2).Value.ToString = FrmMain.CaseList.Item(0, intIndex1).Value.ToString Then
-                        blnAdded = True
-                    End If
-                Next
-                If blnAdded = False Then
-                    CaseList.Rows.Add(FrmMain.CaseList.Item(0, intIndex1).Value.ToString, FrmMain.CaseList.Item(1, intIndex1).Value.ToString, FrmMain.CaseList.Item(2, intIndex1).Value.ToString, FrmMain.CaseList.Item(3, intIndex1).Value.ToString, FrmMain.CaseList.Item(4, intIndex1).Value.ToString, FrmMain.CaseList.Item(5, intIndex1).Value.ToString, FrmMain.CaseList.Item(6, intIndex1).Value.ToString, False, FrmMain.CaseList.Item(8, intIndex1).Value.ToString)
-                End If
+                AddToResults(intIndex1)
                 ' The second copy of a matching pair is ticked for removal, and the first is
                 ' kept.
                 CaseList.Rows.Add(FrmMain.CaseList.Item(0, intIndex1 + 1).Value.ToString, FrmMain.CaseList.Item(1, intIndex1 + 1).Value.ToString, FrmMain.CaseList.Item(2, intIndex1 + 1).Value.ToString, FrmMain.CaseList.Item(3, intIndex1 + 1).Value.ToString, FrmMain.CaseList.Item(4, intIndex1 + 1).Value.ToString, FrmMain.CaseList.Item(5, intIndex1 + 1).Value.ToString, FrmMain.CaseList.Item(6, intIndex1 + 1).Value.ToString, True, FrmMain.CaseList.Item(8, intIndex1 + 1).Value.ToString)
             End If
         Next
+    End Sub
+
+    ''' <summary>
+    ''' Copies main-list row Row into the results, unticked, unless a row with its column 0 index
+    ''' is there already.
+    ''' </summary>
+    Private Sub AddToResults(ByVal Row As Integer)
+        For Listed As Integer = 0 To CaseList.RowCount - 1
+            If CaseList.Item(0, Listed).Value.ToString = FrmMain.CaseList.Item(0, Row).Value.ToString Then Exit Sub
+        Next
+        CaseList.Rows.Add(FrmMain.CaseList.Item(0, Row).Value.ToString, FrmMain.CaseList.Item(1, Row).Value.ToString, FrmMain.CaseList.Item(2, Row).Value.ToString, FrmMain.CaseList.Item(3, Row).Value.ToString, FrmMain.CaseList.Item(4, Row).Value.ToString, FrmMain.CaseList.Item(5, Row).Value.ToString, FrmMain.CaseList.Item(6, Row).Value.ToString, False, FrmMain.CaseList.Item(8, Row).Value.ToString)
     End Sub
 
     ''' <summary>
@@ -158,7 +159,6 @@ Public Class frmDuplicates
     Private Sub CheckForDuplicateSongs()
         Dim intIndex1 As Integer
         Dim intIndex2 As Integer
-        Dim blnAdded As Boolean
         FrmMain.CaseList.Sort(FrmMain.CaseList.Columns(2), System.ComponentModel.ListSortDirection.Ascending)
         Application.DoEvents()
         ProgressBar1.Max = 100
@@ -173,25 +173,8 @@ Public Class frmDuplicates
             For intIndex2 = intIndex1 + 1 To FrmMain.CaseList.RowCount - 1
                 If FrmMain.CaseList.Item(2, intIndex1).Value.ToString.ToUpper = FrmMain.CaseList.Item(2, intIndex2).Value.ToString.ToUpper And _
                     FrmMain.CaseList.Item(1, intIndex1).Value.ToString.ToUpper = FrmMain.CaseList.Item(1, intIndex2).Value.ToString.ToUpper Then
-                    blnAdded = False
-                    Dim intIndex3 As Integer
-                    For intIndex3 = 0 To CaseList.RowCount - 1
-                        If CaseList.Item(0, intIndex3).Value.ToString.ToUpper = FrmMain.CaseList.Item(0, intIndex1).Value.ToString.ToUpper Then
-                            blnAdded = True
-                        End If
-                    Next
-                    If blnAdded = False Then
-                        CaseList.Rows.Add(FrmMain.CaseList.Item(0, intIndex1).Value.ToString, FrmMain.CaseList.Item(1, intIndex1).Value.ToString, FrmMain.CaseList.Item(2, intIndex1).Value.ToString, FrmMain.CaseList.Item(3, intIndex1).Value.ToString, FrmMain.CaseList.Item(4, intIndex1).Value.ToString, FrmMain.CaseList.Item(5, intIndex1).Value.ToString, FrmMain.CaseList.Item(6, intIndex1).Value.ToString, False, FrmMain.CaseList.Item(8, intIndex1).Value.ToString)
-                    End If
-                    blnAdded = False
-                    For intIndex3 = 0 To CaseList.RowCount - 1
-                        If CaseList.Item(0, intIndex3).Value.ToString.ToUpper = FrmMain.CaseList.Item(0, intIndex2).Value.ToString.ToUpper Then
-                            blnAdded = True
-                        End If
-                    Next
-                    If blnAdded = False Then
-                        CaseList.Rows.Add(FrmMain.CaseList.Item(0, intIndex2).Value.ToString, FrmMain.CaseList.Item(1, intIndex2).Value.ToString, FrmMain.CaseList.Item(2, intIndex2).Value.ToString, FrmMain.CaseList.Item(3, intIndex2).Value.ToString, FrmMain.CaseList.Item(4, intIndex2).Value.ToString, FrmMain.CaseList.Item(5, intIndex2).Value.ToString, FrmMain.CaseList.Item(6, intIndex2).Value.ToString, False, FrmMain.CaseList.Item(8, intIndex2).Value.ToString)
-                    End If
+                    AddToResults(intIndex1)
+                    AddToResults(intIndex2)
                 End If
             Next
         Next
