@@ -193,7 +193,9 @@ Partial Public Class frmServer
             ' The next accept is started before this client is set up, so another device can
             ' connect while this one is handled.
             serverSocket.BeginAccept(New AsyncCallback(AddressOf OnAccept), Nothing)
-            client.BeginReceive(byteData, 0, byteData.Length, SocketFlags.None, New AsyncCallback(AddressOf OnRecieve), client)
+            ' Each client reads into a buffer of its own, handed on with the socket.
+            Dim Buffer As Byte() = New Byte(byteData.Length - 1) {}
+            client.BeginReceive(Buffer, 0, Buffer.Length, SocketFlags.None, New AsyncCallback(AddressOf OnRecieve), New Object() {client, Buffer})
             AddClient(client)
         Catch
 

@@ -10,19 +10,19 @@ Partial Public Class frmServer
 
 #Region "Async Socket Opperations"
     Private Sub OnRecieve(ByVal ar As IAsyncResult)
-        Dim socket As Socket = CType(ar.AsyncState, Socket)
+        Dim State() As Object = CType(ar.AsyncState, Object())
+        Dim socket As Socket = CType(State(0), Socket)
         Dim sHandle As String = socket.Handle.ToString
         Try
-            LastClientReceived = socket  'Store The Last Client That Sent Us Any Data, Allowing Responses
             'End Receive
             Dim iRx As Integer = socket.EndReceive(ar)
 
-            Dim bytes() As Byte = byteData
+            Dim bytes() As Byte = CType(State(1), Byte())
 
 
             Dim TextBuf As String
             If iRx > 0 Then
-                If byteData(0) = 60 And byteData(1) = 0 Then
+                If bytes(0) = 60 And bytes(1) = 0 Then
                     TextBuf = Encoding.Unicode.GetString(bytes)
                     TextBuf = TextBuf.Substring(0, CInt(iRx / 2))
                 Else
@@ -39,16 +39,19 @@ Partial Public Class frmServer
                 If TextBuf = "" Then
                     'Ingore Blank Commands
                 Else
-                    Read(TextBuf, sHandle)
+                    Read(TextBuf, sHandle, socket)
                 End If
                 'Start Receive Again
-                socket.BeginReceive(byteData, 0, byteData.Length, SocketFlags.None, AddressOf OnRecieve, socket)
+                socket.BeginReceive(bytes, 0, bytes.Length, SocketFlags.None, AddressOf OnRecieve, State)
             Else
                 'Client Has Disconnected (a read of 0 bytes)
                 RemoveItems(sHandle)
                 socket.Close()
             End If
         Catch ex As Exception
+            ' A connection reset or failed read ends this client: the timer drops its row.
+            socket.Close()
+            CheckConnectionClosed = True
         End Try
     End Sub
 
@@ -57,14 +60,16 @@ Partial Public Class frmServer
 
 #End Region
 
-    Private Sub Read(ByVal msg As String, ByVal Handle As String)
+    Private Sub Read(ByVal msg As String, ByVal Handle As String, ByVal Client As Socket)
         Try
             If msg <> "" Then
                 If Me.InvokeRequired Then
                     Dim da As New _Read(AddressOf Read)
-                    Me.Invoke(da, New Object() {msg, Handle})
+                    Me.Invoke(da, New Object() {msg, Handle, Client})
                     Return
                 End If
+                ' Set on this thread, so each message is answered to the client that sent it.
+                LastClientReceived = Client  'Store The Last Client That Sent Us Any Data, Allowing Responses
                 'Display Incomming Commands
                 If InStr(msg, "<Ms", CompareMethod.Text) Or InStr(msg, "<Re", CompareMethod.Text) Or InStr(msg, "<Mo", CompareMethod.Text) Or InStr(msg, "<De", CompareMethod.Text) Then
                     If Config.RemotesEnable_DisplayIncommingComms_Option = True Then

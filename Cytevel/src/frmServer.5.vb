@@ -206,7 +206,7 @@ Partial Public Class frmServer
     Private Function MoveSingerPossition(ByVal Singer As String, ByVal Artist As String, ByVal Title As String, ByVal FileName As String, ByVal Position As Integer) As Integer
 
         ' Returns -1 when the singer's row is found, whether or not it moved. Returns 0 when no
-        ' row matches or when any exception occurs.
+        ' row matches, when the position is outside the list or when any exception occurs.
         Dim SingerPossitionStart As Integer = 0
         Dim Request_Singer, Request_Artist, Request_Title, Request_Filename As String
         Dim StringParts() As String
@@ -239,7 +239,7 @@ Partial Public Class frmServer
                 Next
 
                 ' SingerPossitionStart is a 1-based row number; 0 means no match.
-                If SingerPossitionStart > 0 And SingerPossitionStart <= .Rows.Count Then 'Si existe
+                If SingerPossitionStart > 0 And SingerPossitionStart <= .Rows.Count And Position >= 1 And Position <= .Rows.Count Then 'Si existe
                     If SingerPossitionStart <> Position Then 'Si las posiciones son distintas, lo muevo
                         Dim FromInd As Integer = SingerPossitionStart - 1
                         Dim FromRow As DataGridViewRow = .Rows(FromInd)
@@ -274,8 +274,7 @@ Partial Public Class frmServer
 
         If Me.InvokeRequired Then
             Dim d As New _ItemsExists(AddressOf ItemsExists)
-            Me.Invoke(d, New Object() {pstrID})
-            Exit Function
+            Return Me.Invoke(d, New Object() {pstrID})
         End If
 
         For intI = lsvClients.Items.Count - 1 To 0 Step -1
@@ -319,7 +318,7 @@ Partial Public Class frmServer
 
         If Me.InvokeRequired Then
             Dim d As New _IsLegacy(AddressOf IsLegacy)
-            Me.Invoke(d, New Object() {pstrID})
+            Return Me.Invoke(d, New Object() {pstrID})
         Else
             For intI = lsvClients.Items.Count - 1 To 0 Step -1
                 ClientHandle = lsvClients.Items(intI).Text

@@ -296,9 +296,9 @@ Partial Public Class frmServer
     End Structure
 
     Public Delegate Sub _AddClient(client As Socket)
-    Public Delegate Sub _IsLegacy(pstrID As String)
+    Public Delegate Function _IsLegacy(pstrID As String) As Object
     Public Delegate Function _ItemsExists(pstrID As String) As Object
-    Public Delegate Sub _Read(msg As String, Handle As String)
+    Public Delegate Sub _Read(msg As String, Handle As String, Client As Socket)
     Public Delegate Sub _RemoveItems(pstrID As String)
     Public Delegate Sub _TX(msg As String, client As Socket, Ascii As Boolean)
 

@@ -115,9 +115,13 @@ Public Class ServerTests
         ''' take it before the next, as each read is parsed as one message.
         ''' </summary>
         Public Sub Send(ByVal Msg As String, Optional ByVal Ascii As Boolean = False)
+            Write(Msg, Ascii)
+            Pump(150)
+        End Sub
+
+        Public Sub Write(ByVal Msg As String, Optional ByVal Ascii As Boolean = False)
             Dim Data() As Byte = If(Ascii, Encoding.ASCII.GetBytes(Msg), Encoding.Unicode.GetBytes(Msg))
             Sock.GetStream().Write(Data, 0, Data.Length)
-            Pump(150)
         End Sub
 
         Public Function Received(Optional ByVal Ascii As Boolean = False) As String
@@ -426,6 +430,50 @@ Public Class ServerTests
                      Pump(1200)
                      B.Send(Chr(2), True)
                      Assert.True(B.WaitFor(Chr(3) & Server.Records, True))
+                 End Using
+             End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' Two terminals whose messages arrive while the window is busy each get their own name and
+    ''' their own reply.
+    ''' </summary>
+    <Fact>
+    Public Sub TwoTerminalsSendingAtOnceAreKeptApart()
+        OnUi(Sub()
+                 Using A As New Client(), B As New Client()
+                     A.Write(Chr(1) & "Alpha Bar", True)
+                     B.Write(Chr(1) & "Beta Bar", True)
+                     Thread.Sleep(500)
+                     Pump(300)
+                     Assert.NotNull(FindRow(Server.lsvClients, 2, "Alpha Bar"))
+                     Assert.NotNull(FindRow(Server.lsvClients, 2, "Beta Bar"))
+                     A.Write(Chr(14), True)
+                     B.Write(Chr(14), True)
+                     Thread.Sleep(500)
+                     Assert.True(A.WaitFor(Chr(14) & Server.Ident, True))
+                     Assert.True(B.WaitFor(Chr(14) & Server.Ident, True))
+                 End Using
+             End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' A terminal moves a singer's song in the rotation; a position past the end is declined and
+    ''' the song stays.
+    ''' </summary>
+    <Fact>
+    Public Sub MoveSongPositionMovesTheSingerOrDeclines()
+        OnUi(Sub()
+                 Using C As New Client()
+                     RequestAndAccept(C, "Kim First", "Abba", "Mamma Mia")
+                     RequestAndAccept(C, "Lou Move", "Abba", "Fernando")
+                     Dim Move As String = "<MoveSongPosition Singer=""Lou Move"" Artist=""Abba"" Title=""Fernando"" FileName=""C:\Karaoke\Fernando.zip"" Position="""
+                     C.Send(Move & Main.SingerList.RowCount + 1 & """/>")
+                     Assert.True(C.WaitFor("<Response MoveSong=""Declined""/>"))
+                     Assert.True(InRotation("Lou Move", "Abba - Fernando"))
+                     C.Send(Move & "1""/>")
+                     Assert.True(C.WaitFor("<Response MoveSong=""OK""/>"))
+                     Assert.Equal("Lou Move", CStr(Main.SingerList.Item(0, 0).Value))
                  End Using
              End Sub)
     End Sub
