@@ -20,8 +20,7 @@ Module CaseScanner
                 ScanBusy = True
                 ScanCase(LoadFile)
                 ScanBusy = False
-                ' ScanCase catches its own read and write errors, so ScanDone can report True even
-                ' when the catalogue was not rewritten.
+                ' ScanCase passes its read and write errors on, so ScanDone reports False for them.
                 RaiseEventSafe(ScanDoneEvent, New Object() {True})
             Catch
                 ScanBusy = False
@@ -32,8 +31,9 @@ Module CaseScanner
         Public Sub ScanAllCase()
             Try
                 ScanBusy = True
-                ' A folder that cannot be listed throws and ends the whole scan with False.
-                ' Catalogues already rewritten stay rewritten.
+                ' A folder that cannot be listed, or a catalogue that cannot be read or rewritten,
+                ' throws and ends the whole scan with False. Catalogues already rewritten stay
+                ' rewritten.
                 RecursiveDirectoryList1(ScanPath, True, 1)
                 ScanBusy = False
                 RaiseEventSafe(ScanDoneEvent, New Object() {True})
@@ -248,9 +248,10 @@ Module CaseScanner
             Catch ex As Exception
                 If LoadFileStream IsNot Nothing Then LoadFileStream.Close()
                 ScaningCase = False
+                Throw
             End Try
 
-            ' This flag is cleared on every path that reaches here so the wait loop in
+            ' This flag is cleared on every path, the Catch included, so the wait loop in
             ' RecursiveDirectoryList1 can continue.
             ScaningCase = False
             With dbTable

@@ -207,6 +207,16 @@ Public Class LibraryTests
         Assert.Equal("|Kept Artist|Kept Title|A", Rows("Typed - Name.mp3"))
         Assert.Equal("SF001|ABBA|Waterloo|K", Rows("SF001 - ABBA - Waterloo.mp3"))
         Assert.Equal("|Queen|Bohemian Rhapsody|A", Rows("Queen - Bohemian Rhapsody.mp3"))
+
+        ' A truncated catalogue stays as it is, and the scan reports that it failed.
+        Dim Truncated As String = Path.Combine(Folder, "Truncated.krc")
+        File.WriteAllBytes(Truncated, New Byte() {5, 65, 66})
+        Dim Scanner As New CaseScanner.Scanner With {.LoadFile = Truncated}
+        Dim Complete As Boolean = True
+        AddHandler Scanner.ScanDone, Sub(Done) Complete = Done
+        Scanner.ScanSingleCase()
+        Assert.False(Complete)
+        Assert.Equal(3L, New FileInfo(Truncated).Length)
     End Sub
 
     <Fact>
