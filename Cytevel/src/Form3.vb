@@ -332,9 +332,9 @@ ByVal dwNewLong As Integer) As Integer
         iDelay = iDelay + 1
         If iDelay > 2 Then
 
-            ' The caption is removed only when it is present and the window is not Normal. Every
-            ' other pass turns it back on, so a Normal window always regains its frame.
-            If ShowCaption And Not (Me.WindowState = FormWindowState.Normal) Then
+            ' The caption is removed while the window is not Normal, and a Normal window always
+            ' regains its frame.
+            If Not (Me.WindowState = FormWindowState.Normal) Then
                 ShowCaption = False
             Else
                 ShowCaption = True
