@@ -82,7 +82,7 @@ Public Class frmVideoSettings
         backBrush.Dispose()
     End Sub
     Private Sub trkSync_Scroll(ByVal sender As Object, ByVal e As System.EventArgs) Handles trkSync.Scroll
-        ' Applied live on every scroll, and stored so Default can restore it.
+        ' Applied live on every scroll, and stored in Config.
         frmMain.AudioDjStudio1.DisplayVideoPlayer.AudioRendererDelaySet(0, Me.trkSync.Value)
         Me.lblSync.Text = Me.trkSync.Value.ToString
         Config.Video_Sync = Me.trkSync.Value
@@ -120,9 +120,11 @@ Public Class frmVideoSettings
         frmMain.AudioDjStudio1.DisplayVideoPlayer.VideoStreamKeepAspectRatio(0, chkAspectRatio.Checked)
     End Sub
     Private Sub btnDefault_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDefault.Click
-        ' Restores the last delay stored in Config.Video_Sync without writing Config again.
-        Me.trkSync.Value = Config.Video_Sync
+        ' Restores the default delay, 0 ms (the value KJ.xml gives when it holds none), and stores
+        ' it.
+        Me.trkSync.Value = 0
         frmMain.AudioDjStudio1.DisplayVideoPlayer.AudioRendererDelaySet(0, Me.trkSync.Value)
         Me.lblSync.Text = Me.trkSync.Value.ToString
+        Config.Video_Sync = Me.trkSync.Value
     End Sub
 End Class

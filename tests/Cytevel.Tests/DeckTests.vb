@@ -396,4 +396,23 @@ Public Class DeckTests
         Assert.False(Main.mnuAutoCue_3.Checked)
     End Sub
 
+    <Fact>
+    Public Sub TheVideoSyncSliderSetsTheDelayAndDefaultSetsItBackToNone()
+        Dim Settings As frmVideoSettings = Global.Cytevel.My.MyProject.Forms.frmVideoSettings
+        Settings.Show()
+        Try
+            Settings.trkSync.Value = 50
+            Raise(Settings.trkSync, "OnScroll", EventArgs.Empty)
+            Dim Delay As Integer
+            Main.AudioDjStudio1.DisplayVideoPlayer.AudioRendererDelayGet(0, Delay)
+            Assert.Equal(50, Delay)
+            Settings.btnDefault.PerformClick()
+            Main.AudioDjStudio1.DisplayVideoPlayer.AudioRendererDelayGet(0, Delay)
+            Assert.Equal(0, Delay)
+            Assert.Equal(0, ModData.Config.Video_Sync)
+        Finally
+            Settings.Close()
+        End Try
+    End Sub
+
 End Class
