@@ -1,9 +1,9 @@
 Option Strict Off
 Option Explicit On
 Module Basicfunctions
-    Public Declare Function SetWindowPos Lib "user32" (ByVal hwnd As Long, ByVal _
-        hWndInsertAfter As Long, ByVal x As Long, ByVal y As Long, ByVal cx As Long, _
-        ByVal cy As Long, ByVal wFlags As Long) As Long
+    Public Declare Function SetWindowPos Lib "user32" (ByVal hwnd As IntPtr, ByVal _
+        hWndInsertAfter As IntPtr, ByVal x As Integer, ByVal y As Integer, ByVal cx As Integer, _
+        ByVal cy As Integer, ByVal wFlags As Integer) As Integer
 
     ' Constants used with SetWindowPos.
     Public Const SWP_NOMOVE As Integer = 2
