@@ -7,8 +7,9 @@ Imports KaraokeCloudProAPI
 Module _SearchDB
 
     ''' <summary>
-    ''' One table shared by every SearchDB instance. Search, update and timer code read and change
-    ''' it with no lock; searches only wait on ModData.CaseLoading.
+    ''' One table shared by every SearchDB instance. Each job (from IsBusy = True to IsBusy =
+    ''' False) and each timer tick hold its lock, so only one of them reads or changes it at a
+    ''' time; searches also wait on ModData.CaseLoading.
     ''' </summary>
     Public SearchTable As New DataTable
 
@@ -133,7 +134,9 @@ Module _SearchDB
         ''' </summary>
         Public WriteOnly Property AddTrackToUpdate() As String
             Set(ByVal value As String)
-                TrackUpdateData.Add(value)
+                SyncLock TrackUpdateData
+                    TrackUpdateData.Add(value)
+                End SyncLock
                 If Timmer_Running = False Then Start_Timer()
             End Set
         End Property
@@ -313,6 +316,7 @@ Module _SearchDB
             Dim cmd As SqlClient.SqlCommand
 
             IsBusy = True
+            Threading.Monitor.Enter(SearchTable)
 
             Init_SearchTable()
 
@@ -435,6 +439,7 @@ Module _SearchDB
                 RaiseEventSafe(MakeSearchDB_DoneEvent, New Object() {False, ""})
             End Try
 
+            Threading.Monitor.Exit(SearchTable)
             IsBusy = False
 
         End Sub
@@ -509,6 +514,7 @@ Module _SearchDB
             Dim Row As DataRow
 
             IsBusy = True
+            Threading.Monitor.Enter(SearchTable)
             CancelSearch = False
 
             Dim Count As Integer = 0
@@ -672,6 +678,7 @@ Module _SearchDB
                         If _CancelSearch = True Then
 
                             _CancelSearch = False
+                            Threading.Monitor.Exit(SearchTable)
                             IsBusy = False
                             RaiseEventSafe(DoSearch_DoneEvent, New Object() {True})
 
@@ -785,6 +792,7 @@ Module _SearchDB
                         If _CancelSearch = True Then
 
                             _CancelSearch = False
+                            Threading.Monitor.Exit(SearchTable)
                             IsBusy = False
                             RaiseEventSafe(DoSearch_DoneEvent, New Object() {True})
 
@@ -809,6 +817,7 @@ Module _SearchDB
 
 
             RaiseEventSafe(DoSearch_DoneEvent, New Object() {True})
+            Threading.Monitor.Exit(SearchTable)
             IsBusy = False
 
         End Sub
@@ -854,6 +863,7 @@ Module _SearchDB
             Dim TestCommon As String
 
             IsBusy = True
+            Threading.Monitor.Enter(SearchTable)
 
             TestCommon = _CaseName
 
@@ -996,6 +1006,7 @@ Module _SearchDB
                 If f IsNot Nothing Then f.Close()
             End Try
 
+            Threading.Monitor.Exit(SearchTable)
             IsBusy = False
 
         End Sub
@@ -1089,6 +1100,7 @@ Module _SearchDB
             Dim LastTrack_ID As String
 
             IsBusy = True
+            Threading.Monitor.Enter(SearchTable)
 
             SortString = GetUserPath.GetUserDataPath() & "\Cytevel\Library\Select-A-Track\"
             TotalTracks = 0
@@ -1230,6 +1242,7 @@ Module _SearchDB
 
             End Try
 
+            Threading.Monitor.Exit(SearchTable)
             IsBusy = False
 
         End Sub
@@ -1246,6 +1259,7 @@ Module _SearchDB
             Dim Row As DataRow
 
             IsBusy = True
+            Threading.Monitor.Enter(SearchTable)
 
             ProcessedTracks = 0
             SqlString = "Case LIKE '%" & Chr(187) & " %'"
@@ -1274,6 +1288,7 @@ Module _SearchDB
                 RaiseEventSafe(DoUpdateSearchDB_DoneEvent, New Object() {False, ex.Message})
             End Try
 
+            Threading.Monitor.Exit(SearchTable)
             IsBusy = False
 
         End Sub
@@ -1296,6 +1311,7 @@ Module _SearchDB
             Dim ProcessedTracks As Integer
 
             IsBusy = True
+            Threading.Monitor.Enter(SearchTable)
 
             CaseKarakiCloud = "Karaoke Cloud Pro"
 
@@ -1326,6 +1342,7 @@ Module _SearchDB
                 RaiseEventSafe(DoUpdateSearchDB_DoneEvent, New Object() {False, ex.Message})
             End Try
 
+            Threading.Monitor.Exit(SearchTable)
             IsBusy = False
 
         End Sub
@@ -1345,6 +1362,7 @@ Module _SearchDB
             Dim CaseName As String
 
             IsBusy = True
+            Threading.Monitor.Enter(SearchTable)
 
             CaseName = _CaseName
             ProcessedTracks = 0
@@ -1375,6 +1393,7 @@ Module _SearchDB
                 RaiseEventSafe(DoUpdateSearchDB_DoneEvent, New Object() {False, ex.Message})
             End Try
 
+            Threading.Monitor.Exit(SearchTable)
             IsBusy = False
 
         End Sub
@@ -1395,6 +1414,7 @@ Module _SearchDB
             Dim CaseName As String
 
             IsBusy = True
+            Threading.Monitor.Enter(SearchTable)
 
             CaseName = _CaseName
             ProcessedTracks = 0
@@ -1444,6 +1464,7 @@ Module _SearchDB
             Catch ex As Exception
             End Try
 
+            Threading.Monitor.Exit(SearchTable)
             IsBusy = False
 
         End Sub
@@ -1469,6 +1490,7 @@ Module _SearchDB
             Dim CaseName As String
 
             IsBusy = True
+            Threading.Monitor.Enter(SearchTable)
 
             CaseName = _CaseName
 
@@ -1506,6 +1528,7 @@ Module _SearchDB
 
             End Try
 
+            Threading.Monitor.Exit(SearchTable)
             IsBusy = False
 
         End Sub
@@ -1526,6 +1549,7 @@ Module _SearchDB
             Dim CaseName As String
 
             IsBusy = True
+            Threading.Monitor.Enter(SearchTable)
 
             CaseName = _CaseName
             SqlString = "FilePath = '" & _Search_String.Replace("'", "''") & "'"
@@ -1572,6 +1596,7 @@ Module _SearchDB
 
             End If
 
+            Threading.Monitor.Exit(SearchTable)
             IsBusy = False
 
         End Sub
@@ -1591,6 +1616,7 @@ Module _SearchDB
             Dim Row As DataRow
 
             IsBusy = True
+            Threading.Monitor.Enter(SearchTable)
 
             MyTrackRecord.Artist = ""
             MyTrackRecord.Track = ""
@@ -1644,6 +1670,7 @@ Module _SearchDB
 
             End If
 
+            Threading.Monitor.Exit(SearchTable)
             IsBusy = False
 
         End Sub
@@ -1756,24 +1783,25 @@ Module _SearchDB
         Private Sub tick(ByVal sender As Object, _
             ByVal e As ElapsedEventArgs)
 
-            If SaveCountdown > 0 And TrackUpdateBusy = False Then
-                SaveCountdown -= 1
-                If SaveCountdown <= 0 Then Save_Database()
-            End If
-
-            If TrackUpdateData.Count > 0 Then
-                If TrackUpdateBusy = False Then
-                    UpdateDatabase()
+            SyncLock SearchTable
+                If SaveCountdown > 0 And TrackUpdateBusy = False Then
+                    SaveCountdown -= 1
+                    If SaveCountdown <= 0 Then Save_Database()
                 End If
-            End If
 
-            If Do_LoadUpdateList = True Then
-                Do_LoadUpdateList = False
-                ' This runs after the queue check, so lines loaded here are applied on the
-                ' following tick.
-                LoadUpdateList()
-            End If
+                If TrackUpdateData.Count > 0 Then
+                    If TrackUpdateBusy = False Then
+                        UpdateDatabase()
+                    End If
+                End If
 
+                If Do_LoadUpdateList = True Then
+                    Do_LoadUpdateList = False
+                    ' This runs after the queue check, so lines loaded here are applied on the
+                    ' following tick.
+                    LoadUpdateList()
+                End If
+            End SyncLock
         End Sub
 
         ''' <summary>
@@ -1917,7 +1945,9 @@ Module _SearchDB
 
                     ' The entry is dropped even when applying it threw, so a failing edit is not
                     ' retried.
-                    TrackUpdateData.RemoveAt(0)
+                    SyncLock TrackUpdateData
+                        TrackUpdateData.RemoveAt(0)
+                    End SyncLock
 
                 Catch ex As Exception
 
@@ -1966,7 +1996,9 @@ Module _SearchDB
                 Using fs As New StreamReader(Fname)
                     Dim strng As String = fs.ReadLine
                     Do While strng IsNot Nothing
-                        TrackUpdateData.Add(strng)
+                        SyncLock TrackUpdateData
+                            TrackUpdateData.Add(strng)
+                        End SyncLock
                         strng = fs.ReadLine
                     Loop
                 End Using
