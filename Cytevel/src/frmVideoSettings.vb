@@ -120,11 +120,9 @@ Public Class frmVideoSettings
         frmMain.AudioDjStudio1.DisplayVideoPlayer.VideoStreamKeepAspectRatio(0, chkAspectRatio.Checked)
     End Sub
     Private Sub btnDefault_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDefault.Click
-        ' Restores the default delay, 0 ms (the value KJ.xml gives when it holds none), and stores
-        ' it.
+        ' Restores the default delay, 0 ms (the value KJ.xml gives when it holds none), and applies
+        ' and stores it as a scroll does.
         Me.trkSync.Value = 0
-        frmMain.AudioDjStudio1.DisplayVideoPlayer.AudioRendererDelaySet(0, Me.trkSync.Value)
-        Me.lblSync.Text = Me.trkSync.Value.ToString
-        Config.Video_Sync = Me.trkSync.Value
+        trkSync_Scroll(trkSync, e)
     End Sub
 End Class
